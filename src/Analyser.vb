@@ -1,0 +1,306 @@
+Imports System.Drawing.Printing
+Imports System.IO
+
+Public Class Analyser
+
+    ' Declare variables used for the printing function
+    Private myReader As StringReader
+    Private StringToPrint As String
+
+    '-----------------------------
+    Private line As String = ""
+    Private PageNumber As Integer = 1
+    Private linesPerPage As Single = 0
+    Private yPosition As Single = 0
+
+    Private st1, st2, st3 As String
+
+
+    Private Sub Analyser_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+        ' The settings split below reads mytxt, so this call must run first.
+        Myfileaction2(70)
+
+        ' Split the string to access individual values
+        Dim rets As String() = mytxt.Split(","c)
+
+        ' Ensure the array has at least 19 elements to avoid IndexOutOfRangeException
+        If rets.Length < 19 Then
+            MessageBox.Show("Settings file is incomplete or corrupted." & vbCrLf & _
+                            "Expected at least 19 values, found " & rets.Length.ToString())
+            Exit Sub
+        End If
+
+        ' Assign values to the variables
+        st1 = rets(17) ' School starts at
+        st2 = rets(0)  ' Days in cycle
+        st3 = rets(18) ' Lesson put at the end of the day
+
+        ShowStructuralAnalysis(st1, st2, st3)
+
+        ' checks if the active file is the CURRENT time table
+        If timetableselected = "CURRENT" Then
+
+            ShowAbsenteeAnalysis()
+
+        End If
+
+    End Sub
+
+    Private Sub ShowStructuralAnalysis(st1 As String, st2 As String, st3 As String)
+
+        Dim nst1, nst3 As String
+
+        nst1 = Trim(st1)      ' start of school day
+
+        ' Convert st2 to numeric daysincycle (integer)
+        If Int32.TryParse(Trim(st2), daysincycle) = False Then
+            MessageBox.Show("Invalid value for Days in Cycle: " & Trim(st2))
+            Exit Sub
+        End If
+
+        nst3 = Trim(st3)      ' rest factor
+
+        ' lessons per day
+        Myfileaction2(80)
+        Dim lessonsPerDay As Integer
+        If Integer.TryParse(mytxt, lessonsPerDay) = False Then
+            MessageBox.Show("Invalid value for Lessons Per Day: " & mytxt)
+            Exit Sub
+        End If
+
+        ' forms
+        Myfileaction(104)
+        Dim formsCount As Integer
+        If Integer.TryParse(FileAction.formnumber, formsCount) = False Then
+            MessageBox.Show("Invalid value for Number of Forms: " & FileAction.formnumber)
+            Exit Sub
+        End If
+
+        ' teachers number
+        Myfileaction(1131)
+        Dim teachersNumber As Integer
+        If Integer.TryParse(teachernumber, teachersNumber) = False Then
+            MessageBox.Show("Invalid value for Number of Teachers: " & teachernumber)
+            Exit Sub
+        End If
+
+        ' rooms number
+        Myfileaction(1151)
+        Dim roomsNumber As Integer
+        If Integer.TryParse(roomnumber, roomsNumber) = False Then
+            MessageBox.Show("Invalid value for Number of Rooms: " & roomnumber)
+            Exit Sub
+        End If
+
+        ' total number of lessons
+        Dim intSum As Integer = daysincycle * lessonsPerDay * formsCount
+
+        ' {0,-40} pads the label to 40 characters and {1,5} right-aligns the value in 5. The
+        ' columns line up because the box uses the monospaced Courier New font.
+        Dim strone As String = String.Format("{0,-40}{1,5}", "School starts at:", nst1) & vbCrLf & vbCrLf
+
+        Dim strtwo As String = String.Format("{0,-40}{1,5}", "Days in cycle:", daysincycle) & vbCrLf
+
+        Dim strthree As String = String.Format("{0,-40}{1,5}", "Number of lessons to cover:", intSum) & vbCrLf
+
+        Dim strfour As String = String.Format("{0,-40}{1,7}", "Teaching times in minutes per teacher (100%):", nst3) & vbCrLf
+
+        Dim strfive As String = String.Format("{0,-40}{1,5}", "Number of lessons per day:", lessonsPerDay) & vbCrLf
+        Dim strsix As String = String.Format("{0,-40}{1,5}", "Number of forms:", formsCount) & vbCrLf
+        Dim strseven As String = String.Format("{0,-40}{1,5}", "Number of teachers:", teachersNumber) & vbCrLf
+        Dim streight As String = String.Format("{0,-40}{1,5}", "Number of teaching rooms:", roomsNumber) & vbCrLf
+        Dim strnine As String = "----------------------------------------------------" & vbCrLf
+
+        ' Display strings in the TextBox control
+        TextBox1.Text = ""
+        TextBox1.Text += "Overview:  " & _
+            timetableselected & " " & CStr(DateTime.Now) & vbCrLf & vbCrLf
+
+        TextBox1.Text += strone
+        TextBox1.Text += strtwo
+        TextBox1.Text += strthree
+        TextBox1.Text += strfour
+        TextBox1.Text += strfive
+        TextBox1.Text += strsix
+        TextBox1.Text += strseven
+        TextBox1.Text += streight
+        TextBox1.Text += strnine
+    End Sub
+
+    Private Sub ShowAbsenteeAnalysis()
+
+        'print values
+
+        TextBox1.Text += "Total subjects to get timetabled:" & vbCrLf
+        Myfileaction(1042)
+        TextBox1.Text += vbCrLf
+
+        TextBox1.Text += "Absences covered by teachers:" & vbCrLf & "Always off the CURRENT timetable:" & vbCrLf
+        Mymerge(10)
+        TextBox1.Text += vbCrLf
+        TextBox1.Text += "Sum of absences covered by teachers:" & vbCrLf _
+& "Always off the CURRENT timetable:" & vbCrLf
+        Mymerge(30)
+        TextBox1.Text += vbCrLf
+        TextBox1.Text += "Sum of room changes:" & vbCrLf _
+& "Always off the CURRENT timetable:" & vbCrLf
+        Mymerge(35)
+    End Sub
+
+    ' Section- VB printing
+    'Exit button
+    Private Sub Exit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
+        Me.Close()
+        ' mytxt is cleared after closing. Analyser_Load and ShowStructuralAnalysis both read it.
+        mytxt = ""
+    End Sub
+
+    Private Sub Pint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
+
+        ' Get the string to print.
+        StringToPrint = Trim(TextBox1.Text)
+
+        ' Assign the document to the preview.
+        PrintPreviewDialog1.Document = PrintDocument1
+
+        ' Preview the printout.
+        PrintPreviewDialog1.ShowDialog()
+
+    End Sub
+
+    Protected Sub PrintDocument1_PrintPage(ByVal sender As Object, _
+ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
+Handles PrintDocument1.PrintPage
+
+        ' These are reset on every page. Only count carries the position within a page.
+        linesPerPage = 0
+        yPosition = 0
+
+        ' Define page layout boundaries
+        Dim leftMargin As Single = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea.Left + 60 ' Increase padding
+        Dim rightMargin As Single = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea.Right - 20 ' Keep right edge padding
+        Dim topMargin As Single = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea.Top + 30 ' Reduce top margin
+        Dim bottomMargin As Single = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea.Bottom - 40 ' Reduce bottom margin
+
+        ' Convert margins to coordinates
+        Dim xLeft As Single = leftMargin
+        Dim xRight As Single = rightMargin
+        Dim xTop As Single = topMargin
+        Dim xBottom As Single = bottomMargin
+
+        ' Calculate width and height of the available print area
+        Dim printWidth As Single = xRight - xLeft
+        Dim printHeight As Single = xBottom - xTop
+
+        ' Create a rectangle representing the printed area
+        Dim printArea As New Rectangle(xLeft, xTop, printWidth, printHeight)
+
+        ' watermark
+        Dim WatermarkFont As New Font("Comic Sans MS", 40, FontStyle.Bold)
+        Dim WatermarkText As String = "You are working with the" & vbCrLf &
+                                      "Trial and Test version" & vbCrLf &
+                                      " of InClass"
+
+        ' Position of Watermark
+        e.Graphics.DrawString(WatermarkText, WatermarkFont, System.Drawing.Brushes.LightGray, _
+  leftMargin + 40, printHeight / 2 - 450) ' Above center
+
+        e.Graphics.DrawString(WatermarkText, WatermarkFont, System.Drawing.Brushes.LightGray, _
+                              leftMargin + 40, printHeight / 2 - 100) ' Center
+
+
+        e.Graphics.DrawString(WatermarkText, WatermarkFont, System.Drawing.Brushes.LightGray, _
+ leftMargin + 40, printHeight / 2 + 200)  ' Below center
+
+        Dim printFont As Font = TextBox1.Font
+
+        ' Calculate the number of lines per page.
+        linesPerPage = CInt(e.MarginBounds.Height / _
+           printFont.GetHeight(e.Graphics))
+
+        ' Print each line of the file.
+        Static count As Integer = 0
+
+        ' Print the page number
+        e.Graphics.DrawString("PAGE " & PageNumber, printFont, System.Drawing.Brushes.Black, _
+700, xBottom)   ' Sets position of page number
+
+        Dim solidBrush As New System.Drawing.SolidBrush(System.Drawing.Color.Black)
+
+
+        Do While count < linesPerPage
+
+            line = myReader.ReadLine()
+
+            If line Is Nothing Then
+                Exit Do
+            End If
+
+            yPosition = xTop + (count * printFont.GetHeight(e.Graphics))
+
+            e.Graphics.DrawString(line, printFont, solidBrush, xLeft, yPosition, New StringFormat())
+
+            count += 1
+
+        Loop
+
+        '  Text within the "If block" shapes the final look of printed pages
+        ' Check whether the page has been filled.
+        If count >= linesPerPage Then
+
+            ' More pages are requested whenever this page filled, even when the text ended exactly
+            ' on its last line.
+            e.HasMorePages = True
+
+            'increment page count here
+            count = 0          'set count to zero or lines per page output
+            PageNumber += 1
+
+        Else
+
+            e.HasMorePages = False
+
+            ' This reset makes the next preview or print number its pages from 1.
+            PageNumber = 1
+            count = 0
+        End If
+
+        solidBrush.Dispose()
+
+    End Sub
+
+    ' Raised before the first PrintPage event of a document:
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, _
+    ByVal e As System.Drawing.Printing.PrintEventArgs) Handles _
+    PrintDocument1.BeginPrint
+
+
+        ' Open the text to print.
+        StringToPrint = Trim(TextBox1.Text)
+        ' A new reader is made for each job, so previewing and then printing from the preview both
+        ' read the text from the start.
+        myReader = New StringReader(StringToPrint)
+
+    End Sub
+
+    ' Raised after the last PrintPage event, 
+    ' at the end of the print job:
+    Private Sub PrintDocument1_EndPrint(ByVal sender As Object, _
+   ByVal e As System.Drawing.Printing.PrintEventArgs) Handles _
+   PrintDocument1.EndPrint
+
+        ' Clean up.
+        If myReader IsNot Nothing Then
+
+            myReader.Dispose()
+
+            ' Setting the field to Nothing keeps a disposed reader from being read again.
+            ' BeginPrint creates a new one.
+            myReader = Nothing
+
+        End If
+
+    End Sub
+
+End Class
