@@ -1,6 +1,7 @@
 Imports System.Reflection
 
 Module ExtensionMethods
+    <System.Runtime.CompilerServices.Extension()>
     Public Sub DoubleBuffered(ByVal datagridview1 As DataGridView, ByVal setting As Boolean)
         Dim dgvType As Type = datagridview1.[GetType]()
         ' DoubleBuffered is protected on Control, so only reflection with NonPublic can set it

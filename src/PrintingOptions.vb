@@ -3,7 +3,7 @@ Public Class PrintingOptions
     Private Sub PrintingOptions_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' DataGridView has no public DoubleBuffered property, so DoubleBuffered here refers to a
         ' helper that takes the grid and a flag.
-        DoubleBuffered(DataGridView1, True) ' to prevent flickering
+        ExtensionMethods.DoubleBuffered(DataGridView1, True) ' to prevent flickering
 
         If printNum = 1 Then
             ' Maintt must be shown before Button3.PerformClick below, because the preview is

@@ -12,7 +12,7 @@ Public Class ReplaceTeacher
 
 
         ' A null, DBNull or blank cell leaves Label4 at "_", which later blocks the replacement.
-        If concontent IsNot Nothing AndAlso Not TypeOf concontent Is DBNull AndAlso concontent.ToString().Trim().Length <> 0 Then
+        If concontent IsNot Nothing AndAlso Not TypeOf CObj(concontent) Is DBNull AndAlso concontent.ToString().Trim().Length <> 0 Then
             Dim strconcont As String = Convert.ToString(concontent)
             ' Contents starting with "*" are skipped, so Label4 also stays "_".
             If Not strconcont.StartsWith("*") Then

@@ -1,0 +1,3 @@
+Public Class Allotmentform
+
+End Class

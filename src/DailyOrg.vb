@@ -1,0 +1,3 @@
+Public Class DailyOrg
+
+End Class

@@ -1,0 +1,3 @@
+Public Class InitialSetup
+
+End Class

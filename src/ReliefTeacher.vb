@@ -1,0 +1,3 @@
+Public Class ReliefTeacher
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Starselect
+
+End Class

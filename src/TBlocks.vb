@@ -1,0 +1,3 @@
+Public Class TBlocks
+
+End Class

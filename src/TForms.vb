@@ -1,0 +1,3 @@
+Public Class TForms
+
+End Class

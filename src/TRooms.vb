@@ -1,0 +1,3 @@
+Public Class TRooms
+
+End Class

@@ -1,0 +1,6 @@
+Public Class TimeSlots
+
+    Friend Sub UpdateTotalMinutes()
+
+    End Sub
+End Class

@@ -1,0 +1,3 @@
+Public Class TimeTablerTools
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Tnotes
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Tsubjects
+
+End Class

@@ -1,0 +1,3 @@
+Public Class YardDutyCover
+
+End Class

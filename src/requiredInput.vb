@@ -1,0 +1,3 @@
+Public Class requiredInput
+
+End Class
