@@ -1,0 +1,28 @@
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Puts the program's working folder and settings in a fresh temp folder for each test, and closes
+''' the forms an earlier test left open.
+''' </summary>
+Public Module TestEnv
+    Public Function Fresh() As String
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+        Application.DoEvents()
+        Dialogs.Reset()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "inclass-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Global.InClass.FileAction.mypath = dir
+        Global.InClass.FileAction.timetableselected = ""
+        Global.InClass.My.Settings.Reset()
+        Global.InClass.My.Settings.SchoolName = "Test School"
+        Return dir
+    End Function
+
+    ''' <summary>Path under the working folder, written with the program's own backslashes.</summary>
+    Public Function Work(ParamArray parts As String()) As String
+        Return Global.InClass.FileAction.mypath & "\IcWork\" & String.Join("\", parts)
+    End Function
+End Module
