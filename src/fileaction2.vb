@@ -15,6 +15,51 @@ Module fileaction2
 
     Friend Sub Myfileaction2(num As Integer)
         Select Case num
+            Case 0
+
+            Case 5
+
+            Case 12
+
+            Case 17
+
+            Case 18
+
+            Case 25
+
+            Case 33
+
+            Case 34
+
+            Case 35
+
+            Case 40
+
+            Case 42
+
+            Case 44
+
+            Case 46
+
+            Case 48
+
+            Case 50
+
+            Case 60
+
+            Case 63
+
+            Case 65
+
+            Case 70
+
+            Case 80
+
+            Case 101
+
+            Case 130
+
+            Case 200
 
         End Select
     End Sub
