@@ -4,9 +4,17 @@ Module ColorAction
     Dim iC As Integer          ' columns
     Dim jR As Integer               'rows
 
-    ' Dynamic maxima
-    Dim intC As Integer = Maintt.DataGridView1.ColumnCount - 1
-    Dim intR As Integer = Maintt.DataGridView1.RowCount - 1
+    ' Dynamic maxima, read from the grid shown now
+    ReadOnly Property intC As Integer
+        Get
+            Return Maintt.DataGridView1.ColumnCount - 1
+        End Get
+    End Property
+    ReadOnly Property intR As Integer
+        Get
+            Return Maintt.DataGridView1.RowCount - 1
+        End Get
+    End Property
 
 
     Friend Sub ChangeMainttSafe(mode As String)

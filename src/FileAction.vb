@@ -1770,8 +1770,8 @@ Module FileAction
 
 
             Case 304 '!delete yarduty
-                If My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\Globals\" & "YardDuty.txt") Then
-                    My.Computer.FileSystem.DeleteFile(mypath & "\" & constfoldername & "\Globals\" & "YardDuty.txt")
+                If My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & timetableselected & "\" & "YardDuty.txt") Then
+                    My.Computer.FileSystem.DeleteFile(mypath & "\" & constfoldername & "\" & timetableselected & "\" & "YardDuty.txt")
                 End If
         End Select
     End Sub

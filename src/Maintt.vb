@@ -140,11 +140,11 @@ Public Class Maintt
             Next
         End If
 
-        ' Columns whose slot text contains " N " start hidden at width 0. Button9 toggles them
-        ' later.
+        ' Columns whose slot text contains " N " start narrowed to their minimum width. Button9
+        ' toggles them later.
         For Each column As DataGridViewColumn In DataGridView1.Columns
             If column.Index > 0 AndAlso DataGridView1.Item(column.Index, 1).Value IsNot Nothing AndAlso DataGridView1.Item(column.Index, 1).Value.ToString().Contains(" N ") Then
-                column.Width = 0
+                column.Width = column.MinimumWidth
             End If
         Next
 
@@ -721,7 +721,7 @@ SkipReplaceTeacherBlock:
     End Sub
     ''' <summary>
     ''' Only columns from index 2 are changed, so column 1 keeps its width. " N" columns switch
-    ''' between 90 and 0, and all others take My.Settings.colwid.
+    ''' between 90 and their minimum width, and all others take My.Settings.colwid.
     ''' </summary>
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         If Button9.Text = st1 Then
@@ -742,7 +742,7 @@ SkipReplaceTeacherBlock:
                 If column.Index > 1 Then
                     If DataGridView1.Item(column.Index, 1).Value IsNot Nothing Then
                         If DataGridView1.Item(column.Index, 1).Value.ToString().Contains(" N") Then
-                            column.Width = 0
+                            column.Width = column.MinimumWidth
                         Else
                             column.Width = My.Settings.colwid
                         End If

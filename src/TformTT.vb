@@ -519,7 +519,7 @@ Public Class TformTT
                         End If
 
                         ' The allotment key is the text before the first "|" without its "*".
-                        ' Every listbox line containing it is replaced by "<key> <count>".
+                        ' Every listbox line containing it is replaced by "*<key> <count>".
                         Dim findRemove As String() = roomValue.Split(CChar("|"))
                         Dim findRemove1 As String = findRemove(0).TrimStart("*"c).Trim() ' Remove the asterisk
 
@@ -527,7 +527,7 @@ Public Class TformTT
                         For i3 As Integer = 0 To Tformttools.ListBox1.Items.Count - 1
 
                             If Tformttools.ListBox1.Items(i3).ToString.Contains(findRemove1) Then       ' split the listbox1 line into three sections
-                                Tformttools.ListBox1.Items(i3) = findRemove1 & " " & Label4.Text
+                                Tformttools.ListBox1.Items(i3) = "*" & findRemove1 & " " & Label4.Text
                             End If
 
                         Next
