@@ -222,7 +222,7 @@ Public Class TformTT
         Dim i As Integer
         Dim formcell As String
         Dim wanted0 As String
-        Dim lookford As String = "Unavailble"
+        Dim lookford As String = "Unavailable"
         Dim a As Integer
         Dim findneedle As String
         Dim findneedleA As String
