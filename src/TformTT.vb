@@ -756,8 +756,8 @@ Public Class TformTT
             Dim r = greenRows(k)
             Dim c = greenCols(k)
 
-            ' Get the day name from Maintt row 0
-            Dim dayName As String = Maintt.DataGridView1.Rows(0).Cells(c).Value.ToString().Trim()
+            ' Get the day name from this grid's row 0
+            Dim dayName As String = DataGridView1.Rows(0).Cells(c).Value.ToString().Trim()
 
             ' Get the period name from DataGridView1 column 0 (e.g., "XX T 1")
             Dim teacherName As String = DataGridView1.Rows(r).Cells(0).Value.ToString().Trim()
