@@ -302,13 +302,13 @@ Public Class AllotOrg
 
         MyCommanCfileStr = (Date.Now.Year).ToString & "DailyOrg"
         ' The cover file is named by today's day of year, e.g. day 45 gives "45C.txt" in the
-        ' current year's DailyOrg folder. ReadAllText throws if that file does not exist.
+        ' current year's DailyOrg folder; before the first save there is none.
         Letterfilename = tempWeek & "C.txt"
         CoverFilePath = Path.Combine(mypath, constfoldername, "Globals", MyCommanCfileStr, Letterfilename)
         Dim strCoverFile As String
-        strCoverFile = My.Computer.FileSystem.ReadAllText(CoverFilePath)
+        strCoverFile = If(File.Exists(CoverFilePath), My.Computer.FileSystem.ReadAllText(CoverFilePath), "")
         If strCoverFile.Contains(writestr1) Then
-            strCoverFile = strCoverFile.Replace(strCoverFile, "")
+            strCoverFile = strCoverFile.Replace(writestr1, "")
             My.Computer.FileSystem.WriteAllText(CoverFilePath, strCoverFile, False)
         End If
 
@@ -405,9 +405,9 @@ Public Class AllotOrg
         If ListBox1.SelectedItems.Count > 0 Then
             If Len(Trim(ListBox1.SelectedItem.ToString)) > 0 Then
                 toCover = ListBox1.SelectedItem.ToString
-                ' Relief lines carry a day-of-year prefix and a three-character code, unlike the
-                ' two-character teacher lines.
-                ListBox2.Items.Add(DateTimePicker1.Value.DayOfYear & " " & toCover & " Covered by:  " & ListBox4.SelectedItem.ToString.Substring(0, 3))
+                ' Relief lines carry a three-character code, unlike the two-character teacher
+                ' lines; saving puts the day-of-year prefix on both, so undo reads them alike.
+                ListBox2.Items.Add(toCover & " Covered by:  " & ListBox4.SelectedItem.ToString.Substring(0, 3))
                 currentteacher = CStr(ListBox4.SelectedItem).Substring(0, 3)
                 changeteacher = currentteacher
                 Mycover(40)

@@ -13,13 +13,16 @@ Module Mergemod
             Case 1
                 ' Orders the daily files numerically by the digits before the first "C" in the
                 ' name, so 2C.txt comes before 10C.txt. A name whose prefix is not a whole number
-                ' makes CInt throw.
+                ' makes CInt throw. The name is split off at "\" or "/", as under MONO_IOMAP the
+                ' returned paths mix both.
                 fileList = Directory.GetFiles(mypath & "\" & constfoldername & "\Globals\" & daylyorg & "\", "*C.txt").OrderBy(Function(p)
-                                                                                                                                Dim eff = p.Split("\"c).Last
+                                                                                                                                Dim eff = p.Split("\"c, "/"c).Last
                                                                                                                                 Return CInt(eff.Substring(0, eff.IndexOf("C")))
                                                                                                                             End Function)
                 mergefile = mypath & "\" & constfoldername & "\Globals\" & daylyorg & "\merge.txt"
                 secondfile = mypath & "\" & constfoldername & "\Globals\" & daylyorg & "\merge1.txt"
+                ' Started empty, so it exists to be read even when there is no daily file yet.
+                File.WriteAllText(secondfile, "")
                 For Each fname As String In fileList
                     lastpath = fname.Split("\").Last
                     lastpath.Substring(0, lastpath.IndexOf("C"))

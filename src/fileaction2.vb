@@ -26,24 +26,124 @@ Module fileaction2
             Case 18
 
             Case 25
+                ' AllotOrg: every room line; the code is its first three characters
+                AllRooms.Clear()
+                Dim roomspath As String = Path.Combine(mypath, constfoldername, "Globals", "Rooms.txt")
+                If File.Exists(roomspath) Then
+                    For Each line As String In File.ReadAllLines(roomspath)
+                        If Trim(line) <> "" Then AllRooms.Add(line.PadRight(3))
+                    Next
+                End If
 
             Case 33
+                ' AllotOrg: the covers saved for the day in mytxt; a covered lesson leaves the list
+                ' to cover
+                AllotOrg.ListBox2.Items.Clear()
+                Dim coverfile As String = Path.Combine(mypath, constfoldername, "Globals", daylyorg, mytxt & "C.txt")
+                If File.Exists(coverfile) Then
+                    For Each line As String In File.ReadAllLines(coverfile)
+                        Dim item As String = Trim(line)
+                        If Not item.Contains(" Covered by:") Then Continue For
+                        If item.StartsWith(mytxt & " ") Then item = item.Substring(mytxt.Length + 1)
+                        AllotOrg.ListBox2.Items.Add(item)
+                        AllotOrg.ListBox1.Items.Remove(item.Substring(0, item.IndexOf(" Covered by:")))
+                    Next
+                End If
 
             Case 34
+                ' AllotOrg: the day's covers into <day>C.txt, each line starting with the day
+                ' number that the merge and the history rebuild read
+                Dim doy As String = CStr(AllotOrg.DateTimePicker1.Value.DayOfYear)
+                Dim dayfolder As String = Path.Combine(mypath, constfoldername, "Globals", daylyorg)
+                Directory.CreateDirectory(dayfolder)
+                Dim coverlines As New List(Of String)
+                For Each item As String In AllotOrg.ListBox2.Items
+                    coverlines.Add(doy & " " & item)
+                Next
+                File.WriteAllLines(Path.Combine(dayfolder, doy & "C.txt"), coverlines)
 
             Case 35
+                ' AllotOrg: the lessons the absences of the day in mytxt leave, as
+                ' "Day Period Teacher Form"
+                AllotOrg.ListBox1.Items.Clear()
+                Dim allotfile As String = Path.Combine(mypath, constfoldername, "Globals", daylyorg, mytxt & "A.txt")
+                If File.Exists(allotfile) Then
+                    Dim grid As DataGridView = Maintt.DataGridView1
+                    For Each line As String In File.ReadAllLines(allotfile)
+                        Dim parts() As String = Trim(line).Split(" "c)
+                        If parts.Length < 3 Then Continue For
+                        For col As Integer = 1 To grid.ColumnCount - 1
+                            If Convert.ToString(grid.Item(col, 0).Value) <> parts(0) OrElse Convert.ToString(grid.Item(col, 1).Value).Split(" "c)(0) <> parts(2) Then Continue For
+                            For row As Integer = 2 To grid.RowCount - 1
+                                Dim item As String = parts(0) & " " & parts(2) & " " & parts(1) & " " & Convert.ToString(grid.Item(0, row).Value)
+                                If Convert.ToString(grid.Item(col, row).Value).Contains(" " & parts(1)) AndAlso Not AllotOrg.ListBox1.Items.Contains(item) Then AllotOrg.ListBox1.Items.Add(item)
+                            Next
+                        Next
+                    Next
+                End If
 
             Case 40
+                ' The year's daily folder, and the cover history before anything reads or adds to it
+                Directory.CreateDirectory(Path.Combine(mypath, constfoldername, "Globals", daylyorg))
+                Mycover(1)
 
             Case 42
+                ' Every teacher code (Staff.txt field 2)
+                allTeachers.Clear()
+                Dim staffpath As String = Path.Combine(mypath, constfoldername, "Globals", "Staff.txt")
+                If File.Exists(staffpath) Then
+                    For Each line As String In File.ReadAllLines(staffpath)
+                        Dim fields() As String = line.Split(","c)
+                        If fields.Length >= 3 AndAlso Trim(fields(2)) <> "" Then allTeachers.Add(Trim(fields(2)))
+                    Next
+                End If
 
             Case 44
+                ' DailyOrg: the days of the loaded timetable (today's chosen where it is one), the
+                ' teachers, and the teaching periods of the chosen day
+                Dim grid As DataGridView = Maintt.DataGridView1
+                If DailyOrg.ComboBox1.Items.Count = 0 Then
+                    For col As Integer = 1 To grid.ColumnCount - 1
+                        Dim dayname As String = Convert.ToString(grid.Item(col, 0).Value)
+                        If dayname <> "" AndAlso Not DailyOrg.ComboBox1.Items.Contains(dayname) Then DailyOrg.ComboBox1.Items.Add(dayname)
+                    Next
+                    Dim todayname As String = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.DayNames(Now.DayOfWeek)
+                    If DailyOrg.ComboBox1.Items.Count > 0 Then DailyOrg.ComboBox1.SelectedIndex = Math.Max(0, DailyOrg.ComboBox1.FindStringExact(todayname))
+                End If
+                DailyOrg.ListBox1.Items.Clear()
+                DailyOrg.ListBox1.Items.AddRange(allTeachers.ToArray())
+                DailyOrg.ListBox2.Items.Clear()
+                For col As Integer = 1 To grid.ColumnCount - 1
+                    Dim slot As String = Convert.ToString(grid.Item(col, 1).Value)
+                    If Convert.ToString(grid.Item(col, 0).Value) = DailyOrg.ComboBox1.Text AndAlso slot <> "" AndAlso Not slot.Contains(" N ") Then DailyOrg.ListBox2.Items.Add(slot.Split(" "c)(0))
+                Next
 
             Case 46
+                ' AllotOrg keeps no list of students: nothing to load
 
             Case 48
+                ' DailyOrg: today's absences as recorded, and MergeTocover's list of them with the
+                ' day's unavailabilities
+                Dim allotfile As String = Path.Combine(mypath, constfoldername, "Globals", daylyorg, coveraction.dayOfYear & "A.txt")
+                DailyOrg.ListBox3.Items.Clear()
+                If File.Exists(allotfile) Then
+                    For Each line As String In File.ReadAllLines(allotfile)
+                        If Trim(line) <> "" Then DailyOrg.ListBox3.Items.Add(line)
+                    Next
+                End If
+                MergeTocover()
+                DailyOrg.ListBox4.Items.Clear()
+                DailyOrg.ListBox4.Items.AddRange(File.ReadAllLines(Path.Combine(mypath, constfoldername, "Globals", "mergetocover.txt")))
 
             Case 50
+                ' AllotOrg: the relief teachers (Relief.txt lines, code first)
+                AllotOrg.ListBox4.Items.Clear()
+                Dim reliefpath As String = Path.Combine(mypath, constfoldername, "Globals", "Relief.txt")
+                If File.Exists(reliefpath) Then
+                    For Each line As String In File.ReadAllLines(reliefpath)
+                        If Len(Trim(line)) >= 3 Then AllotOrg.ListBox4.Items.Add(Trim(line))
+                    Next
+                End If
 
             Case 60
 
@@ -58,8 +158,20 @@ Module fileaction2
             Case 101
 
             Case 130
+                ' AllotOrg Save with no covers: a cover file that undoing left without covers goes
+                Dim coverfile As String = Path.Combine(mypath, constfoldername, "Globals", daylyorg, AllotOrg.DateTimePicker1.Value.DayOfYear & "C.txt")
+                If File.Exists(coverfile) AndAlso Not File.ReadAllText(coverfile).Contains(" Covered by:") Then File.Delete(coverfile)
+                MsgBox("No covers to save")
 
             Case 200
+                ' Today's covers for the Daily Changes print
+                TempListC.Clear()
+                Dim coverfile As String = Path.Combine(mypath, constfoldername, "Globals", daylyorg, DateTime.Now.DayOfYear & "C.txt")
+                If File.Exists(coverfile) Then
+                    For Each line As String In File.ReadAllLines(coverfile)
+                        If line.Contains(" Covered by:") Then TempListC.Add(line)
+                    Next
+                End If
 
         End Select
     End Sub
