@@ -14,7 +14,10 @@ Public Class StartTests
             frm.Button1.PerformClick()
             Assert.Equal(DialogResult.Yes, frm.DialogResult)
         End Using
+        ' The next start reads the saved file: the choice stays and no default is lost.
+        Global.InClass.My.Settings.Reload()
         Assert.True(Global.InClass.My.Settings.EulaAccepted)
+        Assert.Equal(366, Global.InClass.My.Settings._idcov.Length)
     End Sub
 
     <Fact>
