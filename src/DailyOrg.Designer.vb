@@ -68,7 +68,7 @@ Partial Class DailyOrg
         Me.Label4.Size = New System.Drawing.Size(150, 16)
         Me.Label4.TabIndex = 2
         Me.Label4.AutoSize = True
-        Me.Label4.Text = "Replacement (if known)"
+        Me.Label4.Text = "Replacement"
         '
         'TextBox1
         '
@@ -204,7 +204,7 @@ Partial Class DailyOrg
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(204, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(617, 322)
+        Me.ClientSize = New System.Drawing.Size(617, 350)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button4)
         Me.Controls.Add(Me.Button3)
