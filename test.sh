@@ -10,6 +10,7 @@ command -v cupsd >/dev/null || need+=(cups-daemon)
 command -v lpadmin >/dev/null || need+=(cups-client)
 [ -e /usr/lib/cups/backend/cups-pdf ] || need+=(printer-driver-cups-pdf)
 command -v pdftotext >/dev/null || need+=(poppler-utils)
+command -v xdg-open >/dev/null || need+=(xdg-utils)
 if [ ${#need[@]} -gt 0 ]; then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq --no-install-recommends "${need[@]}" >/dev/null

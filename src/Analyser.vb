@@ -39,7 +39,7 @@ Public Class Analyser
         ShowStructuralAnalysis(st1, st2, st3)
 
         ' checks if the active file is the CURRENT time table
-        If timetableselected = "CURRENT" Then
+        If timetableselected = "Current" Then
 
             ShowAbsenteeAnalysis()
 

@@ -540,14 +540,14 @@ Module FileAction
                         lenres = lenfolname - lenpath
                         lenres = lenres - 1
                         wr = Right(Foldername, lenres)
-                        ' Folders with exactly these names are not listed. CURRENT is added once
+                        ' Folders with exactly these names are not listed. Current is added once
                         ' after the loop, so it always appears last.
-                        If wr <> "Backups" And wr <> "Globals" And wr <> "CURRENT" Then
+                        If wr <> "Backups" And wr <> "Globals" And wr <> "Current" Then
                             TimeTablerTools.ListBox1.Items.Add(wr)
                         End If
                     End If
                 Next
-                TimeTablerTools.ListBox1.Items.Add("CURRENT")
+                TimeTablerTools.ListBox1.Items.Add("Current")
             Case 101 ' populate backups
                 ' Get all backup directories
                 Dim backupDirectories As String() = Directory.GetDirectories(mypath & "\" & constfoldername & "\Backups")
@@ -561,7 +561,8 @@ Module FileAction
                     TimeTablerTools.ListBox2.Items.Add(dis.Name)
                 Next
             Case 103 '!open the working folder
-                System.Diagnostics.Process.Start(mypath & "\" & constfoldername)
+                ' Mono opens no folder by itself, so it is handed to the desktop opener there.
+                System.Diagnostics.Process.Start(If(Type.GetType("Mono.Runtime") Is Nothing, "explorer.exe", "xdg-open"), Path.Combine(mypath, constfoldername))
             Case 104 ' get form totals
                 Dim filePath As String = Path.Combine(mypath, constfoldername, "Globals")
                 Dim formsFile As String = Path.Combine(filePath, "Forms.txt")
@@ -580,10 +581,10 @@ Module FileAction
                 End Try
             Case 1041 '!copy for staff
                 If Len(timetableselected) = 0 Then Exit Sub
-                If timetableselected = "CURRENT" Then Exit Sub
+                If timetableselected = "Current" Then Exit Sub
                 ' CopyFile without an overwrite argument throws if Forms.txt already exists in the
-                ' timetable folder. An empty name and CURRENT are refused above.
-                My.Computer.FileSystem.CopyFile(mypath & "\" & constfoldername & "\CURRENT\Forms.txt", mypath & "\" & constfoldername & "\" & timetableselected & "\Forms.txt")
+                ' timetable folder. An empty name and Current are refused above.
+                My.Computer.FileSystem.CopyFile(mypath & "\" & constfoldername & "\Current\Forms.txt", mypath & "\" & constfoldername & "\" & timetableselected & "\Forms.txt")
                 ' Case 104 then refreshes the form list from Globals\Forms.txt.
                 Myfileaction(104)
 
@@ -1748,7 +1749,7 @@ Module FileAction
                     ' fromfile and tofile must be set.
                     My.Computer.FileSystem.DeleteDirectory(mypath & "\" & constfoldername & "\Current", FileIO.DeleteDirectoryOption.DeleteAllContents)
                     My.Computer.FileSystem.CopyDirectory(mypath & "\" & constfoldername & "\" & fromfile, mypath & "\" & constfoldername & "\" & tofile, True)
-                    My.Computer.FileSystem.CopyFile(mypath & "\" & constfoldername & "\Globals\Forms.txt", mypath & "\" & constfoldername & "\Globals \ Forms.txt", FileIO.UIOption.AllDialogs, FileIO.UICancelOption.DoNothing)
+                    My.Computer.FileSystem.CopyFile(mypath & "\" & constfoldername & "\Globals\Forms.txt", mypath & "\" & constfoldername & "\Current\Forms.txt", True)
                 Else
                     MsgBox("Directory doesn't exist")
                 End If
