@@ -147,7 +147,7 @@ Partial Class InitialSetup
         '
         Me.TextBox5.Location = New System.Drawing.Point(110, 28)
         Me.TextBox5.Name = "TextBox5"
-        Me.TextBox5.Size = New System.Drawing.Size(150, 20)
+        Me.TextBox5.Size = New System.Drawing.Size(130, 20)
         Me.TextBox5.TabIndex = 9
         Me.TextBox5.Text = "Monday"
         '
@@ -155,7 +155,7 @@ Partial Class InitialSetup
         '
         Me.TextBox6.Location = New System.Drawing.Point(110, 56)
         Me.TextBox6.Name = "TextBox6"
-        Me.TextBox6.Size = New System.Drawing.Size(150, 20)
+        Me.TextBox6.Size = New System.Drawing.Size(130, 20)
         Me.TextBox6.TabIndex = 10
         Me.TextBox6.Text = "Tuesday"
         '
@@ -163,7 +163,7 @@ Partial Class InitialSetup
         '
         Me.TextBox7.Location = New System.Drawing.Point(110, 84)
         Me.TextBox7.Name = "TextBox7"
-        Me.TextBox7.Size = New System.Drawing.Size(150, 20)
+        Me.TextBox7.Size = New System.Drawing.Size(130, 20)
         Me.TextBox7.TabIndex = 11
         Me.TextBox7.Text = "Wednesday"
         '
@@ -171,7 +171,7 @@ Partial Class InitialSetup
         '
         Me.TextBox8.Location = New System.Drawing.Point(110, 112)
         Me.TextBox8.Name = "TextBox8"
-        Me.TextBox8.Size = New System.Drawing.Size(150, 20)
+        Me.TextBox8.Size = New System.Drawing.Size(130, 20)
         Me.TextBox8.TabIndex = 12
         Me.TextBox8.Text = "Thursday"
         '
@@ -179,7 +179,7 @@ Partial Class InitialSetup
         '
         Me.TextBox9.Location = New System.Drawing.Point(110, 140)
         Me.TextBox9.Name = "TextBox9"
-        Me.TextBox9.Size = New System.Drawing.Size(150, 20)
+        Me.TextBox9.Size = New System.Drawing.Size(130, 20)
         Me.TextBox9.TabIndex = 13
         Me.TextBox9.Text = "Friday"
         '
@@ -195,7 +195,7 @@ Partial Class InitialSetup
         Me.TextBox10.Enabled = False
         Me.TextBox10.Location = New System.Drawing.Point(110, 168)
         Me.TextBox10.Name = "TextBox10"
-        Me.TextBox10.Size = New System.Drawing.Size(150, 20)
+        Me.TextBox10.Size = New System.Drawing.Size(130, 20)
         Me.TextBox10.TabIndex = 15
         '
         'CheckBox7
@@ -210,7 +210,7 @@ Partial Class InitialSetup
         Me.TextBox11.Enabled = False
         Me.TextBox11.Location = New System.Drawing.Point(110, 196)
         Me.TextBox11.Name = "TextBox11"
-        Me.TextBox11.Size = New System.Drawing.Size(150, 20)
+        Me.TextBox11.Size = New System.Drawing.Size(130, 20)
         Me.TextBox11.TabIndex = 17
         '
         'TextBox12
@@ -289,7 +289,7 @@ Partial Class InitialSetup
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(170, 235)
+        Me.TextBox1.Location = New System.Drawing.Point(190, 235)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.ReadOnly = True
         Me.TextBox1.Size = New System.Drawing.Size(60, 20)
@@ -306,7 +306,7 @@ Partial Class InitialSetup
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(170, 263)
+        Me.TextBox3.Location = New System.Drawing.Point(190, 263)
         Me.TextBox3.Name = "TextBox3"
         Me.TextBox3.Size = New System.Drawing.Size(60, 20)
         Me.TextBox3.TabIndex = 30
@@ -323,7 +323,7 @@ Partial Class InitialSetup
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(170, 291)
+        Me.TextBox4.Location = New System.Drawing.Point(190, 291)
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.Size = New System.Drawing.Size(60, 20)
         Me.TextBox4.TabIndex = 32
@@ -340,7 +340,7 @@ Partial Class InitialSetup
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(170, 319)
+        Me.TextBox2.Location = New System.Drawing.Point(190, 319)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.Size = New System.Drawing.Size(150, 20)
         Me.TextBox2.TabIndex = 34
@@ -348,7 +348,7 @@ Partial Class InitialSetup
         'Label14
         '
         Me.Label14.AutoSize = True
-        Me.Label14.Location = New System.Drawing.Point(250, 238)
+        Me.Label14.Location = New System.Drawing.Point(110, 217)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(170, 13)
         Me.Label14.TabIndex = 35

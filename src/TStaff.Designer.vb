@@ -73,9 +73,9 @@ Partial Class TStaff
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(215, 28)
+        Me.TextBox1.Location = New System.Drawing.Point(225, 28)
         Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(150, 20)
+        Me.TextBox1.Size = New System.Drawing.Size(140, 20)
         Me.TextBox1.TabIndex = 3
         '
         'Label3
@@ -89,9 +89,9 @@ Partial Class TStaff
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(215, 58)
+        Me.TextBox2.Location = New System.Drawing.Point(225, 58)
         Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.Size = New System.Drawing.Size(150, 20)
+        Me.TextBox2.Size = New System.Drawing.Size(140, 20)
         Me.TextBox2.TabIndex = 5
         '
         'Label4
@@ -105,7 +105,7 @@ Partial Class TStaff
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(215, 88)
+        Me.TextBox3.Location = New System.Drawing.Point(225, 88)
         Me.TextBox3.MaxLength = 2
         Me.TextBox3.Name = "TextBox3"
         Me.TextBox3.Size = New System.Drawing.Size(50, 20)
@@ -122,7 +122,7 @@ Partial Class TStaff
         '
         'NumericUpDown1
         '
-        Me.NumericUpDown1.Location = New System.Drawing.Point(215, 118)
+        Me.NumericUpDown1.Location = New System.Drawing.Point(225, 118)
         Me.NumericUpDown1.Name = "NumericUpDown1"
         Me.NumericUpDown1.Size = New System.Drawing.Size(60, 20)
         Me.NumericUpDown1.TabIndex = 9
@@ -135,7 +135,7 @@ Partial Class TStaff
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(200, 13)
         Me.Label6.TabIndex = 10
-        Me.Label6.Text = "Teaches (double-click to remove)"
+        Me.Label6.Text = "Teaches (double-click adds or removes)"
         '
         'ListBox3
         '
@@ -167,9 +167,9 @@ Partial Class TStaff
         Me.Label8.AutoSize = True
         Me.Label8.Location = New System.Drawing.Point(470, 9)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(100, 13)
+        Me.Label8.Size = New System.Drawing.Size(48, 13)
         Me.Label8.TabIndex = 14
-        Me.Label8.Text = "Subjects (double-click to add)"
+        Me.Label8.Text = "Subjects"
         '
         'ListBox2
         '
