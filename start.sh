@@ -4,7 +4,7 @@ set -euo pipefail
 cd "$(dirname "$0")"
 ./printer.sh
 dotnet build src/InClass.vbproj -c Release -o out -v q -nologo >/dev/null
-export MONO_IOMAP=all PATH="$PWD/stubs:$PATH"
+export MONO_IOMAP=all
 if [ -z "${DISPLAY:-}" ]; then
   exec xvfb-run -a -s "-screen 0 1280x1024x24" mono out/InClass.exe "$@"
 fi

@@ -28,15 +28,16 @@ Partial Class Allotmentform
         '
         'ListBox1
         '
+        Me.ListBox1.Font = New System.Drawing.Font("Courier New", 9.0!)
         Me.ListBox1.FormattingEnabled = True
         Me.ListBox1.Location = New System.Drawing.Point(12, 12)
-        Me.ListBox1.Size = New System.Drawing.Size(180, 290)
+        Me.ListBox1.Size = New System.Drawing.Size(420, 290)
         Me.ListBox1.Name = "ListBox1"
         Me.ListBox1.TabIndex = 0
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(104, 310)
+        Me.Button1.Location = New System.Drawing.Point(344, 310)
         Me.Button1.Size = New System.Drawing.Size(88, 27)
         Me.Button1.Text = "Close"
         Me.Button1.UseVisualStyleBackColor = True
@@ -47,7 +48,7 @@ Partial Class Allotmentform
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
-        Me.ClientSize = New System.Drawing.Size(204, 349)
+        Me.ClientSize = New System.Drawing.Size(444, 349)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.ListBox1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
