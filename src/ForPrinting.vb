@@ -74,22 +74,21 @@ Module ForPrinting
             If Len(PrintingOptions.DataGridView1.Item(i, index).Value) > 1 Then
                 strtt = PrintingOptions.DataGridView1.Item(i, index).Value.ToString
                 If Not strtt = "" Then
-                    ' Each later non-empty line gives characters 4 to 7 (zero based) as the room
-                    ' code. A non-empty line shorter than 8 characters makes Substring throw.
+                    ' Each later non-empty line gives its second word as the room code.
                     If strtt.StartsWith("*") And Len(strtt) > 7 Then
                         strtt = Replace(strtt, vbCrLf, "|")
                         Dim chunks As String() = strtt.Split("|")
                         For find As Integer = 1 To chunks.Count - 1
                             If Len(chunks(find)) > 0 Then
-                                strtt = chunks(find).Substring(4, 4)
+                                strtt = Mid(chunks(find), InStr(chunks(find), " ") + 1).Split(" "c)(0)
                                 mystring = mystring & strtt & " "
                             End If
                         Next
                     End If
-                    ' After the loop above, strtt holds the last four-character code or still
-                    ' starts with "*", so this branch never runs for a multi-line cell.
+                    ' After the loop above, strtt holds the last room code or still starts with
+                    ' "*", so this branch never runs for a multi-line cell.
                     If Not strtt.StartsWith("*") And Len(Trim(strtt)) > 5 Then
-                        tempStr = strtt.Substring(4, 4)
+                        tempStr = Mid(strtt, InStr(strtt, " ") + 1).Split(" "c)(0)
                         mystring = mystring & tempStr & " "
                     End If
                 End If

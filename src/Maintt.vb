@@ -140,11 +140,11 @@ Public Class Maintt
             Next
         End If
 
-        ' Columns whose slot text contains " N " start hidden at width 0. Button9 toggles them
-        ' later.
+        ' Columns whose slot text contains " N " start narrowed to their minimum width. Button9
+        ' toggles them later.
         For Each column As DataGridViewColumn In DataGridView1.Columns
             If column.Index > 0 AndAlso DataGridView1.Item(column.Index, 1).Value IsNot Nothing AndAlso DataGridView1.Item(column.Index, 1).Value.ToString().Contains(" N ") Then
-                column.Width = 0
+                column.Width = column.MinimumWidth
             End If
         Next
 

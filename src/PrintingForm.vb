@@ -218,8 +218,11 @@ Public Class PrintingForm
                     lMaxHeight = 850
 
                 Case Else
-                    lMaxWidth = PrintDocument1.DefaultPageSettings.PrintableArea.Width
-                    lMaxHeight = PrintDocument1.DefaultPageSettings.PrintableArea.Height - 20
+                    ' Mono leaves PrintableArea empty; the page, with the zero margins above, is used.
+                    Dim area As RectangleF = PrintDocument1.DefaultPageSettings.PrintableArea
+                    If area.IsEmpty Then area = PrintDocument1.DefaultPageSettings.Bounds
+                    lMaxWidth = area.Width
+                    lMaxHeight = area.Height - 20
             End Select
 
             ' This will calculate maxPagesWide, and the starting and ending columns for each page.
@@ -406,7 +409,9 @@ Public Class PrintingForm
             PageNumber = 1
         End If
         ' A second job, such as printing from inside the preview after it has rendered, closes the
-        ' preview dialog and restarts the count.
+        ' preview dialog and restarts the count. Jobs printed with no preview open are not counted,
+        ' as closing the never-shown dialog would dispose it.
+        If Not PrintPreviewDialog1.Visible Then printCount = 0
         If printCount = 2 Then
             PrintPreviewDialog1.Close()
             printCount = 0
@@ -420,10 +425,13 @@ Public Class PrintingForm
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         'Paper margins
-        Dim marginLeft As Single = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea.Left + 10
-        Dim marginRight As Single = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea.Right - 20
-        Dim marginTop As Single = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea.Top + 60
-        Dim marginBottom As Single = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea.Bottom - 30
+        ' Mono leaves PrintableArea empty; the page bounds are used in its place.
+        Dim area As RectangleF = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea
+        If area.IsEmpty Then area = e.PageBounds
+        Dim marginLeft As Single = area.Left + 10
+        Dim marginRight As Single = area.Right - 20
+        Dim marginTop As Single = area.Top + 60
+        Dim marginBottom As Single = area.Bottom - 30
         Dim printableWidth As Single = marginRight - marginLeft
         Dim printableHeight As Single = marginBottom - marginTop
 

@@ -46,16 +46,49 @@ Module fileaction2
             Case 50
 
             Case 60
+                ' The forms of Globals\Forms.txt for the "Keep Notes for Forms" print, which has no
+                ' guard for an empty list.
+                AllprintForms.Clear()
+                Dim formsFile As String = Path.Combine(mypath, constfoldername, "Globals", "Forms.txt")
+                If File.Exists(formsFile) Then AllprintForms.AddRange(File.ReadAllText(formsFile).Split(","c).Select(Function(f) f.Trim()).Where(Function(f) f.Length > 0))
+                mytxt = "Forms on list " & AllprintForms.Count
+                If AllprintForms.Count = 0 Then AllprintForms.Add("No forms on list")
 
             Case 63
+                ' The same forms for the block member lookup; mytxt is left as it is.
+                AllprintForms.Clear()
+                Dim formsFile As String = Path.Combine(mypath, constfoldername, "Globals", "Forms.txt")
+                If File.Exists(formsFile) Then AllprintForms.AddRange(File.ReadAllText(formsFile).Split(","c).Select(Function(f) f.Trim()).Where(Function(f) f.Length > 0))
 
             Case 65
+                ' Numbered lines of Globals\Rooms.txt for the "All Rooms" print, whose heading is
+                ' mytxt followed straight by "Page:".
+                printListRooms.Clear()
+                Dim roomsFile As String = Path.Combine(mypath, constfoldername, "Globals", "Rooms.txt")
+                If File.Exists(roomsFile) Then
+                    For Each roomLine As String In File.ReadAllLines(roomsFile).Where(Function(l) l.Trim().Length > 0)
+                        Dim parts As String() = roomLine.Split(","c)
+                        printListRooms.Add((printListRooms.Count + 1).ToString.PadRight(5) & parts(0).Trim().PadRight(6) & " " & String.Join(", ", parts.Skip(1)))
+                    Next
+                End If
+                mytxt = "Rooms on list " & printListRooms.Count & ":  "
+                If printListRooms.Count = 0 Then printListRooms.Add("No rooms on list")
 
             Case 70
 
             Case 80
 
             Case 101
+                ' Day names and every slot (T and N) into arrinit and arrtime, and the break times
+                ' into yardstringT: from YardTimes.txt, else the N slots of Times.txt.
+                Mconstr.Timeconstruct()
+                yardstringT.Clear()
+                Dim yardFile As String = Path.Combine(mypath, constfoldername, timetableselected, "YardTimes.txt")
+                If File.Exists(yardFile) Then
+                    yardstringT.AddRange(File.ReadAllText(yardFile).Split("|"c))
+                Else
+                    yardstringT.AddRange(Mconstr.arrtime.Where(Function(t) t IsNot Nothing AndAlso t.Contains(" N ")))
+                End If
 
             Case 130
 
