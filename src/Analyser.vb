@@ -177,11 +177,13 @@ Handles PrintDocument1.PrintPage
         linesPerPage = 0
         yPosition = 0
 
-        ' Define page layout boundaries
-        Dim leftMargin As Single = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea.Left + 60 ' Increase padding
-        Dim rightMargin As Single = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea.Right - 20 ' Keep right edge padding
-        Dim topMargin As Single = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea.Top + 30 ' Reduce top margin
-        Dim bottomMargin As Single = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea.Bottom - 40 ' Reduce bottom margin
+        ' Define page layout boundaries (Mono leaves PrintableArea empty; the page bounds stand in)
+        Dim area As RectangleF = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea
+        If area.IsEmpty Then area = e.PageBounds
+        Dim leftMargin As Single = area.Left + 60 ' Increase padding
+        Dim rightMargin As Single = area.Right - 20 ' Keep right edge padding
+        Dim topMargin As Single = area.Top + 30 ' Reduce top margin
+        Dim bottomMargin As Single = area.Bottom - 40 ' Reduce bottom margin
 
         ' Convert margins to coordinates
         Dim xLeft As Single = leftMargin

@@ -482,11 +482,12 @@ Public Class PrintingForm
         End If
         'Landscape Print________________________________________________________
         If printNum = 1 Then
-            ' Print the rows
+            ' Print the rows. The grid layouts draw their cells unclipped (NoClip): Mono's printer
+            ' output drops text drawn into a clipping rectangle.
             Dim cellRect As Rectangle = New Rectangle(20, 20, PrintDocument1.DefaultPageSettings.PrintableArea.Width, 0)
             Dim sf As New StringFormat With {
                 .Alignment = StringAlignment.Center,
-                .LineAlignment = StringAlignment.Center}
+                .LineAlignment = StringAlignment.Center, .FormatFlags = StringFormatFlags.NoClip}
             sf.Alignment = StringAlignment.Near
             Dim y As Integer = 50
             Dim x As Integer = cellRect.Bottom
@@ -673,7 +674,7 @@ Public Class PrintingForm
             Dim cellRect As Rectangle = New Rectangle(20, 20, PrintDocument1.DefaultPageSettings.PrintableArea.Width, 0)
             Dim sf2 As New StringFormat With {
                 .Alignment = StringAlignment.Center,
-                .LineAlignment = StringAlignment.Center}
+                .LineAlignment = StringAlignment.Center, .FormatFlags = StringFormatFlags.NoClip}
             sf2.Alignment = StringAlignment.Near
             Dim y As Integer = 50
             Dim x As Integer = cellRect.Bottom
@@ -715,7 +716,7 @@ Public Class PrintingForm
             Dim cellRect As Rectangle = New Rectangle(20, 20, PrintDocument1.DefaultPageSettings.PrintableArea.Width, 0)
             Dim sf As New StringFormat With {
                     .Alignment = StringAlignment.Near,
-                    .LineAlignment = StringAlignment.Center}
+                    .LineAlignment = StringAlignment.Center, .FormatFlags = StringFormatFlags.NoClip}
             Dim y As Integer = 50
             ' Rows start below the column header height, and the x position is restored before
             ' each page.
@@ -756,7 +757,7 @@ Public Class PrintingForm
             Dim cellRect As Rectangle = New Rectangle(20, 20, PrintDocument1.DefaultPageSettings.PrintableArea.Width, 0)
             Dim sf As New StringFormat With {
                 .Alignment = StringAlignment.Center,
-                .LineAlignment = StringAlignment.Center}
+                .LineAlignment = StringAlignment.Center, .FormatFlags = StringFormatFlags.NoClip}
             sf.Alignment = StringAlignment.Near
             Dim y As Integer = 50
             Dim x As Integer = cellRect.Bottom
@@ -794,7 +795,7 @@ Public Class PrintingForm
             Dim cellRect As Rectangle = New Rectangle(20, 20, PrintDocument1.DefaultPageSettings.PrintableArea.Width, 0)
             Dim sf As New StringFormat With {
                 .Alignment = StringAlignment.Center,
-                .LineAlignment = StringAlignment.Center}
+                .LineAlignment = StringAlignment.Center, .FormatFlags = StringFormatFlags.NoClip}
             sf.Alignment = StringAlignment.Near
             Dim y As Integer = 50
             Dim x As Integer = cellRect.Bottom

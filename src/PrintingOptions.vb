@@ -464,6 +464,9 @@ Public Class PrintingOptions
 
                 newRowIndex += 1
             Next
+            ' Mono does not re-size Staffttable's AllCells columns when values change, so the copy
+            ' is sized to its text here.
+            DataGridView1.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
         End If
 
 
