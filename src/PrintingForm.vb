@@ -1219,8 +1219,10 @@ Public Class PrintingForm
         My.Settings.Save()
     End Sub
     Private Sub PrintPreviewDialog1_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles PrintPreviewDialog1.Closing
-        ' Closing the preview restarts the job count used by EndPrint.
+        ' Closing the preview restarts the job count used by EndPrint. Mono's preview leaves its
+        ' own controller on the document, so the usual printing one is put back for direct prints.
         printCount = 0
+        PrintDocument1.PrintController = New PrintControllerWithStatusDialog(New StandardPrintController())
     End Sub
 
     ''' <summary>

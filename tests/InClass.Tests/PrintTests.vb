@@ -255,13 +255,19 @@ Public Class PrintTests
         Assert.True(Pages(an.PrintDocument1, Sub() an.Button2.PerformClick()) >= 1)
     End Sub
 
-    ''' <summary>A real print: the forms notes list goes to the CUPS PDF queue and is read back.</summary>
+    ''' <summary>
+    ''' A real print: the forms notes list is previewed, then printed with the preview off, which
+    ''' goes to the CUPS PDF queue; the PDF is read back.
+    ''' </summary>
     <Fact>
-    Public Sub Forms_notes_print_to_the_pdf_queue_with_the_trial_watermark()
+    Public Sub Forms_notes_print_to_the_pdf_queue_after_a_preview_with_the_trial_watermark()
         Fixture()
-        PF.PrintDocument1.PrintController = New StandardPrintController()
+        PF.CheckBox1.Checked = True
+        ClosePreviewSoon()
+        Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PF.Button20.PerformClick()))
         Dim since As DateTime = DateTime.Now.AddSeconds(-1)
         Dim folders = {Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"), "/var/spool/cups-pdf"}
+        PF.CheckBox1.Checked = False
         PF.Button20.PerformClick()
         Dim pdf As FileInfo = Nothing
         For wait As Integer = 1 To 100
