@@ -160,7 +160,8 @@ Public Class TimeTablerTools
 
     Private Sub Print_Click(sender As Object, e As EventArgs) Handles Button17.Click
         If Not TimetablePicked() Then Exit Sub
-        ChowMaintt()
+        Maintt.Show()
+        MainHider()
         generalflag = 20
         PrintingForm.Show()
         Me.Hide()

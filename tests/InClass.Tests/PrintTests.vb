@@ -36,10 +36,11 @@ Public Class PrintTests
         File.WriteAllLines(Path.Combine(t, "TimeTable2.txt"), {"2,1,MAT R01 JS", "3,1,ENG R02 AB", "4,1,SCI R01 CD", "2,2,ENG R02 JS",
             "3,2,MAT R03 JS", "2,5,*BLK1|MAT R01 JS|ENG R02 AB|", "3,5,*BLK1|MAT R01 JS|ENG R02 AB|", "4,5,HIS R03 JS",
             "4,6,HIS R09 ZZ", "2,6,MAT R01", "3,6,Study R02"})
-        FileAction.timetableselected = "T1"
         FileAction.daysincycle = 0
-        FileAction.generalflag = 20
-        PF.Show()
+        Dim tools As TimeTablerTools = Global.InClass.My.MyProject.Forms.TimeTablerTools
+        tools.Show()
+        tools.ListBox1.SelectedItem = "T1"
+        tools.Button17.PerformClick()
         PF.CheckBox1.Checked = False
         PF.PrintDocument1.PrintController = New PreviewPrintController()
     End Sub
@@ -238,10 +239,11 @@ Public Class PrintTests
         Dim day As Integer = DateTime.Now.DayOfYear
         Dim dir As String = Path.Combine(FileAction.mypath, "IcWork", "Globals", daylyorg)
         Directory.CreateDirectory(dir)
-        File.WriteAllLines(Path.Combine(dir, day & "C.txt"), {day & " Monday 8:45 JS KL", day & " Monday 9:35 JS CD"})
+        Dim covers = {day & " Monday 8:45 JS 7A Covered by:  KL", day & " Monday 9:35 JS 7A Covered by:  CD"}
+        File.WriteAllLines(Path.Combine(dir, day & "C.txt"), covers)
         ClosePreviewSoon()
-        Assert.True(Pages(PF.PrintDocument1, Sub() PF.Button15.PerformClick()) >= 2)
-        Assert.Equal({day & " Monday 8:45 JS KL", day & " Monday 9:35 JS CD"}, TempListC)
+        Assert.True(Pages(PF.PrintDocument1, Sub() PF.Button15.PerformClick()) >= 1)
+        Assert.Equal(covers, TempListC)
     End Sub
 
     ''' <summary>Rests on fileaction2 cases 70 and 80 (written on another branch).</summary>

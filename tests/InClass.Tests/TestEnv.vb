@@ -10,6 +10,15 @@ Public Module TestEnv
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             f.Dispose()
         Next
+        ' Default instances that were filled but never shown are dropped too.
+        Dim forms As Object = Global.InClass.My.MyProject.Forms
+        For Each fi In forms.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
+            Dim f = TryCast(fi.GetValue(forms), Form)
+            If f IsNot Nothing Then
+                f.Dispose()
+                fi.SetValue(forms, Nothing)
+            End If
+        Next
         Application.DoEvents()
         Dialogs.Reset()
         Dim dir As String = Path.Combine(Path.GetTempPath(), "inclass-" & Guid.NewGuid().ToString("N"))
