@@ -109,7 +109,7 @@ Partial Class AllotOrg
         Me.Button6.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button6.Location = New System.Drawing.Point(344, 8)
         Me.Button6.Name = "Button6"
-        Me.Button6.Size = New System.Drawing.Size(68, 23)
+        Me.Button6.Size = New System.Drawing.Size(68, 26)
         Me.Button6.TabIndex = 20
         Me.Button6.Text = My.Resources.Resources._Teacher
         Me.Button6.UseVisualStyleBackColor = False
@@ -123,7 +123,7 @@ Partial Class AllotOrg
         Me.Button2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button2.Location = New System.Drawing.Point(418, 8)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(55, 23)
+        Me.Button2.Size = New System.Drawing.Size(55, 26)
         Me.Button2.TabIndex = 22
         Me.Button2.Text = My.Resources.Resources._Room
         Me.Button2.UseVisualStyleBackColor = False
@@ -137,7 +137,7 @@ Partial Class AllotOrg
         Me.Button3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button3.Location = New System.Drawing.Point(479, 8)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(85, 23)
+        Me.Button3.Size = New System.Drawing.Size(85, 26)
         Me.Button3.TabIndex = 23
         Me.Button3.Text = "Check Abs"
         Me.Button3.UseVisualStyleBackColor = False
