@@ -187,6 +187,10 @@ Public Class AllotOrg
             Next
         End If
 
+        ' Teachers recorded absent for this day and period are not free either
+        Dim absfile As String = Path.Combine(mypath, constfoldername, "Globals", daylyorg, DateTimePicker1.Value.DayOfYear & "A.txt")
+        If myflag = 1 AndAlso File.Exists(absfile) Then usedList.AddRange(File.ReadAllLines(absfile).Select(Function(l) l.Trim().Split(" "c)).Where(Function(a) a.Length >= 3 AndAlso a(0) = mycols(0) AndAlso a(2) = mycols(1)).Select(Function(a) a(1)))
+
         ' Final display in ListBox3
         ListBox3.Items.Clear()
 

@@ -95,11 +95,12 @@ Public Class DailyTests
         WriteTimetable()
         OpenDaily()
         Record("JS", "", "8:45", "9:35")
+        Record("CD", "", "8:45")
         Dim a = OpenCover()
         Mouse(a.ListBox1, "OnMouseClick", 0)
         a.Button6.PerformClick()
-        ' AB teaches 7B then and JS is the absent teacher: neither is offered.
-        Assert.Equal({"CD", "KL"}, a.ListBox3.Items.Cast(Of String).Select(Function(s) s.Substring(0, 2)))
+        ' AB teaches 7B then, JS is the lesson's absent teacher and CD, though free, is absent.
+        Assert.Equal({"KL"}, a.ListBox3.Items.Cast(Of String).Select(Function(s) s.Substring(0, 2)))
         Cover(a, $"{Day} 8:45 JS 7A", "KL")
         Dim line = $"{Day} 8:45 JS 7A Covered by:  KL"
         Assert.Equal({line}, a.ListBox2.Items.Cast(Of String))
