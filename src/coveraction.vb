@@ -256,6 +256,13 @@ Module coveraction
         If File.Exists(Filename) Then
             My.Computer.FileSystem.DeleteFile(Filename)
             Mycover(1)
+            ' Relief teachers are not in Staff.txt: their lines come back from Relief.txt
+            Dim reliefpath As String = Path.Combine(mypath, constfoldername, "Globals", "Relief.txt")
+            If File.Exists(reliefpath) Then
+                For Each relief As String In File.ReadAllLines(reliefpath)
+                    If Len(Trim(relief)) >= 3 Then Addnew(Trim(relief).Substring(0, 3))
+                Next
+            End If
         End If
         If File.Exists(mergepath) Then
             ' Read the contents of the file into an array

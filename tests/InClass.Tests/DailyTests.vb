@@ -195,10 +195,13 @@ Public Class DailyTests
         WriteTimetable()
         Dim d = OpenDaily()
         File.WriteAllLines(TestEnv.Work("Globals", "CoverHistory.txt"), {"AB_0"})
-        File.WriteAllLines(DayFile("merge.txt"), {"45 Monday 8:45 JS 7A Covered by:  CD", $"{Doy} {Day} 8:45 JS 7A Covered by:  KL"})
+        File.WriteAllLines(TestEnv.Work("Globals", "Relief.txt"), {"REL,Rita Lane"})
+        File.WriteAllLines(DayFile("merge.txt"), {"45 Monday 8:45 JS 7A Covered by:  CD", $"{Doy} {Day} 8:45 JS 7A Covered by:  KL", $"{Doy} {Day} 9:35 JS 7A Covered by:  REL"})
         d.Button3.PerformClick()
-        Assert.Equal(4, File.ReadAllLines(TestEnv.Work("Globals", "CoverHistory.txt")).Length)
+        Assert.Equal(5, File.ReadAllLines(TestEnv.Work("Globals", "CoverHistory.txt")).Length)
         Assert.Equal("1"c, Flag("CD", 45))
         Assert.Equal("1"c, Flag("KL"))
+        ' The relief teacher, not in Staff.txt, keeps a history line and the cover.
+        Assert.Equal("1"c, Flag("REL"))
     End Sub
 End Class
