@@ -62,7 +62,8 @@ Public Class TBlocks
             mytxt = ""
             Myfileaction(130)
         End If
-        mytxt = name & "," & Trim(TextBox1.Text) & "," & NumericUpDown1.Value
+        ' Mono keeps a typed number out of Value until the box is left for a list, so the shown text is saved.
+        mytxt = name & "," & Trim(TextBox1.Text) & "," & Math.Min(CInt(Val(NumericUpDown1.Text)), NumericUpDown1.Maximum)
         For Each item As String In ListBox2.Items.Cast(Of String).Concat(ListBox4.Items.Cast(Of String))
             mytxt &= "," & item
         Next

@@ -77,7 +77,8 @@ Public Class TStaff
         Else
             coveraction.Addnew(code)
         End If
-        mytxt = Trim(TextBox1.Text) & "," & Trim(TextBox2.Text) & "," & code & "," & NumericUpDown1.Value
+        ' Mono keeps a typed number out of Value until the box is left for a list, so the shown text is saved.
+        mytxt = Trim(TextBox1.Text) & "," & Trim(TextBox2.Text) & "," & code & "," & Math.Min(CInt(Val(NumericUpDown1.Text)), NumericUpDown1.Maximum)
         For Each subject As String In ListBox3.Items
             mytxt &= "," & subject
         Next

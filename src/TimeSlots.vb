@@ -22,7 +22,7 @@ Public Class TimeSlots
     Friend Sub UpdateTotalMinutes()
         teachingPerDay = 0
         For Each row As DataGridViewRow In Ttimes.Rows
-            If CStr(row.Cells("Teaching").Value) = "True" Then teachingPerDay += CInt(Val("" & row.Cells("Minutes").Value))
+            If CStr(row.Cells("Teaching").Value) = "True" AndAlso Trim("" & row.Cells(0).Value) <> "" Then teachingPerDay += CInt(Val("" & row.Cells("Minutes").Value))
         Next
         Label1.Text = "Teaching minutes per day: " & teachingPerDay & "   per cycle: " & teachingPerDay * daysInCycle
     End Sub
@@ -31,7 +31,8 @@ Public Class TimeSlots
         UpdateTotalMinutes()
     End Sub
 
-    Private Sub Ttimes_CurrentCellDirtyStateChanged(sender As Object, e As EventArgs) Handles Ttimes.CurrentCellDirtyStateChanged
+    ''' <summary>Mono raises no dirty-state event for a check box click, so the click commits it too.</summary>
+    Private Sub Ttimes_CurrentCellDirtyStateChanged(sender As Object, e As EventArgs) Handles Ttimes.CurrentCellDirtyStateChanged, Ttimes.CellContentClick
         If TypeOf Ttimes.CurrentCell Is DataGridViewCheckBoxCell Then Ttimes.CommitEdit(DataGridViewDataErrorContexts.Commit)
     End Sub
 

@@ -69,6 +69,7 @@ Public Class TimeTablerTools
         If Not TimetablePicked() Then Exit Sub
         If MsgBox("Delete the timetable " & timetableselected & " and all its files?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
         Myfileaction(200)
+        timetableselected = ""
     End Sub
 
     Private Sub Backup_Click(sender As Object, e As EventArgs) Handles Button4.Click

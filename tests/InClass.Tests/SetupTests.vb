@@ -70,6 +70,7 @@ Public Class SetupTests
         tools.Button3.PerformClick()
         Assert.False(Directory.Exists(TestEnv.Work("T1")))
         Assert.DoesNotContain("T1", tools.ListBox1.Items.Cast(Of String))
+        Assert.Equal("", timetableselected)
         tools.Button7.PerformClick()
     End Sub
 
@@ -307,5 +308,10 @@ Public Class SetupTests
         grid.Item(1, 4).Value = "forty"
         F.TimeSlots.Button1.PerformClick()
         Assert.Contains("Row 5: the time must have no spaces and the minutes must be a whole number.", Dialogs.Seen)
+        grid.Item(0, 4).Value = ""
+        grid.Item(1, 4).Value = "40"
+        F.TimeSlots.Button1.PerformClick()
+        Assert.Equal("8:45 T 50|9:35 T 50|10:25 N 20|10:45 T 50|", Read("T1", "Times.txt"))
+        Assert.EndsWith(",8:30,750", Read("T1", "Init.txt"))
     End Sub
 End Class
