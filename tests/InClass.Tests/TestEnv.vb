@@ -25,6 +25,8 @@ Public Module TestEnv
         Directory.CreateDirectory(dir)
         Global.InClass.FileAction.mypath = dir
         Global.InClass.FileAction.timetableselected = ""
+        Global.InClass.FileAction.printNum = 0
+        Global.InClass.FileAction.generalflag = 0
         Global.InClass.My.Settings.Reset()
         Global.InClass.My.Settings.SchoolName = "Test School"
         Return dir
