@@ -18,6 +18,8 @@ Public Class Flexible
         ' Runs after the Tblocks placement, so when both windows are visible TformTT decides the
         ' position.
         If TformTT.Visible Then
+            ' Mono centres a CenterScreen form after Load, which would put it over the editor.
+            StartPosition = FormStartPosition.Manual
             Me.Left = TformTT.Left - 150
             Me.Height = TformTT.Height
             Me.Top = TformTT.Top

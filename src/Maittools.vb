@@ -32,6 +32,8 @@ Public Class Maittools
         Maintt.Button4.Enabled = False
         Maintt.Button8.Enabled = False
         TformTT.Show()
+        ' The teacher and room picker sits on the editor's left (Flexible_Load).
+        Flexible.Show()
     End Sub
 
     Private Sub SwapDays_Click(sender As Object, e As EventArgs) Handles Button2.Click

@@ -55,6 +55,8 @@ Public Class TformTT
             ' Integer division drops leftover columns, so a partial final day is not shown. The
             ' grid gets one extra column and row for the period and day headers.
             DataGridView1.ColumnCount = formrows + 1
+            ' Mono's rows share the template's style object, so one row's colour would colour all.
+            DataGridView1.RowTemplate.DefaultCellStyle = Nothing
             DataGridView1.RowCount = rownumber + 1
 
             'again we only want to know the day names not how many periods they have
@@ -420,6 +422,10 @@ Public Class TformTT
         Dim thisRow As Integer
         Dim thisCell As Integer
         'We are now saying if the column has not been previously clicked....
+        ' Mono raises CellClick before it moves the selection, so SelectedCells below would still
+        ' hold the cell selected before.
+        DataGridView1.ClearSelection()
+        DataGridView1.CurrentCell.Selected = True
 
         ' Handle live selection of green cells
 
