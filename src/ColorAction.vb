@@ -55,6 +55,8 @@ Module ColorAction
                 End Select
             Next
         Next
+        ' Mono does not repaint a cell when only its style changes.
+        Maintt.DataGridView1.Invalidate()
     End Sub
 
 
@@ -81,6 +83,7 @@ Module ColorAction
                 End If
             Next
         Next
+        Maintt.DataGridView1.Invalidate()
     End Sub
 
 
@@ -98,6 +101,7 @@ Module ColorAction
                 End If
             End If
         Next
+        Maintt.DataGridView1.Invalidate()
     End Sub
 
 
@@ -119,6 +123,7 @@ Module ColorAction
                 End If
             End If
         Next
+        Maintt.DataGridView1.Invalidate()
     End Sub
 
 
@@ -138,6 +143,7 @@ Module ColorAction
                 End If
             Next
         Next
+        Maintt.DataGridView1.Invalidate()
     End Sub
 
 

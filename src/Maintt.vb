@@ -450,7 +450,7 @@ SkipReplaceTeacherBlock:
                 Dim cellText = cellValueObj.ToString().Trim()
                 If cellText = "" Then Continue For
 
-                Dim words() As String = cellText.Split(New String() {" "}, StringSplitOptions.RemoveEmptyEntries)
+                Dim words() As String = cellText.Split(New String() {" ", "|"}, StringSplitOptions.RemoveEmptyEntries)
                 If words.Length = 0 Then Continue For
 
                 ' Staff clash (words form)

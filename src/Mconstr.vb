@@ -238,7 +238,7 @@ Module Mconstr
                             ' text starts from value, the text after it.
                             If dataval = "" Then
                                 TformTT.DataGridView1.Item(x, y).Value = CStr(repstudy)
-                            ElseIf dataval <> "" And dataval.StartsWith("T(") Then
+                            ElseIf dataval <> "" And dataval.StartsWith("T(") And Not dataval.Contains(repstudy) Then
                                 TformTT.DataGridView1.Item(x, y).Value = value.ToString & " " & repstudy
                             End If
 

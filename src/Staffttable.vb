@@ -308,6 +308,8 @@ Public Class Staffttable
                 End If
             Next
         End If
+        ' Mono sizes AllCells columns only when the mode is set, not when the cells fill later.
+        DataGridView1.AutoResizeColumns()
 
     End Sub
     Protected Friend Sub IfListbox()

@@ -45,7 +45,7 @@ Partial Class TTblocktabler
         Me.Button1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button1.Location = New System.Drawing.Point(458, 24)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(79, 23)
+        Me.Button1.Size = New System.Drawing.Size(79, 27)
         Me.Button1.TabIndex = 4
         Me.Button1.Text = My.Resources.Resources._Assemble
         Me.Button1.UseVisualStyleBackColor = True
@@ -166,7 +166,7 @@ Partial Class TTblocktabler
         Me.Button2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button2.Location = New System.Drawing.Point(458, 83)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(79, 23)
+        Me.Button2.Size = New System.Drawing.Size(79, 27)
         Me.Button2.TabIndex = 16
         Me.Button2.Text = My.Resources.Resources._Exit
         Me.Button2.UseVisualStyleBackColor = True
@@ -178,7 +178,7 @@ Partial Class TTblocktabler
         Me.Button3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button3.Location = New System.Drawing.Point(458, 53)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(79, 23)
+        Me.Button3.Size = New System.Drawing.Size(79, 27)
         Me.Button3.TabIndex = 17
         Me.Button3.Text = "Clear"
         Me.Button3.UseVisualStyleBackColor = True

@@ -616,6 +616,8 @@ Public Class TTblocktabler
                 End If
             Next
         Next
+        ' Mono does not repaint a cell when only its style changes.
+        TformTT.DataGridView1.Refresh()
     End Sub
     Public Sub InitListBox34()
         ' Pads only when both lists are empty, so existing assignments are never duplicated or

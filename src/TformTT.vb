@@ -758,6 +758,7 @@ Public Class TformTT
 
         Dim blockedTeachers As New HashSet(Of String)
         Dim blockedRooms As New HashSet(Of String)
+        Dim matchedCols As New HashSet(Of Integer)
         For k As Integer = 0 To greenRows.Count - 1
             Dim r = greenRows(k)
             Dim c = greenCols(k)
@@ -782,6 +783,7 @@ Public Class TformTT
 
             ' A slot with no matching Maintt column adds nothing to the blocked sets.
             If matchedColIndex <> -1 Then
+                matchedCols.Add(matchedColIndex)
                 ' Look in rows > 1 to find what is assigned in this column
                 For Each row As DataGridViewRow In Maintt.DataGridView1.Rows
                     If row.Index > 1 Then
@@ -815,7 +817,8 @@ Public Class TformTT
         Next
 
         ' 5. Scan All Timetable Cells for occupied teachers and rooms on the timetable
-        Dim greenColumns As New HashSet(Of Integer)(greenCols)
+        ' The Maintt slot columns of the green cells, not the editor's day columns.
+        Dim greenColumns As HashSet(Of Integer) = matchedCols
         For Each columnIndex As Integer In greenColumns
             For Each row As DataGridViewRow In Maintt.DataGridView1.Rows
 
