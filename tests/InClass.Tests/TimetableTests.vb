@@ -59,6 +59,13 @@ Public Class TimetableTests
         Raise(grid, "OnCellClick", New DataGridViewCellEventArgs(col, row))
     End Sub
 
+    ''' <summary>Presses the mouse on a grid cell as a user does; Mono raises CellClick on the press.</summary>
+    Private Shared Sub PressCell(grid As DataGridView, col As Integer, row As Integer)
+        Dim r = grid.GetCellDisplayRectangle(col, row, False)
+        Raise(grid, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, r.X + 5, r.Y + 5, 0))
+        Raise(grid, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, r.X + 5, r.Y + 5, 0))
+    End Sub
+
     Private Shared Function Cell(col As Integer, row As Integer) As String
         Return Convert.ToString(F.Maintt.DataGridView1(col, row).Value)
     End Function
@@ -106,6 +113,9 @@ Public Class TimetableTests
         Assert.Equal(Color.Red, colour(2, 3))
         Assert.Equal(Color.Red, colour(1, 4))
         Assert.Equal(Color.White, colour(1, 3))
+        ' JS teaches in block BLK1 and in 8A on Tuesday 8:45.
+        Assert.Equal(Color.Red, colour(5, 2))
+        Assert.Equal(Color.Red, colour(5, 4))
         Assert.Equal(Color.Orange, colour(6, 2))
         Assert.Equal(Color.Yellow, colour(6, 4))
         Assert.Equal(Color.White, colour(6, 3))
@@ -203,9 +213,18 @@ Public Class TimetableTests
         Assert.Contains("MAT 4", F.Tformttools.ListBox1.Items.Cast(Of String)())
         ClickList(F.Tformttools.ListBox1, "MAT")
         Assert.Equal("MAT", F.TformTT.Label3.Text)
-        F.TformTT.Label7.Text = "KL"
-        F.TformTT.Label6.Text = "R01"
-        ClickCell(F.TformTT.DataGridView1, 1, 4)
+        ' The pickers beside the editor: teachers with the subject, then the rooms.
+        Assert.True(F.Flexible.Visible)
+        Assert.Equal({"JS", "KL"}, F.Flexible.ListBox3.Items.Cast(Of String)())
+        F.Flexible.ListBox3.SelectedItem = "KL"
+        Raise(F.Flexible.ListBox3, "OnClick", EventArgs.Empty)
+        F.Flexible.Button3.PerformClick()
+        F.Flexible.ListBox2.SelectedItem = "R01,Room 1"
+        Raise(F.Flexible.ListBox2, "OnClick", EventArgs.Empty)
+        Assert.Equal("KL", F.TformTT.Label7.Text)
+        Assert.Equal("R01", F.TformTT.Label6.Text)
+        PressCell(F.TformTT.DataGridView1, 1, 4)
+        Assert.Null(F.TformTT.DataGridView1(0, 0).Value)
         Assert.Equal("MAT R01 KL", CStr(F.TformTT.DataGridView1(1, 4).Value))
         Assert.Equal("3", F.TformTT.Label4.Text)
         Assert.Contains("MAT 3", F.Tformttools.ListBox1.Items.Cast(Of String)())
@@ -244,6 +263,22 @@ Public Class TimetableTests
         Assert.Equal("1", F.TformTT.Label4.Text)
         ' The entry keeps its "*", so the block can still be opened in the block tabler.
         Assert.Contains("*BLK1 1", F.Tformttools.ListBox1.Items.Cast(Of String)())
+
+        ' With the block cleared, a green slot lists who is free in the green slots and in the
+        ' (white) slot just filled, whose AB, KL, R01 and R02 are busy; nobody else teaches there.
+        F.TTblocktabler.Button3.PerformClick()
+        Dim free As New List(Of String)
+        Dim closer As New Timer With {.Interval = 40}
+        AddHandler closer.Tick, Sub()
+                                    Dim dlg = Application.OpenForms.OfType(Of Global.InClass.InClass.FrmFreeResources)().FirstOrDefault()
+                                    If dlg Is Nothing Then Exit Sub
+                                    closer.Stop()
+                                    free.AddRange(dlg.ListBox1.Items.Cast(Of String)().Concat(dlg.ListBox2.Items.Cast(Of String)()))
+                                    dlg.Button1.PerformClick()
+                                End Sub
+        closer.Start()
+        ClickCell(F.TformTT.DataGridView1, 1, 4)
+        Assert.Equal({"CD  SCI", "JS  MAT  ENG", "GYM,Gymnasium", "LAB,Science lab", "R03,Room 3"}, free)
     End Sub
 
     <Fact>
