@@ -55,6 +55,8 @@ Public Class TformTT
             ' Integer division drops leftover columns, so a partial final day is not shown. The
             ' grid gets one extra column and row for the period and day headers.
             DataGridView1.ColumnCount = formrows + 1
+            ' Mono's rows share the template's style object, so one row's colour would colour all.
+            DataGridView1.RowTemplate.DefaultCellStyle = Nothing
             DataGridView1.RowCount = rownumber + 1
 
             'again we only want to know the day names not how many periods they have
@@ -420,6 +422,10 @@ Public Class TformTT
         Dim thisRow As Integer
         Dim thisCell As Integer
         'We are now saying if the column has not been previously clicked....
+        ' Mono raises CellClick before it moves the selection, so SelectedCells below would still
+        ' hold the cell selected before.
+        DataGridView1.ClearSelection()
+        DataGridView1.CurrentCell.Selected = True
 
         ' Handle live selection of green cells
 
@@ -752,6 +758,7 @@ Public Class TformTT
 
         Dim blockedTeachers As New HashSet(Of String)
         Dim blockedRooms As New HashSet(Of String)
+        Dim matchedCols As New HashSet(Of Integer)
         For k As Integer = 0 To greenRows.Count - 1
             Dim r = greenRows(k)
             Dim c = greenCols(k)
@@ -776,6 +783,7 @@ Public Class TformTT
 
             ' A slot with no matching Maintt column adds nothing to the blocked sets.
             If matchedColIndex <> -1 Then
+                matchedCols.Add(matchedColIndex)
                 ' Look in rows > 1 to find what is assigned in this column
                 For Each row As DataGridViewRow In Maintt.DataGridView1.Rows
                     If row.Index > 1 Then
@@ -809,7 +817,8 @@ Public Class TformTT
         Next
 
         ' 5. Scan All Timetable Cells for occupied teachers and rooms on the timetable
-        Dim greenColumns As New HashSet(Of Integer)(greenCols)
+        ' The Maintt slot columns of the green cells, not the editor's day columns.
+        Dim greenColumns As HashSet(Of Integer) = matchedCols
         For Each columnIndex As Integer In greenColumns
             For Each row As DataGridViewRow In Maintt.DataGridView1.Rows
 
