@@ -209,6 +209,16 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub Timetabled_blocks_print_after_a_grid_print_closed_the_main_grid()
+        Fixture()
+        PF.Button1.PerformClick()
+        PO.Button2.PerformClick()
+        Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PF.Button12.PerformClick()))
+        Assert.Equal("Blocks on Timetable", mytxt)
+        Assert.Equal({"*BLK1, MAT R01 JS, ENG R02 AB"}, printList)
+    End Sub
+
+    <Fact>
     Public Sub Empty_lists_print_a_page_that_says_so()
         Fixture()
         File.WriteAllText(Path.Combine(FileAction.mypath, "IcWork", "Globals", "Rooms.txt"), "")
