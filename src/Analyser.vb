@@ -17,15 +17,7 @@ Public Class Analyser
 
 
     Private Sub Analyser_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Mono's print preview leaves its Print button (tag 0) without an action: the document is
-        ' sent to the printer from here.
-        For Each bar As ToolBar In PrintPreviewDialog1.Controls.OfType(Of ToolBar)()
-            AddHandler bar.ButtonClick, Sub(s, a)
-                                            If Not 0.Equals(a.Button.Tag) Then Exit Sub
-                                            PrintDocument1.PrintController = New StandardPrintController()
-                                            PrintDocument1.Print()
-                                        End Sub
-        Next
+        PrintFromPreview(PrintPreviewDialog1, PrintDocument1)
 
         ' The settings split below reads mytxt, so this call must run first.
         Myfileaction2(70)

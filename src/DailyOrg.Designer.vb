@@ -205,7 +205,6 @@ Partial Class DailyOrg
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(204, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(617, 350)
-        Me.ControlBox = False
         Me.Controls.Add(Me.Button4)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
@@ -228,6 +227,7 @@ Partial Class DailyOrg
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "InClass: Daily Changes"
         Me.TopMost = True
+        Me.ControlBox = False
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

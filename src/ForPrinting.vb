@@ -1,5 +1,19 @@
 Module ForPrinting
     ''' <summary>
+    ''' Mono's print preview leaves its Print button (tag 0) without an action: the document is
+    ''' sent to the printer from here.
+    ''' </summary>
+    Friend Sub PrintFromPreview(ByVal preview As PrintPreviewDialog, ByVal document As Printing.PrintDocument)
+        For Each bar As ToolBar In preview.Controls.OfType(Of ToolBar)()
+            AddHandler bar.ButtonClick, Sub(s, a)
+                                            If Not 0.Equals(a.Button.Tag) Then Exit Sub
+                                            document.PrintController = New Printing.StandardPrintController()
+                                            document.Print()
+                                        End Sub
+        Next
+    End Sub
+
+    ''' <summary>
     ''' i is the grid column, and the first two rows are skipped.
     ''' </summary>
     Function GetTeacher(ByVal i As Integer) As String

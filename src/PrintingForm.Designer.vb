@@ -366,7 +366,6 @@ Partial Class PrintingForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(204, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(587, 280)
-        Me.ControlBox = False
         Me.Controls.Add(Me.Button16)
         Me.Controls.Add(Me.CheckBox1)
         Me.Controls.Add(Me.Button20)
@@ -396,6 +395,7 @@ Partial Class PrintingForm
         Me.Tag = "PRINT"
         Me.Text = "Print"
         Me.TopMost = True
+        Me.ControlBox = False
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

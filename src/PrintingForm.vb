@@ -30,18 +30,9 @@ Public Class PrintingForm
         Dim Wording As String = "Teacher Allotment"
         ' Replaces the designer caption, which ends in a carriage return and line feed.
         Button18.Text = Wording
-        ' Mono gives a form without control box a client area one caption short, which hides the
-        ' Exit button, so the designer's client size is set again.
-        ClientSize = New Size(587, 280)
-        ' Mono's print preview leaves its Print button (tag 0) without an action: the document is
-        ' sent to the printer from here, and EndPrint then closes the preview.
-        For Each bar As ToolBar In PrintPreviewDialog1.Controls.OfType(Of ToolBar)()
-            AddHandler bar.ButtonClick, Sub(s, a)
-                                            If Not 0.Equals(a.Button.Tag) Then Exit Sub
-                                            PrintDocument1.PrintController = New StandardPrintController()
-                                            PrintDocument1.Print()
-                                        End Sub
-        Next
+        ' Mono's print preview leaves its Print button without an action: PrintFromPreview sends the
+        ' document to the printer, and EndPrint then closes the preview.
+        PrintFromPreview(PrintPreviewDialog1, PrintDocument1)
     End Sub
     Private Sub Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         ' generalflag records where the menu was opened from. 20 returns to TimeTablerTools with

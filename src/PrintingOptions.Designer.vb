@@ -169,7 +169,6 @@ Partial Class PrintingOptions
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(204, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(175, 285)
-        Me.ControlBox = False
         Me.Controls.Add(Me.RadioButton4)
         Me.Controls.Add(Me.RadioButton3)
         Me.Controls.Add(Me.RadioButton2)
@@ -185,6 +184,7 @@ Partial Class PrintingOptions
         Me.Text = "PrintingOptions"
         Me.TopMost = True
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ControlBox = False
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

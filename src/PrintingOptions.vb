@@ -4,9 +4,6 @@ Public Class PrintingOptions
         ' DataGridView has no public DoubleBuffered property, so DoubleBuffered here refers to a
         ' helper that takes the grid and a flag.
         ExtensionMethods.DoubleBuffered(DataGridView1, True) ' to prevent flickering
-        ' Mono gives a form without control box a client area one caption short, which hides OK and
-        ' Exit, so the designer's client size is set again.
-        ClientSize = New Size(175, 285)
 
         If printNum = 1 Then
             ' Maintt must be shown before Button3.PerformClick below, because the preview is

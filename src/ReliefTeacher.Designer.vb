@@ -105,7 +105,6 @@ Partial Class ReliefTeacher
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(204, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(358, 290)
-        Me.ControlBox = False
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.ListBox1)
         Me.Controls.Add(Me.Button1)
@@ -119,6 +118,7 @@ Partial Class ReliefTeacher
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "InClass: Relief Teachers"
         Me.TopMost = True
+        Me.ControlBox = False
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

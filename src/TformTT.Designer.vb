@@ -310,7 +310,6 @@ Partial Class TformTT
         Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(204, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(848, 372)
-        Me.ControlBox = False
         Me.Controls.Add(Me.Label16)
         Me.Controls.Add(Me.ButtonExit)
         Me.Controls.Add(Me.Button4)
@@ -339,6 +338,7 @@ Partial Class TformTT
         Me.TopMost = True
         Me.TransparencyKey = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ControlBox = False
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

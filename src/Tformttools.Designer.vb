@@ -112,7 +112,6 @@ Partial Class Tformttools
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(127, 326)
-        Me.ControlBox = False
         Me.Controls.Add(Me.Button6)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
@@ -125,6 +124,7 @@ Partial Class Tformttools
         Me.Text = "To Cover"
         Me.TopMost = True
         Me.TransparencyKey = System.Drawing.Color.DarkBlue
+        Me.ControlBox = False
         Me.ResumeLayout(False)
 
     End Sub

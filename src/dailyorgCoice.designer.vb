@@ -83,7 +83,6 @@ Partial Class dailyorgCoice
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(204, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(213, 116)
-        Me.ControlBox = False
         Me.Controls.Add(Me.Button4)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
@@ -93,6 +92,7 @@ Partial Class dailyorgCoice
         Me.Name = "dailyorgCoice"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.TopMost = True
+        Me.ControlBox = False
         Me.ResumeLayout(False)
 
     End Sub

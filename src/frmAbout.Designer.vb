@@ -89,7 +89,6 @@ Partial Class frmAbout
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(388, 123)
-        Me.ControlBox = False
         Me.Controls.Add(Me.lblCopyright)
         Me.Controls.Add(Me.lblVersion)
         Me.Controls.Add(Me.btnExit)
@@ -100,6 +99,7 @@ Partial Class frmAbout
         Me.Name = "frmAbout"
         Me.Text = "frmAbout"
         Me.TopMost = True
+        Me.ControlBox = False
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
