@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # The printer stand-in: Debian's CUPS with a PDF queue named PDF as the default printer. A print
-# ends as a PDF file in /var/spool/cups-pdf/ (one folder per user).
+# ends as a PDF file in the PDF folder of the user's home (cups-pdf's default).
 command -v cupsd >/dev/null || exit 0
 pgrep -x cupsd >/dev/null || /usr/sbin/cupsd
 for i in $(seq 50); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 0.2; done
