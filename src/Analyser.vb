@@ -173,6 +173,8 @@ Public Class Analyser
     Protected Sub PrintDocument1_PrintPage(ByVal sender As Object, _
 ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
 Handles PrintDocument1.PrintPage
+        ' Mono's printer places text in points whatever the page unit, while lines follow it: both are drawn in points, scaled to hundredths of an inch.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not PrintDocument1.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
 
         ' These are reset on every page. Only count carries the position within a page.
         linesPerPage = 0

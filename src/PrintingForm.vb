@@ -431,6 +431,8 @@ Public Class PrintingForm
     ''' call until a mode sets it.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' Mono's printer places text in points whatever the page unit, while lines follow it: both are drawn in points, scaled to hundredths of an inch.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not PrintDocument1.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
         'Paper margins
         ' Mono leaves PrintableArea empty; the page bounds are used in its place.
         Dim area As RectangleF = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea
