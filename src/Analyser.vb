@@ -173,7 +173,9 @@ Public Class Analyser
     Protected Sub PrintDocument1_PrintPage(ByVal sender As Object, _
 ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
 Handles PrintDocument1.PrintPage
-        ' Mono's printer places text in points whatever the page unit, while lines follow it: both are drawn in points, scaled to hundredths of an inch.
+        ' Mono's printer places text in points whatever the page unit, while lines follow it: both
+        ' are drawn in points, scaled to hundredths of an inch. Line heights are therefore taken at
+        ' 100 dpi (hundredths of an inch) rather than from the Graphics.
         If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not PrintDocument1.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
 
         ' These are reset on every page. Only count carries the position within a page.
@@ -222,7 +224,7 @@ Handles PrintDocument1.PrintPage
 
         ' Calculate the number of lines per page.
         linesPerPage = CInt(e.MarginBounds.Height / _
-           printFont.GetHeight(e.Graphics))
+           printFont.GetHeight(100))
 
         ' Print each line of the file.
         Static count As Integer = 0
@@ -242,7 +244,7 @@ Handles PrintDocument1.PrintPage
                 Exit Do
             End If
 
-            yPosition = xTop + (count * printFont.GetHeight(e.Graphics))
+            yPosition = xTop + (count * printFont.GetHeight(100))
 
             e.Graphics.DrawString(line, printFont, solidBrush, xLeft, yPosition, New StringFormat())
 

@@ -431,7 +431,9 @@ Public Class PrintingForm
     ''' call until a mode sets it.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        ' Mono's printer places text in points whatever the page unit, while lines follow it: both are drawn in points, scaled to hundredths of an inch.
+        ' Mono's printer places text in points whatever the page unit, while lines follow it: both
+        ' are drawn in points, scaled to hundredths of an inch. Line heights are therefore taken at
+        ' 100 dpi (hundredths of an inch) rather than from the Graphics.
         If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not PrintDocument1.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
         'Paper margins
         ' Mono leaves PrintableArea empty; the page bounds are used in its place.
@@ -576,7 +578,7 @@ Public Class PrintingForm
             e.Graphics.DrawLine(myPen, p1, p2)
             ' Lines that fit between the margins. For example, 1000 / 15.7 rounds to 64, and the
             ' loop below then draws 65 lines since it allows lineNum = linesPerPage.
-            linesPerPage = printableHeight / printFont.GetHeight(e.Graphics)
+            linesPerPage = printableHeight / printFont.GetHeight(100)
             While lineNum <= linesPerPage
                 If (NumChars = -1) Then
                     ' Each grid column from index 1 is one entry: the value in row 1 followed by
@@ -597,7 +599,7 @@ Public Class PrintingForm
                     NumChars = 0
                 End If
                 ' lineNum counts output lines, so an entry that wraps uses several of them.
-                yPos = marginTop + 40 + (lineNum * printFont.GetHeight(e.Graphics))
+                yPos = marginTop + 40 + (lineNum * printFont.GetHeight(100))
                 While (NumChars < words.Length)
                     Dim oneword As String
                     Dim wordsize As SizeF
@@ -636,7 +638,7 @@ Public Class PrintingForm
             e.Graphics.DrawLine(myPen, p1, p2)
             e.Graphics.DrawString(PrintingOptions.ListBox1.SelectedItem.ToString, printFont, Brushes.Black, marginLeft, marginTop + 20, New StringFormat)
             e.Graphics.DrawLine(myPen, p1, p2)
-            linesPerPage = printableHeight / printFont.GetHeight(e.Graphics)
+            linesPerPage = printableHeight / printFont.GetHeight(100)
             While lineNum <= linesPerPage
                 If (NumChars = -1) Then
                     ' Same wrapping scheme as the staff list, using GetRooms for each column from
@@ -653,7 +655,7 @@ Public Class PrintingForm
                     words = line.Split()
                     NumChars = 0
                 End If
-                yPos = marginTop + 40 + (lineNum * printFont.GetHeight(e.Graphics))
+                yPos = marginTop + 40 + (lineNum * printFont.GetHeight(100))
                 While (NumChars < words.Length)
                     Dim oneword As String
                     Dim wordsize As SizeF
@@ -845,7 +847,7 @@ Public Class PrintingForm
             Dim text2 As String = ""
             Dim CurrentFont As Font = New System.Drawing.Font("Courier New", 12, GraphicsUnit.Point)
             Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
-            lPP = e.MarginBounds.Height / CurrentFont.GetHeight(e.Graphics)
+            lPP = e.MarginBounds.Height / CurrentFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, CurrentFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, CurrentFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, CurrentFont, Brushes.Black, 700, marginBottom)
@@ -855,7 +857,7 @@ Public Class PrintingForm
                 text2 = printListstaff.Item(listcounter2).ToString
                 Dim size As SizeF
                 size = e.Graphics.MeasureString(text2, printFont)
-                position = marginTop + 20 + (staffLine * CurrentFont.GetHeight(e.Graphics))
+                position = marginTop + 20 + (staffLine * CurrentFont.GetHeight(100))
                 e.Graphics.DrawString(text2, CurrentFont, Brushes.Black, marginLeft, position, New StringFormat)
                 staffLine += 1
                 listcounter2 += 1
@@ -881,7 +883,7 @@ Public Class PrintingForm
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, 700, marginBottom)
             ' Unlike the other lists, this limit is taken from printableHeight, not MarginBounds.
-            linesPerPage = CInt(printableHeight / CurrentFont.GetHeight(e.Graphics)) - 4 'we have to subtract 4 otherwiser lingering is 2 lines shifted
+            linesPerPage = CInt(printableHeight / CurrentFont.GetHeight(100)) - 4 'we have to subtract 4 otherwiser lingering is 2 lines shifted
             While lineNum <= linesPerPage 'lines per page
                 If (NumChars = -1) Then
                     PrintText = printListstaff.Item(listcounter2).ToString
@@ -890,7 +892,7 @@ Public Class PrintingForm
                     words = line.Split()
                     NumChars = 0
                 End If
-                yPos = marginTop + 40 + (lineNum * CurrentFont.GetHeight(e.Graphics))
+                yPos = marginTop + 40 + (lineNum * CurrentFont.GetHeight(100))
                 While (NumChars < words.Length)
                     Dim oneword2 As String
                     Dim wordsize As SizeF
@@ -930,14 +932,14 @@ Public Class PrintingForm
             Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
             ' Strictly less than lPP - 10, so each page holds one entry fewer than the staff list
             ' at the same line height.
-            lPP = e.MarginBounds.Height / CurrentFont.GetHeight(e.Graphics)
+            lPP = e.MarginBounds.Height / CurrentFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, CurrentFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & "Page: " & PageNumber, CurrentFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("  PAGE: " & PageNumber, CurrentFont, Brushes.Black, 700, marginBottom)
             Dim text As String = ""
             While roomLine < lPP - 10
                 text = printListRooms(listcounter2).ToString
-                y = marginTop + 20 + (roomLine * CurrentFont.GetHeight(e.Graphics))
+                y = marginTop + 20 + (roomLine * CurrentFont.GetHeight(100))
                 e.Graphics.DrawString(text, CurrentFont, Brushes.Black, marginLeft + 30, y, New StringFormat)
                 roomLine += 1
                 listcounter2 += 1
@@ -960,7 +962,7 @@ Public Class PrintingForm
             Dim x As Int32 = 0
             Static subjectLine As Integer = 0
             Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
-            lPP = e.MarginBounds.Height / printFont.GetHeight(e.Graphics)
+            lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, 700, marginBottom)
@@ -969,7 +971,7 @@ Public Class PrintingForm
                 ' listcounter is shared by the subjects, blocks and classes lists. Each resets it
                 ' to 0 when it finishes.
                 text = printList(listcounter).ToString
-                x = marginTop + 20 + (subjectLine * printFont.GetHeight(e.Graphics))
+                x = marginTop + 20 + (subjectLine * printFont.GetHeight(100))
                 e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 30, x, New StringFormat)
                 subjectLine += 1
                 listcounter += 1
@@ -990,7 +992,7 @@ Public Class PrintingForm
             Static blockLine As Integer = 0
             Dim Lineposition As Int32 = 0
             Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
-            lPP = e.MarginBounds.Height / printFont.GetHeight(e.Graphics)
+            lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, 700, marginBottom)
@@ -999,7 +1001,7 @@ Public Class PrintingForm
             If (printList.Count = 0) Then Exit Sub
             While blockLine < lPP - 10
                 text2 = printList(listcounter).ToString
-                Lineposition = marginTop + 20 + (blockLine * printFont.GetHeight(e.Graphics))
+                Lineposition = marginTop + 20 + (blockLine * printFont.GetHeight(100))
                 e.Graphics.DrawString(text2, printFont, Brushes.Black, marginLeft + 20, Lineposition, New StringFormat)
                 blockLine += 1
                 listcounter += 1
@@ -1021,7 +1023,7 @@ Public Class PrintingForm
             Static defaultBlockLine As Integer = 0
             Dim Lineposition As Int32 = 0
             Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
-            lPP = e.MarginBounds.Height / printFont.GetHeight(e.Graphics)
+            lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, 700, marginBottom)
@@ -1030,7 +1032,7 @@ Public Class PrintingForm
             If (printList.Count = 0) Then Exit Sub
             While defaultBlockLine < lPP - 10
                 text = printList(listcounter).ToString
-                Lineposition = marginTop + 20 + (defaultBlockLine * printFont.GetHeight(e.Graphics))
+                Lineposition = marginTop + 20 + (defaultBlockLine * printFont.GetHeight(100))
                 e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 20, Lineposition, New StringFormat)
                 defaultBlockLine += 1
                 listcounter += 1
@@ -1052,11 +1054,11 @@ Public Class PrintingForm
             Dim CurrentFont As Font = New System.Drawing.Font("Courier New", 14, GraphicsUnit.Point)
             Dim ToprintOut As String = Today & "  Daily Changes of Day Number:  " & DateTime.Now.DayOfYear
             yPos = 20
-            Dim LineHeight As Single = CurrentFont.GetHeight(e.Graphics)
+            Dim LineHeight As Single = CurrentFont.GetHeight(100)
             Dim PosX As Single
             Dim linesOnPage As Single = 0
             ' Rounded count of 14 pt lines in the margin height.
-            linesOnPage = CInt(e.MarginBounds.Height / CurrentFont.GetHeight(e.Graphics))
+            linesOnPage = CInt(e.MarginBounds.Height / CurrentFont.GetHeight(100))
             Static changeCounter As Integer = 0
             Dim text As String = ""
             Dim myCount As Integer = TempListC.Count
@@ -1101,7 +1103,7 @@ Public Class PrintingForm
             Dim y As Int32 = 0
             Static classLine As Integer = 0
             Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
-            lPP = e.MarginBounds.Height / printFont.GetHeight(e.Graphics)
+            lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, 700, marginBottom)
@@ -1109,7 +1111,7 @@ Public Class PrintingForm
             If (printList.Count = 0) Then Exit Sub
             While classLine < lPP - 10
                 text = printList(listcounter).ToString
-                y = marginTop + 20 + (classLine * printFont.GetHeight(e.Graphics))
+                y = marginTop + 20 + (classLine * printFont.GetHeight(100))
                 e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 20, y, New StringFormat)
                 classLine += 1
                 listcounter += 1
@@ -1136,7 +1138,7 @@ Public Class PrintingForm
             Static allotCounter As Integer = 0
             Dim size As SizeF
             Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
-            lPP = e.MarginBounds.Height / CurrentFont.GetHeight(e.Graphics)
+            lPP = e.MarginBounds.Height / CurrentFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, CurrentFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString("Teachers allotted lesson numbers:  Page: " & PageNumber, CurrentFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             ' Column headings for the lines in printListstaff, drawn at marginTop just above the
@@ -1148,7 +1150,7 @@ Public Class PrintingForm
             While allotLine <= lPP - 10
                 text = printListstaff.Item(allotCounter).ToString
                 size = e.Graphics.MeasureString(text, CurrentFont)
-                x = marginTop + 25 + (allotLine * CurrentFont.GetHeight(e.Graphics))
+                x = marginTop + 25 + (allotLine * CurrentFont.GetHeight(100))
                 e.Graphics.DrawString(text, CurrentFont, Brushes.Black, e.MarginBounds.Left + 30, x)
                 allotLine += 1
                 allotCounter += 1
@@ -1173,7 +1175,7 @@ Public Class PrintingForm
             e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, marginBottom + 10, marginBottom)
             Dim lineheight2 As Integer = 0
             Static formLine As Integer = 0
-            lPP = e.MarginBounds.Height / printFont.GetHeight(e.Graphics)
+            lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             Dim text As String = ""
 
             ' formLine steps by 2, so a blank line is left between notes and each page holds about
@@ -1181,7 +1183,7 @@ Public Class PrintingForm
             While formLine < lPP - 10
                 ' listcounter3 is 1-based, and the job stops once it passes allprintforms.Count.
                 text = allprintforms.Item(listcounter3 - 1).ToString
-                lineheight2 = marginTop + 20 + (formLine * printFont.GetHeight(e.Graphics)) + 40
+                lineheight2 = marginTop + 20 + (formLine * printFont.GetHeight(100)) + 40
                 e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 30, lineheight2, New StringFormat)
                 formLine += 2
                 listcounter3 += 1
