@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The daily organiser: absences recorded in DailyOrg, covered in AllotOrg with a free teacher, a
 ''' relief teacher or undone, the cover file, history and merge file that come of it.

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Answers the program's message boxes and input boxes while a test runs: each is recorded in
 ''' Seen and answered with the next queued button text (else Yes, else OK) or typed text.

@@ -1,5 +1,3 @@
-Imports System.Drawing.Printing
-
 ''' <summary>
 ''' Every print of the Print menu (PrintingForm, PrintingOptions) and of Analyser on the sample
 ''' timetable T1: what each page is built from, and the pages printed through a

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class SetupTests
     Private Shared ReadOnly Property F As Global.InClass.My.MyProject.MyForms
         Get

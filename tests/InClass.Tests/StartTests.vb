@@ -1,4 +1,3 @@
-
 Public Class StartTests
     <Fact>
     Public Sub Eula_accept_stores_it_and_decline_ends_the_start()

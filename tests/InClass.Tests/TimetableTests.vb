@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Building the timetable: Maintt with Maittools and the forms they open, on a small sample
 ''' timetable T1 (7A, 7B, 8A; five days of four slots, the third a break).
