@@ -604,7 +604,8 @@ Public Class PrintingForm
                     Dim oneword As String
                     Dim wordsize As SizeF
                     oneword = (words(NumChars) + " ")
-                    wordsize = e.Graphics.MeasureString(oneword, printFont)
+                    ' The trailing space is measured too: Mono leaves it out, running the words together.
+                    wordsize = e.Graphics.MeasureString(oneword, printFont, New PointF, New StringFormat(StringFormatFlags.MeasureTrailingSpaces))
                     ' Words that no longer fit move to the next line. NumChars keeps its value, so
                     ' the same word is tried again there.
                     If wordsize.Width + nextChar <= marginRight Then
@@ -660,7 +661,8 @@ Public Class PrintingForm
                     Dim oneword As String
                     Dim wordsize As SizeF
                     oneword = (words(NumChars) + " ")
-                    wordsize = e.Graphics.MeasureString(oneword, printFont)
+                    ' The trailing space is measured too: Mono leaves it out, running the words together.
+                    wordsize = e.Graphics.MeasureString(oneword, printFont, New PointF, New StringFormat(StringFormatFlags.MeasureTrailingSpaces))
                     If wordsize.Width + nextChar <= marginRight Then
                         e.Graphics.DrawString(oneword, printFont, Brushes.Black, New Point(nextChar, yPos))
                         nextChar += wordsize.Width
