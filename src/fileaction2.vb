@@ -226,9 +226,7 @@ Module fileaction2
             Case 60
                 ' The forms of Globals\Forms.txt for the "Keep Notes for Forms" print, which has no
                 ' guard for an empty list.
-                AllprintForms.Clear()
-                Dim formsFile As String = Path.Combine(mypath, constfoldername, "Globals", "Forms.txt")
-                If File.Exists(formsFile) Then AllprintForms.AddRange(File.ReadAllText(formsFile).Split(","c).Select(Function(f) f.Trim()).Where(Function(f) f.Length > 0))
+                Myfileaction2(63)
                 mytxt = "Forms on list " & AllprintForms.Count
                 If AllprintForms.Count = 0 Then AllprintForms.Add("No forms on list")
 
