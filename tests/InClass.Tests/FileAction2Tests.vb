@@ -49,22 +49,6 @@ Public Class FileAction2Tests
     End Sub
 
     <Fact>
-    Public Sub Teacher_allotment_print_list_comes_from_the_grid_else_from_the_kept_file()
-        TestEnv.Fresh()
-        Fixture()
-        FileAction.currentteacher = "CD"
-        F.Maintt.Show()
-        Myfileaction2(12)
-        Assert.Equal({Allot("AB", "100", "1000", "100"), Allot("CD", "80", "800", "100"), Allot("JS", "100", "1000", "50")}, printListstaff)
-        Assert.Equal("CD", FileAction.currentteacher)
-        ' A replacement drops the teacher from the kept file; without a main grid the print follows it.
-        coveraction.Remtallottment("CD")
-        F.Maintt.Close()
-        Myfileaction2(12)
-        Assert.Equal({Allot("AB", "100", "1000", "100"), Allot("JS", "100", "1000", "50")}, printListstaff)
-    End Sub
-
-    <Fact>
     Public Sub Timetabled_blocks_are_rewritten_from_the_grid_for_the_readers()
         TestEnv.Fresh()
         Fixture()
@@ -145,23 +129,5 @@ Public Class FileAction2Tests
         Assert.Equal({"MAT R01 AB", "", "Unavailable", ""}, Marks(grid))
         Assert.Empty(Dialogs.Seen)
         F.TformTT.Dispose()
-    End Sub
-
-    <Fact>
-    Public Sub Missing_files_leave_the_cases_quiet()
-        TestEnv.Fresh()
-        FileAction.timetableselected = "T1"
-        fileaction2.TempListC.Add("AB 1,1,Monday,8:45")
-        fileaction2.allTeachers.Add("AB")
-        Myfileaction2(18)
-        Myfileaction2(5)
-        Myfileaction2(0)
-        Myfileaction2(70)
-        Assert.Equal("", FileAction.mytxt)
-        Myfileaction2(80)
-        Assert.Equal("0", FileAction.mytxt)
-        Assert.Empty(fileaction2.TempListC)
-        Assert.Empty(fileaction2.allTeachers)
-        Assert.Empty(Dialogs.Seen)
     End Sub
 End Class

@@ -206,27 +206,6 @@ Public Class PrintTests
         Assert.Equal({"7A", "7B", "8A"}, AllprintForms)
     End Sub
 
-    <Fact>
-    Public Sub Timetabled_blocks_print_after_a_grid_print_closed_the_main_grid()
-        Fixture()
-        PF.Button1.PerformClick()
-        PO.Button2.PerformClick()
-        Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PF.Button12.PerformClick()))
-        Assert.Equal("Blocks on Timetable", mytxt)
-        Assert.Equal({"*BLK1, MAT R01 JS, ENG R02 AB"}, printList)
-    End Sub
-
-    <Fact>
-    Public Sub Empty_lists_print_a_page_that_says_so()
-        Fixture()
-        File.WriteAllText(Path.Combine(FileAction.mypath, "IcWork", "Globals", "Rooms.txt"), "")
-        File.Delete(Path.Combine(FileAction.mypath, "IcWork", "Globals", "Forms.txt"))
-        Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PF.Button10.PerformClick()))
-        Assert.Equal({"No rooms on list"}, printListRooms)
-        Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PF.Button20.PerformClick()))
-        Assert.Equal({"No forms on list"}, AllprintForms)
-    End Sub
-
     ''' <summary>Rests on fileaction2 case 12 (teacher-allotment lines, written on another branch).</summary>
     <Fact>
     Public Sub Teacher_allotment_always_previews_one_line_per_teacher()

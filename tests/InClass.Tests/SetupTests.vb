@@ -69,7 +69,6 @@ Public Class SetupTests
         Assert.False(Directory.Exists(TestEnv.Work("T1")))
         Assert.DoesNotContain("T1", tools.ListBox1.Items.Cast(Of String))
         Assert.Equal("", timetableselected)
-        tools.Button7.PerformClick()
     End Sub
 
     <Fact>

@@ -52,4 +52,17 @@ Public Class StartTests
         main.TextBox2.Text = "secret"
         Assert.False(main.RoleAllowed(2))
     End Sub
+
+    <Fact>
+    Public Sub About_box_reports_the_backups_folder_missing_then_found()
+        TestEnv.Fresh()
+        Dim main = Global.InClass.My.MyProject.Forms.InClass
+        main.Show()
+        main.Button3.PerformClick()
+        Assert.Equal("Backups folder: Missing", Global.InClass.My.MyProject.Forms.frmAbout.lblBackupsStatus.Text)
+        Global.InClass.My.MyProject.Forms.frmAbout.btnExit.PerformClick()
+        Directory.CreateDirectory(TestEnv.Work("Backups"))
+        main.Button3.PerformClick()
+        Assert.Equal("Backups folder: Found", Global.InClass.My.MyProject.Forms.frmAbout.lblBackupsStatus.Text)
+    End Sub
 End Class

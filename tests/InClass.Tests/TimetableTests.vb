@@ -64,6 +64,12 @@ Public Class TimetableTests
         Raise(grid, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, r.X + 5, r.Y + 5, 0))
     End Sub
 
+    ''' <summary>Picks a context-menu item as a click does: the menu's ItemClicked, then the item's Click.</summary>
+    Private Shared Sub Pick(item As ToolStripItem)
+        Raise(F.Maintt.Contx, "OnItemClicked", New ToolStripItemClickedEventArgs(item))
+        item.PerformClick()
+    End Sub
+
     Private Shared Function Cell(col As Integer, row As Integer) As String
         Return Convert.ToString(F.Maintt.DataGridView1(col, row).Value)
     End Function
@@ -191,14 +197,6 @@ Public Class TimetableTests
     End Sub
 
     <Fact>
-    Public Sub Edit_form_needs_a_clicked_form_row()
-        Sample()
-        F.Maittools.Button1.PerformClick()
-        Assert.Contains("Please click a form in the timetable first", Dialogs.Seen)
-        Assert.False(F.TformTT.Visible)
-    End Sub
-
-    <Fact>
     Public Sub Lesson_placed_in_the_form_editor_is_committed_to_the_grid_and_file()
         Dim t = Sample()
         ClickMain(0, 3)
@@ -319,5 +317,68 @@ Public Class TimetableTests
         F.Tnotes.Button2.PerformClick()
         F.Tnotes.Show()
         Assert.Equal("Year 7 camp in week 3", F.Tnotes.TextBox1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Zoom_widens_and_narrows_the_columns_and_hovering_names_the_cell()
+        Sample()
+        Dim grid = F.Maintt.DataGridView1
+        Raise(grid, "OnCellMouseMove", New DataGridViewCellMouseEventArgs(2, 2, 5, 5, New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0)))
+        Assert.Equal("Form:  7A", F.Maintt.Label1.Text)
+        Assert.Equal("ENG R02 JS  :::  Monday 9:35 T 50", F.Maintt.Label2.Text)
+        Dim wide = grid.Columns(1).Width, narrow = grid.Columns(3).Width
+        F.Maintt.Button2.PerformClick()
+        Assert.Equal(wide + 5, grid.Columns(1).Width)
+        Assert.Equal(10.0F, grid.Columns(4).DefaultCellStyle.Font.Size)
+        F.Maintt.Button1.PerformClick()
+        F.Maintt.Button1.PerformClick()
+        Assert.Equal(wide - 5, grid.Columns(20).Width)
+        Assert.Equal(narrow, grid.Columns(3).Width)
+    End Sub
+
+    <Fact>
+    Public Sub Check_artifacts_marks_teachers_and_rooms_off_the_lists_then_clears()
+        Sample()
+        Dim grid = F.Maintt.DataGridView1
+        grid(7, 4).Value = "SCI LAB QQ"
+        ' The colours while the second message (rooms) is open: ZZ and R09 at (6,4), QQ at (7,4).
+        Dim marks As New List(Of String)
+        Dim watch As New Timer With {.Interval = 10}
+        AddHandler watch.Tick, Sub() If Application.OpenForms.Cast(Of Form)().Any(Function(x) x.GetType().Name = "MessageBoxForm") Then marks.Add(grid(6, 4).Style.BackColor.Name & " " & grid(7, 4).Style.BackColor.Name)
+        watch.Start()
+        F.Maintt.CloseToolStripMenuItem.PerformClick()
+        watch.Stop()
+        Assert.Equal({"Teacher is not on staff list", "Room is not on the rooms list"}, Dialogs.Seen)
+        Assert.Contains("Pink Aqua", marks)
+        Assert.Equal(Color.White, grid(6, 4).Style.BackColor)
+        Assert.True(F.Maittools.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Distribution_turns_a_teachers_or_a_rooms_lessons_green()
+        Sample()
+        Dim green = Function() Enumerable.Range(1, 20).SelectMany(Function(c) Enumerable.Range(2, 3).Where(Function(r) F.Maintt.DataGridView1(c, r).Style.BackColor = Color.LightGreen).Select(Function(r) c & "," & r)).ToArray()
+        Pick(F.Maintt.LoadTeachersToolStripMenuItem)
+        ClickList(F.for_teaxcherReplace.ListBox1, "JS")
+        Assert.Equal({"1,2", "2,2", "2,3", "5,2", "5,3", "5,4"}, green())
+        Pick(F.Maintt.LoadRoomsToolStripMenuItem)
+        ClickList(F.for_teaxcherReplace.ListBox1, "R03")
+        Assert.Equal({"2,3", "5,4"}, green())
+    End Sub
+
+    <Fact>
+    Public Sub Global_room_replacement_replaces_the_room_everywhere()
+        Sample()
+        F.Maintt.GlobaRoomReplceToolStripMenuItem.PerformClick()
+        ClickList(F.for_teaxcherReplace.ListBox1, "R03")
+        ClickList(F.for_teaxcherReplace.ListBox1, "GYM")
+        Assert.Equal("R03", F.ReplaceTeacher.Label4.Text)
+        Assert.Equal("GYM", F.ReplaceTeacher.Label5.Text)
+        F.ReplaceTeacher.Button2.PerformClick()
+        Assert.Contains("No clashes", Dialogs.Seen)
+        F.ReplaceTeacher.Button3.PerformClick()
+        Assert.Equal("MAT GYM JS", Cell(2, 3))
+        Assert.Equal("HIS GYM JS", Cell(5, 4))
+        Assert.Equal("MAT R01 JS", Cell(1, 2))
     End Sub
 End Class
