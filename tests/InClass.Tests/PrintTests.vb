@@ -206,14 +206,14 @@ Public Class PrintTests
         Assert.Equal({"7A", "7B", "8A"}, AllprintForms)
     End Sub
 
-    ''' <summary>Rests on fileaction2 case 12 (teacher-allotment lines, written on another branch).</summary>
+    ''' <summary>The page lists printListstaff, filled by fileaction2 case 12.</summary>
     <Fact>
     Public Sub Teacher_allotment_always_previews_one_line_per_teacher()
         Fixture()
         ClosePreviewSoon()
         Assert.True(Pages(PF.PrintDocument1, Sub() PF.Button18.PerformClick()) >= 1)
-        Assert.Equal(4, printListstaff.Count)
-        Assert.StartsWith("AB", printListstaff(0))
+        Assert.Equal({"AB       100          1250               100", "CD       80           1000               50",
+                      "KL       50           625                0", "JS       80           1000               150"}, printListstaff)
     End Sub
 
     ''' <summary>Rests on fileaction2 case 200 (today's changes, written on another branch).</summary>
@@ -233,13 +233,30 @@ Public Class PrintTests
         Assert.Equal(covers, TempListC)
     End Sub
 
-    ''' <summary>Rests on fileaction2 cases 70 and 80 (written on another branch).</summary>
+    ''' <summary>
+    ''' On the Current timetable the analysis adds the covers of merge.txt: its lines (Mymerge 10),
+    ''' the covers per teacher (30) and per room (35). The page prints the box's text.
+    ''' </summary>
     <Fact>
-    Public Sub Analyser_previews_its_analysis()
+    Public Sub Analyser_shows_the_covers_of_the_current_timetable_and_previews_them()
         Fixture()
+        Dim work As String = Path.Combine(FileAction.mypath, "IcWork")
+        Directory.CreateDirectory(Path.Combine(work, "Current"))
+        Directory.CreateDirectory(Path.Combine(work, "Globals", daylyorg))
+        For Each f As String In Directory.GetFiles(Path.Combine(work, "T1"))
+            File.Copy(f, Path.Combine(work, "Current", Path.GetFileName(f)), True)
+        Next
+        Dim merge = {"45 Monday 8:45 JS 7A Covered by:  KL", "46 Monday 9:35 JS 7A Covered by:  KL", "46 Monday 9:35 AB 7B Covered by:  CD", "47 Tuesday 8:45 CD 8A Covered by:  R02"}
+        File.WriteAllLines(Path.Combine(work, "Globals", daylyorg, "merge.txt"), merge)
+        Dim tools As TimeTablerTools = Global.InClass.My.MyProject.Forms.TimeTablerTools
+        tools.Show()
+        tools.ListBox1.SelectedItem = "Current"
+        tools.Button18.PerformClick()
         Dim an As Analyser = Global.InClass.My.MyProject.Forms.Analyser
-        an.Show()
-        Assert.Contains("Days in cycle:", an.TextBox1.Text)
+        Dim lines = an.TextBox1.Lines
+        Assert.Equal(merge, lines.SkipWhile(Function(l) Not l.StartsWith("(Daynumber")).Skip(1).Take(4))
+        Assert.Equal({"CD 1 Covered in Total", "KL 2 Covered in Total"}, lines.Where(Function(l) l.EndsWith("Total") AndAlso Not l.Contains(",")))
+        Assert.Equal({"R02,Room 2 1 Covered in Total"}, lines.Where(Function(l) l.EndsWith("Total") AndAlso l.Contains(",")))
         ClosePreviewSoon()
         Assert.True(Pages(an.PrintDocument1, Sub() an.Button2.PerformClick()) >= 1)
     End Sub

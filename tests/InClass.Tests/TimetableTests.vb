@@ -340,17 +340,12 @@ Public Class TimetableTests
     Public Sub Check_artifacts_marks_teachers_and_rooms_off_the_lists_then_clears()
         Sample()
         Dim grid = F.Maintt.DataGridView1
-        grid(7, 4).Value = "SCI LAB QQ"
-        ' The colours while the second message (rooms) is open: ZZ and R09 at (6,4), QQ at (7,4).
+        ' Each colour given to a cell, with the number of messages seen by then.
         Dim marks As New List(Of String)
-        Dim watch As New Timer With {.Interval = 10}
-        AddHandler watch.Tick, Sub() If Application.OpenForms.Cast(Of Form)().Any(Function(x) x.GetType().Name = "MessageBoxForm") Then marks.Add(grid(6, 4).Style.BackColor.Name & " " & grid(7, 4).Style.BackColor.Name)
-        watch.Start()
+        AddHandler grid.CellStyleChanged, Sub(o, e) marks.Add(e.ColumnIndex & "," & e.RowIndex & " " & grid(e.ColumnIndex, e.RowIndex).Style.BackColor.Name & " " & Dialogs.Seen.Count)
         F.Maintt.CloseToolStripMenuItem.PerformClick()
-        watch.Stop()
         Assert.Equal({"Teacher is not on staff list", "Room is not on the rooms list"}, Dialogs.Seen)
-        Assert.Contains("Pink Aqua", marks)
-        Assert.Equal(Color.White, grid(6, 4).Style.BackColor)
+        Assert.Equal({"6,4 Aqua 0", "6,4 Pink 1", "6,4 White 2"}, marks)
         Assert.True(F.Maittools.Visible)
     End Sub
 
