@@ -64,12 +64,6 @@ Public Class TimetableTests
         Raise(grid, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, r.X + 5, r.Y + 5, 0))
     End Sub
 
-    ''' <summary>Picks a context-menu item as a click does: the menu's ItemClicked, then the item's Click.</summary>
-    Private Shared Sub Pick(item As ToolStripItem)
-        Raise(F.Maintt.Contx, "OnItemClicked", New ToolStripItemClickedEventArgs(item))
-        item.PerformClick()
-    End Sub
-
     Private Shared Function Cell(col As Integer, row As Integer) As String
         Return Convert.ToString(F.Maintt.DataGridView1(col, row).Value)
     End Function
@@ -347,6 +341,12 @@ Public Class TimetableTests
         Assert.Equal({"Teacher is not on staff list", "Room is not on the rooms list"}, Dialogs.Seen)
         Assert.Equal({"6,4 Aqua 0", "6,4 Pink 1", "6,4 White 2"}, marks)
         Assert.True(F.Maittools.Visible)
+    End Sub
+
+    ''' <summary>Picks a context-menu item as a click does: the menu's ItemClicked, then the item's Click.</summary>
+    Private Shared Sub Pick(item As ToolStripItem)
+        Raise(F.Maintt.Contx, "OnItemClicked", New ToolStripItemClickedEventArgs(item))
+        item.PerformClick()
     End Sub
 
     <Fact>
