@@ -6,6 +6,8 @@ Public Class TimeTablerTools
 
     Private Sub TimeTablerTools_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Myfileaction(0)
+        mytxt = ""
+        timetableselected = ""
         Myfileaction(2)
         Myfileaction(14)
         Myfileaction(413)

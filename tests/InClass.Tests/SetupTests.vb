@@ -131,8 +131,8 @@ Public Class SetupTests
         TestEnv.Fresh()
         Sample()
         Put("2,1,MAT R01 KL" & vbCrLf, "T1", "TimeTable2.txt")
-        timetableselected = "T1"
         F.TimeTablerTools.Show()
+        F.TimeTablerTools.ListBox1.SelectedItem = "T1"
         F.TStaff.Show()
         F.TStaff.TextBox3.Text = " "
         F.TStaff.Button1.PerformClick()
@@ -312,4 +312,29 @@ Public Class SetupTests
         Assert.Equal("8:45 T 50|9:35 T 50|10:25 N 20|10:45 T 50|", Read("T1", "Times.txt"))
         Assert.EndsWith(",8:30,750", Read("T1", "Init.txt"))
     End Sub
+
+    <Fact>
+    Public Sub Tools_start_with_none_chosen_and_classes_saves_only_the_allotment()
+        TestEnv.Fresh()
+        Sample()
+        timetableselected = "Current" ' as a Daily organiser session leaves it
+        Dim tools = F.TimeTablerTools
+        tools.Show()
+        tools.Button12.PerformClick()
+        Assert.Contains("Please select a timetable first.", Dialogs.Seen)
+        tools.ListBox1.SelectedItem = "T1"
+        tools.Button12.PerformClick()
+        Dim c = F.TClasses
+        c.ListBox1.SelectedItem = "7A"
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.ListBox1, {EventArgs.Empty})
+        For Each lesson In {"MAT 5", "ENG 4"}
+            c.ListBox2.SelectedItem = c.ListBox2.Items.Cast(Of ListItemWithData).First(Function(i) i.Display = lesson.Split(" "c)(0))
+            c.NumericUpDown1.Value = CInt(lesson.Split(" "c)(1))
+            c.Button6.PerformClick()
+        Next
+        Assert.Equal({"9", "9", "15"}, {c.Label9.Text, c.Label8.Text, c.Label13.Text})
+        c.Button1.PerformClick()
+        Assert.Equal("7A,9,MAT 5,ENG 4", Read("T1", "Classes.txt"))
+    End Sub
+
 End Class

@@ -96,7 +96,8 @@ Public Class TimetableTests
         Assert.Contains("Save the timetable before closing?", Dialogs.Seen)
         Assert.True(F.TimeTablerTools.Visible)
         Assert.False(F.Maintt.Visible)
-        F.Maintt.Show()
+        F.TimeTablerTools.ListBox1.SelectedItem = "T1"
+        F.TimeTablerTools.Button16.PerformClick()
         Assert.Equal("MAT R02 KL", Cell(4, 4))
         Assert.Equal("MAT R01 JS", Cell(1, 2))
     End Sub
