@@ -30,6 +30,7 @@ Partial Class TForms
         Me.Button3 = New System.Windows.Forms.Button()
         Me.Button4 = New System.Windows.Forms.Button()
         Me.Button5 = New System.Windows.Forms.Button()
+        Me.Button6 = New System.Windows.Forms.Button()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.SuspendLayout()
         '
@@ -102,6 +103,15 @@ Partial Class TForms
         Me.Button5.Text = "Exit"
         Me.Button5.UseVisualStyleBackColor = True
         '
+        'Button6
+        '
+        Me.Button6.Location = New System.Drawing.Point(175, 182)
+        Me.Button6.Name = "Button6"
+        Me.Button6.Size = New System.Drawing.Size(140, 26)
+        Me.Button6.TabIndex = 9
+        Me.Button6.Text = "Copy for staff"
+        Me.Button6.UseVisualStyleBackColor = True
+        '
         'Label2
         '
         Me.Label2.Location = New System.Drawing.Point(12, 245)
@@ -115,6 +125,7 @@ Partial Class TForms
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ClientSize = New System.Drawing.Size(327, 284)
+        Me.Controls.Add(Me.Button6)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Button5)
         Me.Controls.Add(Me.Button4)
@@ -140,5 +151,6 @@ Partial Class TForms
     Friend WithEvents Button3 As Button
     Friend WithEvents Button4 As Button
     Friend WithEvents Button5 As Button
+    Friend WithEvents Button6 As Button
     Friend WithEvents Label2 As Label
 End Class

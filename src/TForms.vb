@@ -56,6 +56,10 @@ Public Class TForms
         ListBox1.SelectedIndex = index + steps
     End Sub
 
+    Private Sub CopyForStaff_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        Myfileaction(1041)
+    End Sub
+
     Private Sub Exit_Click(sender As Object, e As EventArgs) Handles Button5.Click
         Me.Close()
         TimeTablerTools.Show()

@@ -337,4 +337,16 @@ Public Class SetupTests
         Assert.Equal("7A,9,MAT 5,ENG 4", Read("T1", "Classes.txt"))
     End Sub
 
+    <Fact>
+    Public Sub Forms_copy_for_staff_puts_the_current_forms_into_the_timetable()
+        TestEnv.Fresh()
+        Sample()
+        Dim tools = F.TimeTablerTools
+        tools.Show()
+        tools.ListBox1.SelectedItem = "T1"
+        tools.Button6.PerformClick()
+        tools.Button11.PerformClick()
+        F.TForms.Button6.PerformClick()
+        Assert.Equal("7A,7B,8A,", Read("T1", "Forms.txt"))
+    End Sub
 End Class
