@@ -582,9 +582,8 @@ Module FileAction
             Case 1041 '!copy for staff
                 If Len(timetableselected) = 0 Then Exit Sub
                 If timetableselected = "Current" Then Exit Sub
-                ' CopyFile without an overwrite argument throws if Forms.txt already exists in the
-                ' timetable folder. An empty name and Current are refused above.
-                My.Computer.FileSystem.CopyFile(mypath & "\" & constfoldername & "\Current\Forms.txt", mypath & "\" & constfoldername & "\" & timetableselected & "\Forms.txt")
+                ' A Forms.txt already in the timetable folder is overwritten. An empty name and Current are refused above.
+                My.Computer.FileSystem.CopyFile(mypath & "\" & constfoldername & "\Current\Forms.txt", mypath & "\" & constfoldername & "\" & timetableselected & "\Forms.txt", True)
                 ' Case 104 then refreshes the form list from Globals\Forms.txt.
                 Myfileaction(104)
 

@@ -347,5 +347,8 @@ Public Class SetupTests
         tools.Button11.PerformClick()
         F.TForms.Button6.PerformClick()
         Assert.Equal("7A,7B,8A,", Read("T1", "Forms.txt"))
+        ' A second copy overwrites the first.
+        F.TForms.Button6.PerformClick()
+        Assert.Equal("7A,7B,8A,", Read("T1", "Forms.txt"))
     End Sub
 End Class
