@@ -190,6 +190,9 @@ Public Class AllotOrg
         ' Teachers recorded absent for this day and period are not free either
         Dim absfile As String = Path.Combine(mypath, constfoldername, "Globals", daylyorg, DateTimePicker1.Value.DayOfYear & "A.txt")
         If myflag = 1 AndAlso File.Exists(absfile) Then usedList.AddRange(File.ReadAllLines(absfile).Select(Function(l) l.Trim().Split(" "c)).Where(Function(a) a.Length >= 3 AndAlso a(0) = mycols(0) AndAlso a(2) = mycols(1)).Select(Function(a) a(1)))
+        ' Nor are those recorded unavailable then ("ID row,col,day,period ..." in Unavailable.txt)
+        Dim unavfile As String = Path.Combine(mypath, constfoldername, "Globals", "Unavailable.txt")
+        If myflag = 1 AndAlso File.Exists(unavfile) Then usedList.AddRange(File.ReadAllLines(unavfile).Select(Function(l) l.Trim().Split(" "c)).Where(Function(a) a.Skip(1).Any(Function(x) x.Split(","c).Length >= 4 AndAlso x.Split(","c)(2) = mycols(0) AndAlso x.Split(","c)(3) = mycols(1))).Select(Function(a) a(0)))
 
         ' Final display in ListBox3
         ListBox3.Items.Clear()

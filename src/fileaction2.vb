@@ -141,15 +141,15 @@ Module fileaction2
                 File.WriteAllLines(Path.Combine(dayfolder, doy & "C.txt"), coverlines)
 
             Case 35
-                ' AllotOrg: the lessons the absences of the day in mytxt leave, as
-                ' "Day Period Teacher Form"
+                ' AllotOrg: the lessons the absences of the day in mytxt leave with no replacement
+                ' named ("->XY"), as "Day Period Teacher Form"
                 AllotOrg.ListBox1.Items.Clear()
                 Dim allotfile As String = Path.Combine(mypath, constfoldername, "Globals", daylyorg, mytxt & "A.txt")
                 If File.Exists(allotfile) Then
                     Dim grid As DataGridView = Maintt.DataGridView1
                     For Each line As String In File.ReadAllLines(allotfile)
                         Dim parts() As String = Trim(line).Split(" "c)
-                        If parts.Length < 3 Then Continue For
+                        If parts.Length < 3 OrElse (parts.Length > 3 AndAlso parts(3).Replace("->", "") <> "") Then Continue For
                         For col As Integer = 1 To grid.ColumnCount - 1
                             If Convert.ToString(grid.Item(col, 0).Value) <> parts(0) OrElse Convert.ToString(grid.Item(col, 1).Value).Split(" "c)(0) <> parts(2) Then Continue For
                             For row As Integer = 2 To grid.RowCount - 1

@@ -80,11 +80,16 @@ Public Class DailyTests
         Assert.Equal(Day, d.ComboBox1.Text)
         Assert.Equal({"8:45", "9:35"}, d.ListBox2.Items.Cast(Of String))
         Record("JS", "KL", "8:45")
-        Assert.Equal({$"{Day} JS 8:45 ->KL"}, File.ReadAllLines(DayFile(Doy & "A.txt")))
-        Assert.Equal({$"{Day} JS 8:45 ->KL"}, d.ListBox3.Items.Cast(Of String))
-        Assert.Equal({$"{Day},JS,8:45,Absent,KL", $"{Day},9:35,CD,Unavailable"}, d.ListBox4.Items.Cast(Of String))
+        Record("JS", "", "9:35")
+        Assert.Equal({$"{Day} JS 8:45 ->KL", $"{Day} JS 9:35"}, File.ReadAllLines(DayFile(Doy & "A.txt")))
+        Assert.Equal({$"{Day} JS 8:45 ->KL", $"{Day} JS 9:35"}, d.ListBox3.Items.Cast(Of String))
+        Assert.Equal({$"{Day},JS,8:45,Absent,KL", $"{Day},JS,9:35,Absent,", $"{Day},9:35,CD,Unavailable"}, d.ListBox4.Items.Cast(Of String))
         Dim a = OpenCover()
-        Assert.Equal({$"{Day} 8:45 JS 7A"}, a.ListBox1.Items.Cast(Of String))
+        ' KL replaces JS at 8:45, so 9:35 alone is to cover; CD, free then, is unavailable.
+        Assert.Equal({$"{Day} 9:35 JS 7A"}, a.ListBox1.Items.Cast(Of String))
+        Mouse(a.ListBox1, "OnMouseClick", 0)
+        a.Button6.PerformClick()
+        Assert.Equal({"KL"}, a.ListBox3.Items.Cast(Of String).Select(Function(s) s.Substring(0, 2)))
     End Sub
 
     <Fact>
