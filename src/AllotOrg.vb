@@ -276,7 +276,7 @@ Public Class AllotOrg
                 ListBox2.Items.Add(toCover & " Covered by:  " & strRoom)
             End If
         End If
-        Call Addtocoverfile(CStr(dayOfYear), currentteacher)
+        If myflag = 1 Then Call Addtocoverfile(CStr(dayOfYear), currentteacher)
         ' Removing the lesson from ListBox1 keeps it from being covered twice. Undoing in ListBox2
         ' adds it back.
         ListBox1.Items.Remove(ListBox1.SelectedItem)
@@ -315,8 +315,7 @@ Public Class AllotOrg
         Dim strCoverFile As String
         strCoverFile = If(File.Exists(CoverFilePath), My.Computer.FileSystem.ReadAllText(CoverFilePath), "")
         If strCoverFile.Contains(writestr1) Then
-            strCoverFile = strCoverFile.Replace(writestr1, "")
-            My.Computer.FileSystem.WriteAllText(CoverFilePath, strCoverFile, False)
+            File.WriteAllLines(CoverFilePath, File.ReadAllLines(CoverFilePath).Where(Function(l) Not l.Contains(writestr1)))
         End If
 
         ' remove from merge file

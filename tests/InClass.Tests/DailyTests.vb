@@ -14,7 +14,7 @@ Public Class DailyTests
         Directory.CreateDirectory(TestEnv.Work("Current"))
         File.WriteAllText(TestEnv.Work("Globals", "Forms.txt"), "7A,7B")
         File.WriteAllLines(TestEnv.Work("Globals", "Staff.txt"), {"Brown,Anna,AB,100,ENG", "Davis,Carl,CD,80,SCI", "Lee,Kim,KL,50,MAT", "Smith,John,JS,80,MAT"})
-        File.WriteAllLines(TestEnv.Work("Globals", "Rooms.txt"), {"R01,Room 1", "R02,Room 2"})
+        File.WriteAllLines(TestEnv.Work("Globals", "Rooms.txt"), {"R01,Room 1", "R02,Room 2", "R03,Room 3"})
         File.WriteAllText(TestEnv.Work("Current", "Init.txt"), "7,6,1500," & String.Join(",", Days) & ",,,,,,,,8:30,1250")
         File.WriteAllText(TestEnv.Work("Current", "Times.txt"), "8:45 T 50|9:35 T 50|")
         Dim c As Integer = 1 + 2 * Date.Now.DayOfWeek
@@ -123,17 +123,23 @@ Public Class DailyTests
         OpenDaily()
         Record("JS", "", "8:45", "9:35")
         Dim a = OpenCover()
-        Cover(a, $"{Day} 8:45 JS 7A", "KL")
-        ' KL covers today already, so CD takes the second lesson.
         Cover(a, $"{Day} 9:35 JS 7A", "CD")
+        ' KL, picked last, is the cover undone below.
+        Cover(a, $"{Day} 8:45 JS 7A", "KL")
         a.Button4.PerformClick()
         Mouse(a.ListBox2, "OnMouseDoubleClick", a.ListBox2.Items.IndexOf($"{Day} 8:45 JS 7A Covered by:  KL"))
         Assert.Equal({$"{Day} 8:45 JS 7A"}, a.ListBox1.Items.Cast(Of String))
         Assert.Equal("0"c, Flag("KL"))
         Assert.Equal("1"c, Flag("CD"))
         Dim kept = $"{Doy} {Day} 9:35 JS 7A Covered by:  CD"
-        Assert.Contains(kept, File.ReadAllText(DayFile(Doy & "C.txt")))
-        Assert.DoesNotContain("KL", File.ReadAllText(DayFile(Doy & "C.txt")))
+        Assert.Equal({kept}, File.ReadAllLines(DayFile(Doy & "C.txt")))
+        Assert.Equal({kept}, File.ReadAllLines(DayFile("merge.txt")))
+        ' A room cover flags no one, though KL was the last teacher picked; choosing it merges again.
+        Mouse(a.ListBox1, "OnMouseClick", 0)
+        a.Button2.PerformClick()
+        Mouse(a.ListBox3, "OnMouseDown", a.ListBox3.Items.IndexOf("R03,Room 3"))
+        Assert.Contains($"{Day} 8:45 JS 7A Covered by:  R03", a.ListBox2.Items.Cast(Of String))
+        Assert.Equal("0"c, Flag("KL"))
         Assert.Equal({kept}, File.ReadAllLines(DayFile("merge.txt")))
     End Sub
 
