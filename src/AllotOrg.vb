@@ -190,6 +190,9 @@ Public Class AllotOrg
         ' Teachers recorded absent for this day and period are not free either
         Dim absfile As String = Path.Combine(mypath, constfoldername, "Globals", daylyorg, DateTimePicker1.Value.DayOfYear & "A.txt")
         If myflag = 1 AndAlso File.Exists(absfile) Then usedList.AddRange(File.ReadAllLines(absfile).Select(Function(l) l.Trim().Split(" "c)).Where(Function(a) a.Length >= 3 AndAlso a(0) = mycols(0) AndAlso a(2) = mycols(1)).Select(Function(a) a(1)))
+        ' Nor are those recorded unavailable then ("ID row,col,day,period ..." in Unavailable.txt)
+        Dim unavfile As String = Path.Combine(mypath, constfoldername, "Globals", "Unavailable.txt")
+        If myflag = 1 AndAlso File.Exists(unavfile) Then usedList.AddRange(File.ReadAllLines(unavfile).Select(Function(l) l.Trim().Split(" "c)).Where(Function(a) a.Skip(1).Any(Function(x) x.Split(","c).Length >= 4 AndAlso x.Split(","c)(2) = mycols(0) AndAlso x.Split(","c)(3) = mycols(1))).Select(Function(a) a(0)))
 
         ' Final display in ListBox3
         ListBox3.Items.Clear()
@@ -273,7 +276,7 @@ Public Class AllotOrg
                 ListBox2.Items.Add(toCover & " Covered by:  " & strRoom)
             End If
         End If
-        Call Addtocoverfile(CStr(dayOfYear), currentteacher)
+        If myflag = 1 Then Call Addtocoverfile(CStr(dayOfYear), currentteacher)
         ' Removing the lesson from ListBox1 keeps it from being covered twice. Undoing in ListBox2
         ' adds it back.
         ListBox1.Items.Remove(ListBox1.SelectedItem)
@@ -312,8 +315,7 @@ Public Class AllotOrg
         Dim strCoverFile As String
         strCoverFile = If(File.Exists(CoverFilePath), My.Computer.FileSystem.ReadAllText(CoverFilePath), "")
         If strCoverFile.Contains(writestr1) Then
-            strCoverFile = strCoverFile.Replace(writestr1, "")
-            My.Computer.FileSystem.WriteAllText(CoverFilePath, strCoverFile, False)
+            File.WriteAllLines(CoverFilePath, File.ReadAllLines(CoverFilePath).Where(Function(l) Not l.Contains(writestr1)))
         End If
 
         ' remove from merge file
