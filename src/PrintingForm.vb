@@ -1233,9 +1233,10 @@ Public Class PrintingForm
     End Sub
     Private Sub PrintPreviewDialog1_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles PrintPreviewDialog1.Closing
         ' Closing the preview restarts the job count used by EndPrint. Mono's preview leaves its
-        ' own controller on the document, so the usual printing one is put back for direct prints.
+        ' own controller on the document, so the usual printing one is put back for direct prints;
+        ' Mono's next preview puts in its own only when this is no PrintControllerWithStatusDialog.
         printCount = 0
-        PrintDocument1.PrintController = New PrintControllerWithStatusDialog(New StandardPrintController())
+        PrintDocument1.PrintController = New StandardPrintController()
     End Sub
 
     ''' <summary>
