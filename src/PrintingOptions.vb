@@ -501,6 +501,8 @@ Public Class PrintingOptions
                                         val3 = DataGridView1.Item(c, r2).Value
                                         val3 = cellText.Replace("|", vbCrLf)
                                         DataGridView1.Item(c, r).Value = val3
+                                        ' Mono sizes rows only as AutoSizeRowsMode changes: fit this one to its lines.
+                                        DataGridView1.AutoResizeRow(r)
                                     End If
                                 End If
                             Next
