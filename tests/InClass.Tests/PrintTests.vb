@@ -299,4 +299,35 @@ Public Class PrintTests
         Assert.False(IsLicensed())
         Assert.Contains(DateTime.Now.ToString("yyyy-MM-dd"), text)
     End Sub
+
+    ''' <summary>Each preview of one opening of the Print menu draws its pages as a preview, printing nothing.</summary>
+    <Fact>
+    Public Sub A_second_preview_in_the_same_print_menu_shows_its_pages()
+        Fixture()
+        Dim previewed As New List(Of Boolean)
+        Dim kind As PrintPageEventHandler = Sub(s, e) previewed.Add(PF.PrintDocument1.PrintController.IsPreview)
+        AddHandler PF.PrintDocument1.PrintPage, kind
+        For n As Integer = 1 To 2
+            ClosePreviewSoon()
+            PF.Button18.PerformClick()
+        Next
+        RemoveHandler PF.PrintDocument1.PrintPage, kind
+        Assert.Equal({True, True}, previewed)
+        Assert.Empty(Dialogs.Seen)
+    End Sub
+
+    <Fact>
+    Public Sub Daily_timetable_prints_every_line_of_a_block_within_its_row()
+        Fixture()
+        PF.Button1.PerformClick()
+        PO.ListBox1.SelectedItem = "Tuesday"
+        PO.DataGridView1.Refresh()
+        Dim lines As Integer = 0
+        Dim measure As PrintPageEventHandler = Sub(s, e) e.Graphics.MeasureString(CStr(PO.DataGridView1(1, 2).Value), PO.DataGridView1.Font,
+            New SizeF(PO.DataGridView1.Columns(1).Width, PO.DataGridView1.Rows(2).Height), StringFormat.GenericDefault, 0, lines)
+        AddHandler PF.PrintDocument1.PrintPage, measure
+        Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PO.Button1.PerformClick()))
+        RemoveHandler PF.PrintDocument1.PrintPage, measure
+        Assert.Equal(3, lines)
+    End Sub
 End Class
