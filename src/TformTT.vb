@@ -8,6 +8,7 @@ Public Class TformTT
     Public Property FirstDisplayedScrollingRowIndex As Integer
     Public greenRows As New List(Of Integer)
     Public greenCols As New List(Of Integer)
+    Private rightPress As Boolean
 
     'Now this is the form that displays the structure of a form for the year heads 
     'They are then able to edit the structure themselves or change the structure to temporarily reflect what will be the final structure. 
@@ -216,6 +217,13 @@ Public Class TformTT
         Tnotes.TopMost = True
     End Sub
     ''' <summary>
+    ''' Mono raises CellClick on the press of any button, Windows only for the left one: a right
+    ''' press is noted so that it reaches only the removal below.
+    ''' </summary>
+    Private Sub DataGridView1_CellMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseDown
+        rightPress = e.Button = Windows.Forms.MouseButtons.Right
+    End Sub
+    ''' <summary>
     ''' A right-click removes the lesson or block in the clicked slot and gives one lesson back to
     ''' the count in Label4.
     ''' </summary>
@@ -421,6 +429,7 @@ Public Class TformTT
         Dim newValue As Integer
         Dim thisRow As Integer
         Dim thisCell As Integer
+        If rightPress Then Exit Sub
         'We are now saying if the column has not been previously clicked....
         ' Mono raises CellClick before it moves the selection, so SelectedCells below would still
         ' hold the cell selected before.

@@ -58,10 +58,11 @@ Public Class TimetableTests
     End Sub
 
     ''' <summary>Presses the mouse on a grid cell as a user does; Mono raises CellClick on the press.</summary>
-    Private Shared Sub PressCell(grid As DataGridView, col As Integer, row As Integer)
+    Private Shared Sub PressCell(grid As DataGridView, col As Integer, row As Integer, Optional button As MouseButtons = MouseButtons.Left)
         Dim r = grid.GetCellDisplayRectangle(col, row, False)
-        Raise(grid, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, r.X + 5, r.Y + 5, 0))
-        Raise(grid, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, r.X + 5, r.Y + 5, 0))
+        For Each m In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            Raise(grid, m, New MouseEventArgs(button, 1, r.X + 5, r.Y + 5, 0))
+        Next
     End Sub
 
     Private Shared Function Cell(col As Integer, row As Integer) As String
@@ -319,5 +320,32 @@ Public Class TimetableTests
         F.Tnotes.Button2.PerformClick()
         F.Tnotes.Show()
         Assert.Equal("Year 7 camp in week 3", F.Tnotes.TextBox1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Right_click_in_the_form_editor_removes_a_block_lesson_and_a_lesson()
+        Sample()
+        ClickMain(0, 2)
+        F.Maittools.Button1.PerformClick()
+        Dim grid = F.TformTT.DataGridView1
+        PressCell(grid, 2, 1, MouseButtons.Right)
+        ' A left click on a taken slot refuses it; a right click on it then removes the lesson.
+        PressCell(grid, 1, 1)
+        PressCell(grid, 1, 1, MouseButtons.Right)
+        PressCell(grid, 3, 4, MouseButtons.Right)
+        Assert.Single(Dialogs.Seen, "Timeslot is taken")
+        Assert.Equal("", CStr(grid(1, 1).Value))
+        Assert.Equal({"*BLK1 3", "ENG 3", "MAT 4", "STU 1"}, F.Tformttools.ListBox1.Items.Cast(Of String)())
+        Assert.Equal("", Cell(5, 2))
+        Assert.Equal("", Cell(5, 3))
+    End Sub
+        replace(1, F.Maintt.ChangeRoomToolStripMenuItem, "LAB")
+        replace(2, F.Maintt.ChangeTeacherToolStripMenuItem, "KL")
+        PressCell(grid, 4, 4)
+        F.Maittools.Button4.PerformClick()
+        Assert.Equal({"MAT LAB JS", "ENG R02 KL", "SCI LAB CD"}, {Cell(1, 2), Cell(2, 2), Cell(1, 4)})
+        Dim saved = IO.File.ReadAllLines(Path.Combine(t, "TimeTable2.txt"))
+        Assert.Contains("2,1,MAT LAB JS", saved)
+        Assert.Contains("2,2,ENG R02 KL", saved)
     End Sub
 End Class
