@@ -126,8 +126,8 @@ Module Mconstr
                     If String.IsNullOrWhiteSpace(lesson) Then lesson = " "
                     Dim localcls As String = CStr(Maintt.DataGridView1.Item(0, iiii).Value)
                     If Left(lesson, 1) = "*" Then
-                        ' This works the same way as the teacher search, but matches the room.
-                        If lesson.Contains(" " & grabbeditem & "|") Then
+                        ' In a block part the room is the word between the subject and the teacher.
+                        If lesson.Contains(" " & grabbeditem & " ") Then
                             Dim needed() As String = lesson.Split(CChar("|"))
                             For jj = 0 To needed.Length - 1
                                 If needed(jj).Contains(grabbeditem) Then

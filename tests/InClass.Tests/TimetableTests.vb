@@ -339,6 +339,19 @@ Public Class TimetableTests
         Assert.Equal("", Cell(5, 2))
         Assert.Equal("", Cell(5, 3))
     End Sub
+
+    <Fact>
+    Public Sub Room_timetable_holds_the_block_lesson()
+        Sample()
+        ClickMain(0, 2)
+        F.Maittools.Button1.PerformClick()
+        F.Tformttools.Button3.PerformClick()
+        F.Flexible.ListBox2.SelectedItem = "R01,Room 1"
+        Raise(F.Flexible.ListBox2, "OnClick", EventArgs.Empty)
+        Assert.Equal("8A SCI CD", CStr(F.Staffttable.DataGridView1(1, 1).Value))
+        Assert.Equal("7B MAT R01", CStr(F.Staffttable.DataGridView1(2, 1).Value))
+        Assert.Equal("7A MAT", CStr(F.Staffttable.DataGridView1(2, 2).Value))
+    End Sub
         replace(1, F.Maintt.ChangeRoomToolStripMenuItem, "LAB")
         replace(2, F.Maintt.ChangeTeacherToolStripMenuItem, "KL")
         PressCell(grid, 4, 4)
