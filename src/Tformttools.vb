@@ -244,11 +244,9 @@ Public Class Tformttools
                             TformTT.DataGridView1(k, j).Value = ""
                             For m = 1 To r
                                 For l = 1 To n
-                                    ' Only the first five characters of the master cell are
-                                    ' compared. A five-letter token such as "Study" matches any
-                                    ' cell starting with it, while a shorter token must equal the
-                                    ' whole cell.
-                                    If bubb(0) = Mid(Maintt.DataGridView1(m, l).Value, 1, 5) Then
+                                    ' A block ("*NAME", five characters) is also cleared from the
+                                    ' other member forms' rows; a lesson stays in its own row.
+                                    If str.StartsWith("*") AndAlso bubb(0) = Mid(Maintt.DataGridView1(m, l).Value, 1, 5) Then
                                         Maintt.DataGridView1(m, l).Value = ""
                                     End If
                                 Next

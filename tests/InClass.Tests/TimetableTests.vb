@@ -352,6 +352,25 @@ Public Class TimetableTests
         Assert.Equal("7B MAT R01", CStr(F.Staffttable.DataGridView1(2, 1).Value))
         Assert.Equal("7A MAT", CStr(F.Staffttable.DataGridView1(2, 2).Value))
     End Sub
+
+    <Fact>
+    Public Sub Wiping_a_form_s_study_periods_or_all_its_subjects_leaves_the_other_forms()
+        Sample()
+        F.Maintt.DataGridView1(9, 2).Value = "Study R03"
+        ClickMain(0, 2)
+        F.Maittools.Button1.PerformClick()
+        ClickList(F.Tformttools.ListBox1, "STU")
+        F.Tformttools.Button2.PerformClick()
+        F.TformTT.Button1.PerformClick()
+        Assert.Equal("", Cell(9, 2))
+        Assert.Equal("Study R02", Cell(6, 3))
+        ' Wipe All empties the form and takes its block out of the other member forms too.
+        F.Tformttools.Button4.PerformClick()
+        Assert.Equal({"*BLK1 3", "ENG 4", "MAT 5", "STU 1"}, F.Tformttools.ListBox1.Items.Cast(Of String)())
+        F.TformTT.Button1.PerformClick()
+        Assert.Equal({"", "", "", ""}, {Cell(1, 2), Cell(2, 2), Cell(5, 2), Cell(5, 3)})
+        Assert.Equal({"ENG R02 AB", "Study R02"}, {Cell(1, 3), Cell(6, 3)})
+    End Sub
         replace(1, F.Maintt.ChangeRoomToolStripMenuItem, "LAB")
         replace(2, F.Maintt.ChangeTeacherToolStripMenuItem, "KL")
         PressCell(grid, 4, 4)
