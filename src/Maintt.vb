@@ -212,6 +212,7 @@ Public Class Maintt
                     If col1 = 0 Then
                         ' Clicking the form column selects that form by its own name. Any other
                         ' column takes the form name from column 0 of the row.
+                        If DataGridView1.SelectedCells.Count = 0 Then GoTo SkipReplaceTeacherBlock
                         formselected = DataGridView1.SelectedCells(0).Value
                     Else
 

@@ -371,6 +371,16 @@ Public Class TimetableTests
         Assert.Equal({"", "", "", ""}, {Cell(1, 2), Cell(2, 2), Cell(5, 2), Cell(5, 3)})
         Assert.Equal({"ENG R02 AB", "Study R02"}, {Cell(1, 3), Cell(6, 3)})
     End Sub
+
+    <Fact>
+    Public Sub Click_on_a_form_name_with_no_cell_selected_is_skipped()
+        Sample()
+        ClickMain(0, 4)
+        ' Opening the form editor clears the selection; a Ctrl+click clears it too.
+        F.Maintt.DataGridView1.ClearSelection()
+        Raise(F.Maintt.DataGridView1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, -1, -1, 0))
+        Assert.Equal("8A", Global.InClass.FileAction.formselected)
+    End Sub
         replace(1, F.Maintt.ChangeRoomToolStripMenuItem, "LAB")
         replace(2, F.Maintt.ChangeTeacherToolStripMenuItem, "KL")
         PressCell(grid, 4, 4)
