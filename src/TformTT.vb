@@ -1146,6 +1146,7 @@ Public Class TformTT
         ' Lets pending paint messages run before the save.
         Application.DoEvents()
         Maittools.Savemytimetable()
+        Myfileaction2(0)
         Myfileaction2(5)
     End Sub
 

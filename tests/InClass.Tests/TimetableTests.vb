@@ -237,7 +237,7 @@ Public Class TimetableTests
 
     <Fact>
     Public Sub Block_placed_on_a_green_slot_fills_every_member_form()
-        Sample()
+        Dim t = Sample()
         F.Maittools.Button4.PerformClick()
         ClickMain(0, 2)
         F.Maittools.Button1.PerformClick()
@@ -278,6 +278,9 @@ Public Class TimetableTests
         closer.Start()
         ClickCell(F.TformTT.DataGridView1, 1, 4)
         Assert.Equal({"CD  SCI", "JS  MAT  ENG", "GYM,Gymnasium", "LAB,Science lab", "R03,Room 3"}, free)
+        ' Committing rewrites the list of timetabled blocks (one line a block) from the grid.
+        F.TformTT.Button1.PerformClick()
+        Assert.Equal({"*BLK1, MAT R01 JS, ENG R02 AB"}, IO.File.ReadAllLines(Path.Combine(t, "TimetabledBlocks.txt")))
     End Sub
 
     <Fact>
