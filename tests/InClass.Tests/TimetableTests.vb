@@ -384,6 +384,21 @@ Public Class TimetableTests
         Raise(F.Maintt.DataGridView1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, -1, -1, 0))
         Assert.Equal("8A", Global.InClass.FileAction.formselected)
     End Sub
+
+    <Fact>
+    Public Sub Single_room_and_teacher_replacement_change_the_clicked_cell()
+        Dim t = Sample()
+        Dim grid = F.Maintt.DataGridView1
+        ' A left then a right click on the cell, as the program's menu wants; Mono would open the
+        ' cell's edit box on the right click.
+        Dim replace = Sub(col As Integer, menu As ToolStripMenuItem, item As String)
+                          PressCell(grid, col, 2)
+                          PressCell(grid, col, 2, MouseButtons.Right)
+                          menu.PerformClick()
+                          ClickList(F.for_teaxcherReplace.ListBox1, item)
+                          F.ReplaceTeacher.Button2.PerformClick()
+                          F.ReplaceTeacher.Button3.PerformClick()
+                      End Sub
         replace(1, F.Maintt.ChangeRoomToolStripMenuItem, "LAB")
         replace(2, F.Maintt.ChangeTeacherToolStripMenuItem, "KL")
         PressCell(grid, 4, 4)
