@@ -58,10 +58,11 @@ Public Class TimetableTests
     End Sub
 
     ''' <summary>Presses the mouse on a grid cell as a user does; Mono raises CellClick on the press.</summary>
-    Private Shared Sub PressCell(grid As DataGridView, col As Integer, row As Integer)
+    Private Shared Sub PressCell(grid As DataGridView, col As Integer, row As Integer, Optional button As MouseButtons = MouseButtons.Left)
         Dim r = grid.GetCellDisplayRectangle(col, row, False)
-        Raise(grid, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, r.X + 5, r.Y + 5, 0))
-        Raise(grid, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, r.X + 5, r.Y + 5, 0))
+        For Each m In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            Raise(grid, m, New MouseEventArgs(button, 1, r.X + 5, r.Y + 5, 0))
+        Next
     End Sub
 
     Private Shared Function Cell(col As Integer, row As Integer) As String
@@ -229,7 +230,7 @@ Public Class TimetableTests
 
     <Fact>
     Public Sub Block_placed_on_a_green_slot_fills_every_member_form()
-        Sample()
+        Dim t = Sample()
         F.Maittools.Button4.PerformClick()
         ClickMain(0, 2)
         F.Maittools.Button1.PerformClick()
@@ -270,6 +271,9 @@ Public Class TimetableTests
         closer.Start()
         ClickCell(F.TformTT.DataGridView1, 1, 4)
         Assert.Equal({"CD  SCI", "JS  MAT  ENG", "GYM,Gymnasium", "LAB,Science lab", "R03,Room 3"}, free)
+        ' Committing rewrites the list of timetabled blocks (one line a block) from the grid.
+        F.TformTT.Button1.PerformClick()
+        Assert.Equal({"*BLK1, MAT R01 JS, ENG R02 AB"}, IO.File.ReadAllLines(Path.Combine(t, "TimetabledBlocks.txt")))
     End Sub
 
     <Fact>
@@ -376,5 +380,89 @@ Public Class TimetableTests
         Assert.Equal("MAT GYM JS", Cell(2, 3))
         Assert.Equal("HIS GYM JS", Cell(5, 4))
         Assert.Equal("MAT R01 JS", Cell(1, 2))
+    End Sub
+
+    <Fact>
+    Public Sub Right_click_in_the_form_editor_removes_a_block_lesson_and_a_lesson()
+        Sample()
+        ClickMain(0, 2)
+        F.Maittools.Button1.PerformClick()
+        Dim grid = F.TformTT.DataGridView1
+        PressCell(grid, 2, 1, MouseButtons.Right)
+        ' A left click on a taken slot refuses it; a right click on it then removes the lesson.
+        PressCell(grid, 1, 1)
+        PressCell(grid, 1, 1, MouseButtons.Right)
+        PressCell(grid, 3, 4, MouseButtons.Right)
+        Assert.Single(Dialogs.Seen, "Timeslot is taken")
+        Assert.Equal("", CStr(grid(1, 1).Value))
+        Assert.Equal({"*BLK1 3", "ENG 3", "MAT 4", "STU 1"}, F.Tformttools.ListBox1.Items.Cast(Of String)())
+        Assert.Equal("", Cell(5, 2))
+        Assert.Equal("", Cell(5, 3))
+    End Sub
+
+    <Fact>
+    Public Sub Room_timetable_holds_the_block_lesson()
+        Sample()
+        ClickMain(0, 2)
+        F.Maittools.Button1.PerformClick()
+        F.Tformttools.Button3.PerformClick()
+        F.Flexible.ListBox2.SelectedItem = "R01,Room 1"
+        Raise(F.Flexible.ListBox2, "OnClick", EventArgs.Empty)
+        Assert.Equal("8A SCI CD", CStr(F.Staffttable.DataGridView1(1, 1).Value))
+        Assert.Equal("7B MAT R01", CStr(F.Staffttable.DataGridView1(2, 1).Value))
+        Assert.Equal("7A MAT", CStr(F.Staffttable.DataGridView1(2, 2).Value))
+    End Sub
+
+    <Fact>
+    Public Sub Wiping_a_form_s_study_periods_or_all_its_subjects_leaves_the_other_forms()
+        Sample()
+        F.Maintt.DataGridView1(9, 2).Value = "Study R03"
+        ClickMain(0, 2)
+        F.Maittools.Button1.PerformClick()
+        ClickList(F.Tformttools.ListBox1, "STU")
+        F.Tformttools.Button2.PerformClick()
+        F.TformTT.Button1.PerformClick()
+        Assert.Equal("", Cell(9, 2))
+        Assert.Equal("Study R02", Cell(6, 3))
+        ' Wipe All empties the form and takes its block out of the other member forms too.
+        F.Tformttools.Button4.PerformClick()
+        Assert.Equal({"*BLK1 3", "ENG 4", "MAT 5", "STU 1"}, F.Tformttools.ListBox1.Items.Cast(Of String)())
+        F.TformTT.Button1.PerformClick()
+        Assert.Equal({"", "", "", ""}, {Cell(1, 2), Cell(2, 2), Cell(5, 2), Cell(5, 3)})
+        Assert.Equal({"ENG R02 AB", "Study R02"}, {Cell(1, 3), Cell(6, 3)})
+    End Sub
+
+    <Fact>
+    Public Sub Click_on_a_form_name_with_no_cell_selected_is_skipped()
+        Sample()
+        ClickMain(0, 4)
+        ' Opening the form editor clears the selection; a Ctrl+click clears it too.
+        F.Maintt.DataGridView1.ClearSelection()
+        Raise(F.Maintt.DataGridView1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, -1, -1, 0))
+        Assert.Equal("8A", Global.InClass.FileAction.formselected)
+    End Sub
+
+    <Fact>
+    Public Sub Single_room_and_teacher_replacement_change_the_clicked_cell()
+        Dim t = Sample()
+        Dim grid = F.Maintt.DataGridView1
+        ' A left then a right click on the cell, as the program's menu wants; Mono would open the
+        ' cell's edit box on the right click.
+        Dim replace = Sub(col As Integer, menu As ToolStripMenuItem, item As String)
+                          PressCell(grid, col, 2)
+                          PressCell(grid, col, 2, MouseButtons.Right)
+                          menu.PerformClick()
+                          ClickList(F.for_teaxcherReplace.ListBox1, item)
+                          F.ReplaceTeacher.Button2.PerformClick()
+                          F.ReplaceTeacher.Button3.PerformClick()
+                      End Sub
+        replace(1, F.Maintt.ChangeRoomToolStripMenuItem, "LAB")
+        replace(2, F.Maintt.ChangeTeacherToolStripMenuItem, "KL")
+        PressCell(grid, 4, 4)
+        F.Maittools.Button4.PerformClick()
+        Assert.Equal({"MAT LAB JS", "ENG R02 KL", "SCI LAB CD"}, {Cell(1, 2), Cell(2, 2), Cell(1, 4)})
+        Dim saved = IO.File.ReadAllLines(Path.Combine(t, "TimeTable2.txt"))
+        Assert.Contains("2,1,MAT LAB JS", saved)
+        Assert.Contains("2,2,ENG R02 KL", saved)
     End Sub
 End Class
