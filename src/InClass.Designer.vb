@@ -98,6 +98,7 @@ Partial Class InClass
         Me.Name = "InClass"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "InClass"
+        Me.TopMost = True
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -1,6 +1,8 @@
 ''' <summary>
 ''' The main window: the Timetabler and Daily organiser roles, each behind a name and password
-''' checked by Wishlist (the first ones given are registered, later ones must match).
+''' checked by Wishlist (the first ones given are registered, later ones must match). It is TopMost
+''' because Mono gives a message box the main form's TopMost, not the active window's as Windows does:
+''' so the boxes show over the TopMost tool windows.
 ''' </summary>
 Public Class InClass
 
