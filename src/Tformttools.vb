@@ -136,6 +136,8 @@ Public Class Tformttools
                 TTblocktabler.ListBox4.Items.Clear()
                 fileaction.Myfileaction(23)
                 fileaction.Myfileaction(2301)
+                ' A block not yet timetabled gets its "--" rows now, not only when the mouse enters.
+                TTblocktabler.InitListBox34()
 
             End If
             ' Cells below the header row holding bracketed text are blanked on every click.

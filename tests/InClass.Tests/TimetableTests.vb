@@ -239,8 +239,9 @@ Public Class TimetableTests
         Assert.True(F.TTblocktabler.Visible)
         Assert.Equal({"7A", "7B"}, F.TTblocktabler.ListBox1.Items.Cast(Of String)())
         Assert.Equal({"ENG", "MAT"}, F.TTblocktabler.ListBox2.Items.Cast(Of String)())
-        ' Entering the window pads the rows; then the teachers and rooms Flexible would put there.
-        Raise(F.TTblocktabler, "OnMouseEnter", EventArgs.Empty)
+        ' The rows come padded, before the mouse enters the window; then the teachers and rooms
+        ' Flexible would put there.
+        Assert.Equal({"--", "--"}, F.TTblocktabler.ListBox3.Items.Cast(Of String)())
         F.TTblocktabler.ListBox3.Items(0) = "AB" : F.TTblocktabler.ListBox4.Items(0) = "R02"
         F.TTblocktabler.ListBox3.Items(1) = "KL" : F.TTblocktabler.ListBox4.Items(1) = "R01"
         F.TTblocktabler.Button1.PerformClick()
