@@ -388,6 +388,8 @@ SkipReplaceTeacherBlock:
     End Sub
 
     Private Sub LoadTeachersToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LoadTeachersToolStripMenuItem.Click
+        ' Set here as the replace items do: Mono raises the menu's ItemClicked after this Click.
+        numIndex = 0
         ChangeMainttSafe("all")
         If for_teaxcherReplace.Visible Then
             for_teaxcherReplace.Close()
@@ -398,6 +400,7 @@ SkipReplaceTeacherBlock:
     End Sub
 
     Private Sub LoadRoomsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LoadRoomsToolStripMenuItem.Click
+        numIndex = 1
         ChangeMainttSafe("all")
         If for_teaxcherReplace.Visible Then
             for_teaxcherReplace.Close()

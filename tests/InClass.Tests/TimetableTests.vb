@@ -349,20 +349,14 @@ Public Class TimetableTests
         Assert.True(F.Maittools.Visible)
     End Sub
 
-    ''' <summary>Picks a context-menu item as a click does: the menu's ItemClicked, then the item's Click.</summary>
-    Private Shared Sub Pick(item As ToolStripItem)
-        Raise(F.Maintt.Contx, "OnItemClicked", New ToolStripItemClickedEventArgs(item))
-        item.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub Distribution_turns_a_teachers_or_a_rooms_lessons_green()
         Sample()
         Dim green = Function() Enumerable.Range(1, 20).SelectMany(Function(c) Enumerable.Range(2, 3).Where(Function(r) F.Maintt.DataGridView1(c, r).Style.BackColor = Color.LightGreen).Select(Function(r) c & "," & r)).ToArray()
-        Pick(F.Maintt.LoadTeachersToolStripMenuItem)
+        F.Maintt.LoadTeachersToolStripMenuItem.PerformClick()
         ClickList(F.for_teaxcherReplace.ListBox1, "JS")
         Assert.Equal({"1,2", "2,2", "2,3", "5,2", "5,3", "5,4"}, green())
-        Pick(F.Maintt.LoadRoomsToolStripMenuItem)
+        F.Maintt.LoadRoomsToolStripMenuItem.PerformClick()
         ClickList(F.for_teaxcherReplace.ListBox1, "R03")
         Assert.Equal({"2,3", "5,4"}, green())
     End Sub
