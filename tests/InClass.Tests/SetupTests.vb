@@ -112,7 +112,8 @@ Public Class SetupTests
         DoubleClick(F.TStaff.ListBox2, "MAT")
         F.TStaff.Button1.PerformClick()
         Assert.Contains("|Smith,John,JS,80,MAT", Read("Globals", "Staff.txt"))
-        Assert.Contains("JS_", Read("Globals", "CoverHistory.txt"))
+        ' The new history holds the staff already on file too.
+        Assert.Equal({"AB_", "JS_", "KL_"}, Read("Globals", "CoverHistory.txt").Split("|"c).Select(Function(l) l.Substring(0, 3)))
         F.TStaff.ListBox4.SelectedItem = "KL"
         Assert.Equal("Lee", F.TStaff.TextBox1.Text)
         Assert.Equal(50D, F.TStaff.NumericUpDown1.Value)
