@@ -187,9 +187,9 @@ Public Class AllotOrg
             Next
         End If
 
-        ' Teachers recorded absent for this day and period are not free either
+        ' Teachers recorded absent for this day and period, and those named to replace them ("->XY"), are not free either
         Dim absfile As String = Path.Combine(mypath, constfoldername, "Globals", daylyorg, DateTimePicker1.Value.DayOfYear & "A.txt")
-        If myflag = 1 AndAlso File.Exists(absfile) Then usedList.AddRange(File.ReadAllLines(absfile).Select(Function(l) l.Trim().Split(" "c)).Where(Function(a) a.Length >= 3 AndAlso a(0) = mycols(0) AndAlso a(2) = mycols(1)).Select(Function(a) a(1)))
+        If myflag = 1 AndAlso File.Exists(absfile) Then usedList.AddRange(File.ReadAllLines(absfile).Select(Function(l) l.Trim().Split(" "c)).Where(Function(a) a.Length >= 3 AndAlso a(0) = mycols(0) AndAlso a(2) = mycols(1)).SelectMany(Function(a) {a(1), If(a.Length > 3, a(3).Replace("->", ""), "")}))
         ' Nor are those recorded unavailable then ("ID row,col,day,period ..." in Unavailable.txt)
         Dim unavfile As String = Path.Combine(mypath, constfoldername, "Globals", "Unavailable.txt")
         If myflag = 1 AndAlso File.Exists(unavfile) Then usedList.AddRange(File.ReadAllLines(unavfile).Select(Function(l) l.Trim().Split(" "c)).Where(Function(a) a.Skip(1).Any(Function(x) x.Split(","c).Length >= 4 AndAlso x.Split(","c)(2) = mycols(0) AndAlso x.Split(","c)(3) = mycols(1))).Select(Function(a) a(0)))
@@ -397,6 +397,8 @@ Public Class AllotOrg
     End Sub
     Private Sub ListBox4_MouseDown(sender As Object, e As MouseEventArgs) Handles ListBox4.MouseDown
         If ListBox4.Items.Count = 0 Then Exit Sub
+        ' A press below the entries picks no one, as in the teacher list.
+        If ListBox4.IndexFromPoint(e.Location) < 0 Then Exit Sub
         ' Relief cover is accepted only when the picker shows today's day number.
         If Not DateTimePicker1.Value.DayOfYear = dayOfYear Then
             MsgBox("You only may cover absencees on the day of the absence" & vbCrLf & "This prevents absencees are covered by absencees", vbInformation)

@@ -90,6 +90,14 @@ Public Class DailyTests
         Mouse(a.ListBox1, "OnMouseClick", 0)
         a.Button6.PerformClick()
         Assert.Equal({"KL"}, a.ListBox3.Items.Cast(Of String).Select(Function(s) s.Substring(0, 2)))
+        ' Once named to replace AB at 9:35, KL is not free to cover then.
+        a.Close()
+        F.dailyorgCoice.Button1.PerformClick()
+        Record("AB", "KL", "9:35")
+        a = OpenCover()
+        Mouse(a.ListBox1, "OnMouseClick", 0)
+        a.Button6.PerformClick()
+        Assert.Empty(a.ListBox3.Items)
     End Sub
 
     <Fact>
@@ -163,6 +171,10 @@ Public Class DailyTests
         a.Button5.PerformClick()
         Assert.Equal({"REL,Rita Lane"}, a.ListBox4.Items.Cast(Of String))
         Mouse(a.ListBox1, "OnMouseClick", 0)
+        ' A press below the entry, with none picked, covers nothing.
+        a.ListBox4.ClearSelected()
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(a.ListBox4, {New MouseEventArgs(MouseButtons.Left, 1, 5, a.ListBox4.ClientSize.Height - 3, 0)})
+        Assert.Empty(a.ListBox2.Items)
         Mouse(a.ListBox4, "OnMouseDown", 0)
         Dim line = $"{Day} 8:45 JS 7A Covered by:  REL"
         Assert.Equal({line}, a.ListBox2.Items.Cast(Of String))
