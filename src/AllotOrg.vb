@@ -377,6 +377,7 @@ Public Class AllotOrg
     End Sub
     Private Sub Notes_Click(sender As Object, e As EventArgs) Handles Button9.Click
         Tnotes.Show()
+        Tnotes.TopMost = True
     End Sub
     Private Sub Save_Click(sender As Object, e As EventArgs) Handles Button4.Click
         ' With no assignments, Myfileaction2(130) runs instead of the save sequence.

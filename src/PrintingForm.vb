@@ -378,7 +378,7 @@ Public Class PrintingForm
         ' Resets position fields after each job so the next job or the preview's own print starts
         ' from the top.
         If printNum = 1 Then
-            PageNumber = 0
+            PageNumber = 1
             lineNum = 0
             yPos = 0
             i = 0

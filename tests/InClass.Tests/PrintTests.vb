@@ -88,6 +88,8 @@ Public Class PrintTests
         Assert.Equal("*BLK1", PO.DataGridView1(1, 3).Value)
         Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PO.Button1.PerformClick()))
         Assert.Equal("Tuesday", FileAction.dayToPrint)
+        ' The next list print starts at page 1.
+        Assert.Equal(1, GetType(PrintingForm).GetField("PageNumber", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(PF))
         ' After the print every day of the main grid is shown again.
         Assert.True(Global.InClass.My.MyProject.Forms.Maintt.DataGridView1.Columns.Cast(Of DataGridViewColumn)().All(Function(c) c.Visible))
     End Sub
