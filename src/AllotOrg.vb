@@ -192,7 +192,7 @@ Public Class AllotOrg
         If myflag = 1 AndAlso File.Exists(absfile) Then usedList.AddRange(File.ReadAllLines(absfile).Select(Function(l) l.Trim().Split(" "c)).Where(Function(a) a.Length >= 3 AndAlso a(0) = mycols(0) AndAlso a(2) = mycols(1)).SelectMany(Function(a) {a(1), If(a.Length > 3, a(3).Replace("->", ""), "")}))
         ' Nor are those recorded unavailable then ("ID row,col,day,period ..." in Unavailable.txt)
         Dim unavfile As String = Path.Combine(mypath, constfoldername, "Globals", "Unavailable.txt")
-        If myflag = 1 AndAlso File.Exists(unavfile) Then usedList.AddRange(File.ReadAllLines(unavfile).Select(Function(l) l.Trim().Split(" "c)).Where(Function(a) a.Skip(1).Any(Function(x) x.Split(","c).Length >= 4 AndAlso x.Split(","c)(2) = mycols(0) AndAlso x.Split(","c)(3) = mycols(1))).Select(Function(a) a(0)))
+        If myflag = 1 AndAlso File.Exists(unavfile) Then usedList.AddRange(File.ReadAllLines(unavfile).Select(Function(l) l.Trim().Split(" "c)).Where(Function(a) a.Skip(1).Select(Function(x) x.Split(","c)).Any(Function(s) s.Length >= 4 AndAlso s(2) = mycols(0) AndAlso s(3) = mycols(1))).Select(Function(a) a(0)))
 
         ' Final display in ListBox3
         ListBox3.Items.Clear()
@@ -377,7 +377,6 @@ Public Class AllotOrg
     End Sub
     Private Sub Notes_Click(sender As Object, e As EventArgs) Handles Button9.Click
         Tnotes.Show()
-        Tnotes.TopMost = True
     End Sub
     Private Sub Save_Click(sender As Object, e As EventArgs) Handles Button4.Click
         ' With no assignments, Myfileaction2(130) runs instead of the save sequence.

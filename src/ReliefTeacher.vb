@@ -24,7 +24,6 @@ Public Class ReliefTeacher
         Next
         Dim line As String = code & "," & Trim(TextBox2.Text)
         File.AppendAllLines(reliefpath, {line})
-        Mycover(1)
         Addnew(code)
         ListBox1.Items.Add(line)
         TextBox1.Text = ""

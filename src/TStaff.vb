@@ -75,8 +75,6 @@ Public Class TStaff
         If usedfile <> "" Then
             Myfileaction(1200)
         Else
-            ' A missing history is first made from the staff already on file, as the rebuild does.
-            coveraction.Mycover(1)
             coveraction.Addnew(code)
         End If
         ' Mono keeps a typed number out of Value until the box is left for a list, so the shown text is saved.

@@ -66,6 +66,7 @@ Partial Class Tnotes
         Me.Name = "Tnotes"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Notes"
+        Me.TopMost = True
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

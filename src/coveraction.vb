@@ -279,6 +279,8 @@ Module coveraction
     End Sub
     Friend Sub Addnew(id As String)
 
+        ' A missing history is first made from the staff on file, so the new id is not its only line.
+        Mycover(1)
         Dim historypath As String = Path.Combine(mypath, constfoldername, "Globals", "CoverHistory.txt")
         id = id & "_"
 
