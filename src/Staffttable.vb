@@ -83,8 +83,8 @@ Public Class Staffttable
 
 
         For Each cell As DataGridViewCell In DataGridView1.SelectedCells
-            ' Row 0 holds the headers, so it is never marked.
-            If cell.RowIndex > 0 Then
+            ' Row 0 and column 0 hold the headers, so they are never marked.
+            If cell.RowIndex > 0 AndAlso cell.ColumnIndex > 0 Then
                 cell.Value = Button2.Text.Trim
             End If
 
@@ -115,13 +115,16 @@ Public Class Staffttable
 
         For i = fileaction2.TempListC.Count - 1 To 0 Step -1
 
-            If fileaction2.TempListC(i).StartsWith(FileAction.currentteacher) Then
+            If fileaction2.TempListC(i).Split(" "c)(0) = Trim(FileAction.currentteacher) Then
                 'remove from thelist
                 fileaction2.TempListC.RemoveAt(i)
             End If
         Next
         For row = 1 To DataGridView1.RowCount - 1
             For col = 1 To DataGridView1.ColumnCount - 1
+                ' A cell never filled means no teacher or room has been loaded (the room view before a
+                ' room is picked), so there is nothing to save.
+                If DataGridView1.Item(col, row).Value Is Nothing Then Exit Sub
                 If DataGridView1.Item(col, row).Value.ToString <> "" And DataGridView1.Item(col, row).Value.ToString = tem Then
 
                     ''days secrion
@@ -202,8 +205,8 @@ Public Class Staffttable
                         tem1 = Maintt.DataGridView1.Item(col, row).Value.ToString()
                     End If
 
-                    ' Check if the cell contains the teacher's ID
-                    If tem1.Contains(FileAction.currentteacher) Then
+                    ' Check if the cell holds the teacher's (or room's) ID as a whole word
+                    If tem1.Split({" "c, "|"c}, StringSplitOptions.RemoveEmptyEntries).Contains(Trim(FileAction.currentteacher)) Then
                         ' Clear the cell content
                         Maintt.DataGridView1.Item(col, row).Value = ""
                     End If
@@ -262,7 +265,7 @@ Public Class Staffttable
                     Then
                     unavailab = fileaction2.TempListC(collenum).ToString
 
-                    If unavailab.StartsWith(FileAction.currentteacher) Then
+                    If unavailab.Split(" "c)(0) = Trim(FileAction.currentteacher) Then
 
                         Dim numberlist() As String = unavailab.Split(" ")
 

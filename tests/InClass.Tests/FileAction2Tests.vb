@@ -70,8 +70,9 @@ Public Class FileAction2Tests
     Public Sub Unavailability_saved_in_Staffttable_comes_back_after_reopening()
         TestEnv.Fresh()
         Fixture()
-        File.WriteAllLines(TestEnv.Work("Globals", "Unavailable.txt"), {"CD 1,1,Monday,8:45"})
+        File.WriteAllLines(TestEnv.Work("Globals", "Unavailable.txt"), {"CD 1,1,Monday,8:45", "ABC 2,1,Monday,9:35"})
         F.Maintt.Show()
+        F.Maintt.DataGridView1(4, 3).Value = "SCI LAB CD"
         FileAction.selrow = 2
         FileAction.formselected = "7A"
         F.TformTT.Show()
@@ -79,14 +80,27 @@ Public Class FileAction2Tests
         FileAction.currentteacher = "AB"
         F.Staffttable.Show()
         F.Staffttable.DataGridView1.CurrentCell = F.Staffttable.DataGridView1(2, 2)
+        ' The time beside the slot is selected too; it stays the time.
+        F.Staffttable.DataGridView1(0, 2).Selected = True
         F.Staffttable.Button2.PerformClick()
         F.Staffttable.Button3.PerformClick()
-        Assert.Equal({"CD 1,1,Monday,8:45", "AB 2,2,Tuesday,9:35"}, File.ReadAllLines(TestEnv.Work("Globals", "Unavailable.txt")))
+        Assert.Equal({"CD 1,1,Monday,8:45", "ABC 2,1,Monday,9:35", "AB 2,2,Tuesday,9:35"}, File.ReadAllLines(TestEnv.Work("Globals", "Unavailable.txt")))
+        ' CD's lesson in room LAB stays although "LAB" holds "AB".
+        Assert.Equal("SCI LAB CD", CStr(F.Maintt.DataGridView1(4, 3).Value))
         fileaction2.TempListC.Clear()
         F.Staffttable.Close()
         F.Staffttable.Show()
         Assert.Equal("Unavailable", CStr(F.Staffttable.DataGridView1(2, 2).Value))
         Assert.Equal("7A MAT R01", CStr(F.Staffttable.DataGridView1(1, 1).Value))
+        Assert.Equal("", CStr(F.Staffttable.DataGridView1(1, 2).Value))
+        ' Marked and saved in the room view before a room is picked: nothing is saved.
+        F.Staffttable.Close()
+        F.Tformttools.Button3.PerformClick()
+        F.Staffttable.DataGridView1.CurrentCell = F.Staffttable.DataGridView1(1, 1)
+        F.Staffttable.Button2.PerformClick()
+        F.Staffttable.Button3.PerformClick()
+        Assert.Equal("MAT R01 AB", CStr(F.Maintt.DataGridView1(1, 2).Value))
+        Assert.Equal({"CD 1,1,Monday,8:45", "ABC 2,1,Monday,9:35", "AB 2,2,Tuesday,9:35"}, File.ReadAllLines(TestEnv.Work("Globals", "Unavailable.txt")))
         FileAction.generalflag = 0
     End Sub
 
