@@ -54,8 +54,8 @@ Public Class Staffttable
         Maittools.Show()
     End Sub
     Private Sub DataGridView1_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
-        If e.Button = MouseButtons.Right AndAlso Me.DataGridView1.CurrentCell.Value Is "Unavailable" Then
-            Me.DataGridView1.CurrentCell.Value = ""
+        If e.Button = MouseButtons.Right AndAlso CStr(Me.DataGridView1(e.ColumnIndex, e.RowIndex).Value) = "Unavailable" Then
+            Me.DataGridView1(e.ColumnIndex, e.RowIndex).Value = ""
         End If
 
 
@@ -72,8 +72,9 @@ Public Class Staffttable
         ColumnIndex = Me.DataGridView1.CurrentCell.ColumnIndex
 
         tem1 = Label1.Text.Trim()
-        tem1 = " teaid "
-        If (Not (TformTT.DataGridView1.Item(ColumnIndex, RowIndex).Value Is Nothing) AndAlso TformTT.DataGridView1.Item(ColumnIndex, RowIndex).Value.ToString.Contains(tem1)) Then
+        ' The ID must be a whole word of the lesson ("MAT R01 AB" or a block part), so "AT" leaves
+        ' "MAT R01 JS" and an empty ID matches nothing.
+        If (Not (TformTT.DataGridView1.Item(ColumnIndex, RowIndex).Value Is Nothing) AndAlso TformTT.DataGridView1.Item(ColumnIndex, RowIndex).Value.ToString.Split({" "c, "|"c}, StringSplitOptions.RemoveEmptyEntries).Contains(tem1)) Then
             TformTT.DataGridView1.Item(ColumnIndex, RowIndex).Value = "" 'erases self
         End If
         If Label1.Text = "" Then

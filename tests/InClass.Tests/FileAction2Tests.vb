@@ -105,6 +105,24 @@ Public Class FileAction2Tests
     End Sub
 
     <Fact>
+    Public Sub Marking_a_teacher_s_lesson_unavailable_takes_it_from_the_open_form()
+        TestEnv.Fresh()
+        Fixture()
+        F.Maintt.Show()
+        FileAction.selrow = 2
+        FileAction.formselected = "7A"
+        F.TformTT.Show()
+        FileAction.generalflag = 1
+        FileAction.currentteacher = "AB"
+        F.Staffttable.Show()
+        F.Staffttable.DataGridView1.CurrentCell = F.Staffttable.DataGridView1(1, 1)
+        Assert.Equal("MAT R01 AB", CStr(F.TformTT.DataGridView1(1, 1).Value))
+        F.Staffttable.Button2.PerformClick()
+        Assert.Equal("", CStr(F.TformTT.DataGridView1(1, 1).Value))
+        FileAction.generalflag = 0
+    End Sub
+
+    <Fact>
     Public Sub Saving_replaces_only_the_records_of_the_same_id()
         TestEnv.Fresh()
         Directory.CreateDirectory(TestEnv.Work("Globals"))
