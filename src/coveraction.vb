@@ -134,7 +134,12 @@ Module coveraction
                     If Trim(absnot) = Trim(idex4Chars) Then
                         Dim linewithoutnum As String = substringline.Substring(0, substringline.Length - 1)
                         ' Get the last digit (num)
-                        Dim lastdigit As Integer = Integer.Parse(substringline.Substring(substringline.Length - 1))
+                        Dim lastdigit As Integer
+                        ' A line with no day shown ends with the underscore: warned of, as in case 40.
+                        If Not Integer.TryParse(substringline.Substring(substringline.Length - 1), lastdigit) Then
+                            MessageBox.Show("Invalid cover history entry: " & substringline.Substring(substringline.Length - 1), "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            Exit Sub
+                        End If
                         'If current Not >1 then take it away 1. If it is one leave it there
                         If lastdigit > 0 Then lastdigit -= 1 ' if it is zero then don't take anything off. keep it at 0
                         ' Append the updated number back to the substring

@@ -197,6 +197,9 @@ Public Class DailyTests
         Assert.Contains("No data recorded" & vbCrLf & "Use Daily Changes first!", Dialogs.Seen)
         F.dailyorgCoice.Button1.PerformClick()
         Record("JS", "", "8:45", "9:35")
+        ' KL's history line holds no days, so the list shows it ending with the underscore.
+        Dim history = TestEnv.Work("Globals", "CoverHistory.txt")
+        File.WriteAllLines(history, File.ReadAllLines(history).Select(Function(l) If(l.StartsWith("KL_"), "KL_", l)))
         Dim a = OpenCover()
         a.DateTimePicker1.Value = Date.Now.AddDays(-1)
         Assert.Contains("Selected time is in the past" & vbCrLf & "and can't get edited!", Dialogs.Seen)
@@ -204,9 +207,10 @@ Public Class DailyTests
         a.DateTimePicker1.Value = Date.Now
         Cover(a, $"{Day} 8:45 JS 7A", "KL")
         Cover(a, $"{Day} 9:35 JS 7A", "CD")
-        ' Nothing saved yet: undoing one leaves the other.
+        ' Nothing saved yet: undoing one leaves the other. KL's line is warned of, on cover and undo.
         Mouse(a.ListBox2, "OnMouseDoubleClick", 0)
         Assert.Equal(1, a.ListBox2.Items.Count)
+        Assert.Equal(2, Dialogs.Seen.Where(Function(m) m = "Invalid cover history entry: _").Count)
         Assert.False(File.Exists(DayFile(Doy & "C.txt")))
     End Sub
 
