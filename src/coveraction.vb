@@ -336,9 +336,8 @@ Module coveraction
             Dim filePath As String = changelist(firstday)
             Dim lines() As String = File.ReadAllLines(filePath)
             For i As Integer = 0 To lines.Length - 1
-                ' This is a substring match, so every line containing idd anywhere is removed, not
-                ' just the line for that id.
-                If lines(i).Contains(idd) Then
+                ' Only the line of that id goes, not one whose id merely contains it (AB in ABE).
+                If lines(i).StartsWith(idd & "_") Then
                     lines(i) = "" ' Replace with a blank line
                 End If
             Next
@@ -366,7 +365,8 @@ Module coveraction
         If My.Computer.FileSystem.FileExists(unavailpath) Then
             For Each line As String In File.ReadAllLines(unavailpath)
 
-                If Not line.Contains(idd) Then
+                ' The id is the first word; a room LAB keeps its line when teacher AB goes.
+                If line.Trim().Split(" "c)(0) <> idd Then
                     lines.Add(line)
                 End If
 
@@ -408,7 +408,8 @@ Module coveraction
             'if teacher or usedstaff is involved in timetable access should be prohibied and change timetable is to be displayed
 
             For i As Integer = 0 To lines.Length - 1
-                If lines(i).Contains(idd) Then
+                ' The code counts as a word of the cell, so AB is not found in the room LAB.
+                If lines(i).Split(" "c, ","c, "|"c).Contains(idd) Then
                     MsgBox("Teacher is still timetabled. Please remove from timetable!")
                     ' The first matching line stops the scan after sending the user back through
                     ' Button2.

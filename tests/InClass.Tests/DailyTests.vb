@@ -229,4 +229,25 @@ Public Class DailyTests
         ' The relief teacher, not in Staff.txt, keeps a history line and the cover.
         Assert.Equal("1"c, Flag("REL"))
     End Sub
+
+    <Fact>
+    Public Sub Removing_a_teacher_keeps_the_relief_teacher_and_room_whose_codes_hold_theirs()
+        TestEnv.Fresh()
+        WriteTimetable()
+        ' AB is not timetabled, but the room LAB is; the relief teacher ABE has a history line.
+        File.WriteAllLines(TestEnv.Work("Current", "TimeTable2.txt"), {"2,1,MAT R01 JS", "3,1,SCI LAB CD"})
+        File.WriteAllText(TestEnv.Work("Globals", "Subject.txt"), "ENG,ENGLISH,English")
+        File.WriteAllLines(TestEnv.Work("Globals", "Unavailable.txt"), {$"AB 3,2,{Day},9:35", $"LAB 3,2,{Day},9:35"})
+        F.ReliefTeacher.Show()
+        F.ReliefTeacher.TextBox1.Text = "ABE"
+        F.ReliefTeacher.Button1.PerformClick()
+        F.TimeTablerTools.Show()
+        F.TimeTablerTools.ListBox1.SelectedItem = "Current"
+        F.TStaff.Show()
+        F.TStaff.ListBox4.SelectedItem = "AB"
+        F.TStaff.Button3.PerformClick()
+        Assert.DoesNotContain("Teacher is still timetabled. Please remove from timetable!", Dialogs.Seen)
+        Assert.Equal({"ABE_", "CD_", "JS_", "KL_"}, File.ReadAllLines(TestEnv.Work("Globals", "CoverHistory.txt")).Select(Function(l) l.Split("_"c)(0) & "_"))
+        Assert.Equal({$"LAB 3,2,{Day},9:35"}, File.ReadAllLines(TestEnv.Work("Globals", "Unavailable.txt")))
+    End Sub
 End Class
