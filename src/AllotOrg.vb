@@ -327,7 +327,8 @@ Public Class AllotOrg
             ' Walk backwards so RemoveAt does not shift the lines still to be checked.
             For i As Integer = lines.Count - 1 To 0 Step -1
                 Dim lineafile As String = lines(i)
-                If lineafile.Contains(writestr1) Then
+                ' Only today's line: an earlier week's same cover stays.
+                If lineafile = tempWeek & " " & writestr1 Then
                     lines.RemoveAt(i)
                 End If
             Next i

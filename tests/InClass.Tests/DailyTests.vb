@@ -130,6 +130,9 @@ Public Class DailyTests
         WriteTimetable()
         OpenDaily()
         Record("JS", "", "8:45", "9:35")
+        ' KL covered the same lesson a week ago.
+        Dim lastWeek = $"{Doy - 7} {Day} 8:45 JS 7A Covered by:  KL"
+        File.WriteAllLines(DayFile(Doy - 7 & "C.txt"), {lastWeek})
         Dim a = OpenCover()
         Cover(a, $"{Day} 9:35 JS 7A", "CD")
         ' KL, picked last, is the cover undone below.
@@ -141,14 +144,14 @@ Public Class DailyTests
         Assert.Equal("1"c, Flag("CD"))
         Dim kept = $"{Doy} {Day} 9:35 JS 7A Covered by:  CD"
         Assert.Equal({kept}, File.ReadAllLines(DayFile(Doy & "C.txt")))
-        Assert.Equal({kept}, File.ReadAllLines(DayFile("merge.txt")))
+        Assert.Equal({lastWeek, kept}, File.ReadAllLines(DayFile("merge.txt")))
         ' A room cover flags no one, though KL was the last teacher picked; choosing it merges again.
         Mouse(a.ListBox1, "OnMouseClick", 0)
         a.Button2.PerformClick()
         Mouse(a.ListBox3, "OnMouseDown", a.ListBox3.Items.IndexOf("R03,Room 3"))
         Assert.Contains($"{Day} 8:45 JS 7A Covered by:  R03", a.ListBox2.Items.Cast(Of String))
         Assert.Equal("0"c, Flag("KL"))
-        Assert.Equal({kept}, File.ReadAllLines(DayFile("merge.txt")))
+        Assert.Equal({lastWeek, kept}, File.ReadAllLines(DayFile("merge.txt")))
     End Sub
 
     <Fact>
