@@ -420,6 +420,7 @@ Public Class AllotOrg
                 currentteacher = CStr(ListBox4.SelectedItem).Substring(0, 3)
                 changeteacher = currentteacher
                 Mycover(40)
+                Call Addtocoverfile(CStr(dayOfYear), currentteacher)
                 ListBox1.Items.Remove(ListBox1.SelectedItem)
             Else
                 MsgBox("Please select item to cover")

@@ -181,6 +181,7 @@ Public Class DailyTests
         Mouse(a.ListBox4, "OnMouseDown", 0)
         Dim line = $"{Day} 8:45 JS 7A Covered by:  REL"
         Assert.Equal({line}, a.ListBox2.Items.Cast(Of String))
+        Assert.Equal("1"c, Flag("REL"))
         a.Button4.PerformClick()
         Assert.Equal({$"{Doy} {line}"}, File.ReadAllLines(DayFile(Doy & "C.txt")))
         Mouse(a.ListBox2, "OnMouseDoubleClick", 0)
