@@ -188,8 +188,9 @@ Module coveraction
                     newline = String.Join("_", numstring)
 
                     ' The file is re-read on every match, so earlier replacements in this loop are
-                    ' kept. Replace changes every identical copy of the line, not just this one.
-                    File.WriteAllText(Filename, File.ReadAllText(Filename).Replace(line, newline))
+                    ' kept. Every identical copy of the line changes, not just this one, but no line
+                    ' that merely contains it (KL_ in SKL_).
+                    File.WriteAllLines(Filename, File.ReadAllLines(Filename).Select(Function(l) If(l = line, newline, l)))
                 End If
 
             Next
@@ -223,7 +224,7 @@ Module coveraction
                     End If
                     newline = String.Join("_", numstring)
 
-                    File.WriteAllText(Filename, File.ReadAllText(Filename).Replace(line, newline))
+                    File.WriteAllLines(Filename, File.ReadAllLines(Filename).Select(Function(l) If(l = line, newline, l)))
                 End If
 
             Next
@@ -257,17 +258,15 @@ Module coveraction
         Dim mergepath As String = Path.Combine(mypath, constfoldername, "Globals", daylyorg, "merge.txt")
 
 
-        ' Check if file exists and delete it if it does
-        If File.Exists(Filename) Then
-            My.Computer.FileSystem.DeleteFile(Filename)
-            Mycover(1)
-            ' Relief teachers are not in Staff.txt: their lines come back from Relief.txt
-            Dim reliefpath As String = Path.Combine(mypath, constfoldername, "Globals", "Relief.txt")
-            If File.Exists(reliefpath) Then
-                For Each relief As String In File.ReadAllLines(reliefpath)
-                    If Len(Trim(relief)) >= 3 Then Addnew(Trim(relief).Substring(0, 3))
-                Next
-            End If
+        ' Check if file exists and delete it if it does; the history is made anew either way
+        If File.Exists(Filename) Then My.Computer.FileSystem.DeleteFile(Filename)
+        Mycover(1)
+        ' Relief teachers are not in Staff.txt: their lines come back from Relief.txt
+        Dim reliefpath As String = Path.Combine(mypath, constfoldername, "Globals", "Relief.txt")
+        If File.Exists(reliefpath) Then
+            For Each relief As String In File.ReadAllLines(reliefpath)
+                If Len(Trim(relief)) >= 3 Then Addnew(Trim(relief).Substring(0, 3))
+            Next
         End If
         If File.Exists(mergepath) Then
             ' Read the contents of the file into an array
@@ -446,7 +445,7 @@ Module coveraction
                 ' Lines are split on single spaces, so a doubled space shifts the fields. With "->
                 ' X", parts(3) is "->" and the replacement comes out empty.
                 Dim parts As String() = line.Trim().Split(" "c)
-                ' Format: Day Teacher Period -> TeacherReplacing
+                ' Format: Day Teacher Period ->TeacherReplacing, as DailyOrg writes it
                 If parts.Length >= 3 Then
                     Dim day As String = parts(0).Trim()
                     Dim teacher As String = parts(1).Trim()
