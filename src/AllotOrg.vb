@@ -62,8 +62,8 @@ Public Class AllotOrg
         ListBox1.Items.Clear()
         ListBox2.Items.Clear()
         selectedDay = DateTimePicker1.Value.DayOfYear
-        ' The lists are cleared first, so a past date leaves them empty.
-        If selectedDay >= dayOfYear Then
+        ' The lists are cleared first, so a past date, or one of another year, leaves them empty.
+        If DateTimePicker1.Value.Year = Today.Year AndAlso selectedDay >= dayOfYear Then
             DispWeek()
         Else
             MsgBox("Selected time is in the past" & vbCrLf & "and can't get edited!")
