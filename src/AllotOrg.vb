@@ -4,8 +4,8 @@ Public Class AllotOrg
     Friend myflag As Integer = 0
     Dim selectedweek As Integer = 0
     ''' <summary>
-    ''' Fixed when the form is created. Every "today" check compares day-of-year numbers against it,
-    ''' with no year involved.
+    ''' Fixed when the form is created. Every "today" check compares day-of-year numbers against it;
+    ''' only the date picker's check also compares the year.
     ''' </summary>
     ReadOnly dayOfYear As Integer = DateTime.Now.DayOfYear
     Dim theDate As Date

@@ -382,7 +382,7 @@ Module coveraction
             Dim lines As New List(Of String)
             For Each line As String In File.ReadAllLines(teacherallot)
 
-                ' This is also a substring match over the whole line. The kept lines are sorted
+                ' This is a substring match over the whole line. The kept lines are sorted
                 ' before writing.
                 If Not line.Contains(idd) Then
                     lines.Add(line)
