@@ -4,8 +4,8 @@ Public Class AllotOrg
     Friend myflag As Integer = 0
     Dim selectedweek As Integer = 0
     ''' <summary>
-    ''' Fixed when the form is created. Every "today" check compares day-of-year numbers against it,
-    ''' with no year involved.
+    ''' Fixed when the form is created. Every "today" check compares day-of-year numbers against it;
+    ''' only the date picker's check also compares the year.
     ''' </summary>
     ReadOnly dayOfYear As Integer = DateTime.Now.DayOfYear
     Dim theDate As Date
@@ -62,8 +62,8 @@ Public Class AllotOrg
         ListBox1.Items.Clear()
         ListBox2.Items.Clear()
         selectedDay = DateTimePicker1.Value.DayOfYear
-        ' The lists are cleared first, so a past date leaves them empty.
-        If selectedDay >= dayOfYear Then
+        ' The lists are cleared first, so a past date, or one of another year, leaves them empty.
+        If DateTimePicker1.Value.Year = Today.Year AndAlso selectedDay >= dayOfYear Then
             DispWeek()
         Else
             MsgBox("Selected time is in the past" & vbCrLf & "and can't get edited!")
@@ -327,7 +327,8 @@ Public Class AllotOrg
             ' Walk backwards so RemoveAt does not shift the lines still to be checked.
             For i As Integer = lines.Count - 1 To 0 Step -1
                 Dim lineafile As String = lines(i)
-                If lineafile.Contains(writestr1) Then
+                ' Only today's line: an earlier week's same cover stays.
+                If lineafile = tempWeek & " " & writestr1 Then
                     lines.RemoveAt(i)
                 End If
             Next i
@@ -419,6 +420,7 @@ Public Class AllotOrg
                 currentteacher = CStr(ListBox4.SelectedItem).Substring(0, 3)
                 changeteacher = currentteacher
                 Mycover(40)
+                Call Addtocoverfile(CStr(dayOfYear), currentteacher)
                 ListBox1.Items.Remove(ListBox1.SelectedItem)
             Else
                 MsgBox("Please select item to cover")

@@ -134,7 +134,12 @@ Module coveraction
                     If Trim(absnot) = Trim(idex4Chars) Then
                         Dim linewithoutnum As String = substringline.Substring(0, substringline.Length - 1)
                         ' Get the last digit (num)
-                        Dim lastdigit As Integer = Integer.Parse(substringline.Substring(substringline.Length - 1))
+                        Dim lastdigit As Integer
+                        ' A line with no day shown ends with the underscore: warned of, as in case 40.
+                        If Not Integer.TryParse(substringline.Substring(substringline.Length - 1), lastdigit) Then
+                            MessageBox.Show("Invalid cover history entry: " & substringline.Substring(substringline.Length - 1), "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            Exit Sub
+                        End If
                         'If current Not >1 then take it away 1. If it is one leave it there
                         If lastdigit > 0 Then lastdigit -= 1 ' if it is zero then don't take anything off. keep it at 0
                         ' Append the updated number back to the substring
@@ -183,8 +188,9 @@ Module coveraction
                     newline = String.Join("_", numstring)
 
                     ' The file is re-read on every match, so earlier replacements in this loop are
-                    ' kept. Replace changes every identical copy of the line, not just this one.
-                    File.WriteAllText(Filename, File.ReadAllText(Filename).Replace(line, newline))
+                    ' kept. Every identical copy of the line changes, not just this one, but no line
+                    ' that merely contains it (KL_ in SKL_).
+                    File.WriteAllLines(Filename, File.ReadAllLines(Filename).Select(Function(l) If(l = line, newline, l)))
                 End If
 
             Next
@@ -218,7 +224,7 @@ Module coveraction
                     End If
                     newline = String.Join("_", numstring)
 
-                    File.WriteAllText(Filename, File.ReadAllText(Filename).Replace(line, newline))
+                    File.WriteAllLines(Filename, File.ReadAllLines(Filename).Select(Function(l) If(l = line, newline, l)))
                 End If
 
             Next
@@ -252,17 +258,15 @@ Module coveraction
         Dim mergepath As String = Path.Combine(mypath, constfoldername, "Globals", daylyorg, "merge.txt")
 
 
-        ' Check if file exists and delete it if it does
-        If File.Exists(Filename) Then
-            My.Computer.FileSystem.DeleteFile(Filename)
-            Mycover(1)
-            ' Relief teachers are not in Staff.txt: their lines come back from Relief.txt
-            Dim reliefpath As String = Path.Combine(mypath, constfoldername, "Globals", "Relief.txt")
-            If File.Exists(reliefpath) Then
-                For Each relief As String In File.ReadAllLines(reliefpath)
-                    If Len(Trim(relief)) >= 3 Then Addnew(Trim(relief).Substring(0, 3))
-                Next
-            End If
+        ' Check if file exists and delete it if it does; the history is made anew either way
+        If File.Exists(Filename) Then My.Computer.FileSystem.DeleteFile(Filename)
+        Mycover(1)
+        ' Relief teachers are not in Staff.txt: their lines come back from Relief.txt
+        Dim reliefpath As String = Path.Combine(mypath, constfoldername, "Globals", "Relief.txt")
+        If File.Exists(reliefpath) Then
+            For Each relief As String In File.ReadAllLines(reliefpath)
+                If Len(Trim(relief)) >= 3 Then Addnew(Trim(relief).Substring(0, 3))
+            Next
         End If
         If File.Exists(mergepath) Then
             ' Read the contents of the file into an array
@@ -331,9 +335,8 @@ Module coveraction
             Dim filePath As String = changelist(firstday)
             Dim lines() As String = File.ReadAllLines(filePath)
             For i As Integer = 0 To lines.Length - 1
-                ' This is a substring match, so every line containing idd anywhere is removed, not
-                ' just the line for that id.
-                If lines(i).Contains(idd) Then
+                ' Only the line of that id goes, not one whose id merely contains it (AB in ABE).
+                If lines(i).StartsWith(idd & "_") Then
                     lines(i) = "" ' Replace with a blank line
                 End If
             Next
@@ -361,7 +364,8 @@ Module coveraction
         If My.Computer.FileSystem.FileExists(unavailpath) Then
             For Each line As String In File.ReadAllLines(unavailpath)
 
-                If Not line.Contains(idd) Then
+                ' The id is the first word; a room LAB keeps its line when teacher AB goes.
+                If line.Trim().Split(" "c)(0) <> idd Then
                     lines.Add(line)
                 End If
 
@@ -378,7 +382,7 @@ Module coveraction
             Dim lines As New List(Of String)
             For Each line As String In File.ReadAllLines(teacherallot)
 
-                ' This is also a substring match over the whole line. The kept lines are sorted
+                ' This is a substring match over the whole line. The kept lines are sorted
                 ' before writing.
                 If Not line.Contains(idd) Then
                     lines.Add(line)
@@ -403,7 +407,8 @@ Module coveraction
             'if teacher or usedstaff is involved in timetable access should be prohibied and change timetable is to be displayed
 
             For i As Integer = 0 To lines.Length - 1
-                If lines(i).Contains(idd) Then
+                ' The code counts as a word of the cell, so AB is not found in the room LAB.
+                If lines(i).Split(" "c, ","c, "|"c).Contains(idd) Then
                     MsgBox("Teacher is still timetabled. Please remove from timetable!")
                     ' The first matching line stops the scan after sending the user back through
                     ' Button2.
@@ -440,7 +445,7 @@ Module coveraction
                 ' Lines are split on single spaces, so a doubled space shifts the fields. With "->
                 ' X", parts(3) is "->" and the replacement comes out empty.
                 Dim parts As String() = line.Trim().Split(" "c)
-                ' Format: Day Teacher Period -> TeacherReplacing
+                ' Format: Day Teacher Period ->TeacherReplacing, as DailyOrg writes it
                 If parts.Length >= 3 Then
                     Dim day As String = parts(0).Trim()
                     Dim teacher As String = parts(1).Trim()

@@ -130,6 +130,9 @@ Public Class DailyTests
         WriteTimetable()
         OpenDaily()
         Record("JS", "", "8:45", "9:35")
+        ' KL covered the same lesson a week ago.
+        Dim lastWeek = $"{Doy - 7} {Day} 8:45 JS 7A Covered by:  KL"
+        File.WriteAllLines(DayFile(Doy - 7 & "C.txt"), {lastWeek})
         Dim a = OpenCover()
         Cover(a, $"{Day} 9:35 JS 7A", "CD")
         ' KL, picked last, is the cover undone below.
@@ -141,14 +144,14 @@ Public Class DailyTests
         Assert.Equal("1"c, Flag("CD"))
         Dim kept = $"{Doy} {Day} 9:35 JS 7A Covered by:  CD"
         Assert.Equal({kept}, File.ReadAllLines(DayFile(Doy & "C.txt")))
-        Assert.Equal({kept}, File.ReadAllLines(DayFile("merge.txt")))
+        Assert.Equal({lastWeek, kept}, File.ReadAllLines(DayFile("merge.txt")))
         ' A room cover flags no one, though KL was the last teacher picked; choosing it merges again.
         Mouse(a.ListBox1, "OnMouseClick", 0)
         a.Button2.PerformClick()
         Mouse(a.ListBox3, "OnMouseDown", a.ListBox3.Items.IndexOf("R03,Room 3"))
         Assert.Contains($"{Day} 8:45 JS 7A Covered by:  R03", a.ListBox2.Items.Cast(Of String))
         Assert.Equal("0"c, Flag("KL"))
-        Assert.Equal({kept}, File.ReadAllLines(DayFile("merge.txt")))
+        Assert.Equal({lastWeek, kept}, File.ReadAllLines(DayFile("merge.txt")))
     End Sub
 
     <Fact>
@@ -178,6 +181,7 @@ Public Class DailyTests
         Mouse(a.ListBox4, "OnMouseDown", 0)
         Dim line = $"{Day} 8:45 JS 7A Covered by:  REL"
         Assert.Equal({line}, a.ListBox2.Items.Cast(Of String))
+        Assert.Equal("1"c, Flag("REL"))
         a.Button4.PerformClick()
         Assert.Equal({$"{Doy} {line}"}, File.ReadAllLines(DayFile(Doy & "C.txt")))
         Mouse(a.ListBox2, "OnMouseDoubleClick", 0)
@@ -197,6 +201,9 @@ Public Class DailyTests
         Assert.Contains("No data recorded" & vbCrLf & "Use Daily Changes first!", Dialogs.Seen)
         F.dailyorgCoice.Button1.PerformClick()
         Record("JS", "", "8:45", "9:35")
+        ' KL's history line holds no days, so the list shows it ending with the underscore.
+        Dim history = TestEnv.Work("Globals", "CoverHistory.txt")
+        File.WriteAllLines(history, File.ReadAllLines(history).Select(Function(l) If(l.StartsWith("KL_"), "KL_", l)))
         Dim a = OpenCover()
         a.DateTimePicker1.Value = Date.Now.AddDays(-1)
         Assert.Contains("Selected time is in the past" & vbCrLf & "and can't get edited!", Dialogs.Seen)
@@ -204,9 +211,10 @@ Public Class DailyTests
         a.DateTimePicker1.Value = Date.Now
         Cover(a, $"{Day} 8:45 JS 7A", "KL")
         Cover(a, $"{Day} 9:35 JS 7A", "CD")
-        ' Nothing saved yet: undoing one leaves the other.
+        ' Nothing saved yet: undoing one leaves the other. KL's line is warned of, on cover and undo.
         Mouse(a.ListBox2, "OnMouseDoubleClick", 0)
         Assert.Equal(1, a.ListBox2.Items.Count)
+        Assert.Equal(2, Dialogs.Seen.Where(Function(m) m = "Invalid cover history entry: _").Count)
         Assert.False(File.Exists(DayFile(Doy & "C.txt")))
     End Sub
 
@@ -224,5 +232,26 @@ Public Class DailyTests
         Assert.Equal("1"c, Flag("KL"))
         ' The relief teacher, not in Staff.txt, keeps a history line and the cover.
         Assert.Equal("1"c, Flag("REL"))
+    End Sub
+
+    <Fact>
+    Public Sub Removing_a_teacher_keeps_the_relief_teacher_and_room_whose_codes_hold_theirs()
+        TestEnv.Fresh()
+        WriteTimetable()
+        ' AB is not timetabled, but the room LAB is; the relief teacher ABE has a history line.
+        File.WriteAllLines(TestEnv.Work("Current", "TimeTable2.txt"), {"2,1,MAT R01 JS", "3,1,SCI LAB CD"})
+        File.WriteAllText(TestEnv.Work("Globals", "Subject.txt"), "ENG,ENGLISH,English")
+        File.WriteAllLines(TestEnv.Work("Globals", "Unavailable.txt"), {$"AB 3,2,{Day},9:35", $"LAB 3,2,{Day},9:35"})
+        F.ReliefTeacher.Show()
+        F.ReliefTeacher.TextBox1.Text = "ABE"
+        F.ReliefTeacher.Button1.PerformClick()
+        F.TimeTablerTools.Show()
+        F.TimeTablerTools.ListBox1.SelectedItem = "Current"
+        F.TStaff.Show()
+        F.TStaff.ListBox4.SelectedItem = "AB"
+        F.TStaff.Button3.PerformClick()
+        Assert.DoesNotContain("Teacher is still timetabled. Please remove from timetable!", Dialogs.Seen)
+        Assert.Equal({"ABE_", "CD_", "JS_", "KL_"}, File.ReadAllLines(TestEnv.Work("Globals", "CoverHistory.txt")).Select(Function(l) l.Split("_"c)(0) & "_"))
+        Assert.Equal({$"LAB 3,2,{Day},9:35"}, File.ReadAllLines(TestEnv.Work("Globals", "Unavailable.txt")))
     End Sub
 End Class
