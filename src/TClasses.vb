@@ -272,6 +272,7 @@ Partial Public Class TClasses
         'If there are Period nos in ListBox4, either delete 1, or delete all
         If ListBox4.SelectedItems.Count > 0 Then
             ListBox4.Items.Remove(ListBox4.SelectedItem)
+            CalcPeriods()
         Else
             t = MsgBox("All items will get deleted!", MsgBoxStyle.YesNo, "Delete item or all")
             Select Case t

@@ -327,11 +327,14 @@ Public Class SetupTests
         Dim c = F.TClasses
         c.ListBox1.SelectedItem = "7A"
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.ListBox1, {EventArgs.Empty})
-        For Each lesson In {"MAT 5", "ENG 4"}
+        For Each lesson In {"MAT 5", "ENG 4", "SCI 2"}
             c.ListBox2.SelectedItem = c.ListBox2.Items.Cast(Of ListItemWithData).First(Function(i) i.Display = lesson.Split(" "c)(0))
             c.NumericUpDown1.Value = CInt(lesson.Split(" "c)(1))
             c.Button6.PerformClick()
         Next
+        ' Deleting one line takes its lessons off the totals.
+        c.ListBox4.SelectedItem = "SCI 2"
+        c.Button3.PerformClick()
         Assert.Equal({"9", "9", "15"}, {c.Label9.Text, c.Label8.Text, c.Label13.Text})
         c.Button1.PerformClick()
         Assert.Equal("7A,9,MAT 5,ENG 4", Read("T1", "Classes.txt"))
