@@ -1501,7 +1501,7 @@ Module FileAction
                         'fill secondform
                         For Each vari As String In filestsub
                             Dim line = vari.Split(","c)
-                            If sfol.Contains(line(0)) Then
+                            If line(0) <> "" AndAlso sfol.Contains(line(0)) Then
                                 ' The search starts at the combined length of fields 0 and 1. Each
                                 ' hit is listed once, so in "B1,X,3,MA,MA,EN" MA is found twice
                                 ' and listed twice.
@@ -1512,9 +1512,8 @@ Module FileAction
                                     start = sfol.IndexOf(snp, start)
                                     If start <> -1 Then
                                         occ += 1
-                                        ' After a hit, the search resumes one character before the
-                                        ' end of the match.
-                                        start = start + (snp.Length - 1)
+                                        ' After a hit, the search resumes at the end of the match.
+                                        start = start + snp.Length
                                     End If
                                 Loop Until start = -1
 

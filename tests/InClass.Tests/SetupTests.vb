@@ -230,6 +230,8 @@ Public Class SetupTests
     Public Sub Blocks_are_saved_shown_replaced_and_deleted()
         TestEnv.Fresh()
         Sample()
+        ' A blank last line in the subject file lists no empty subjects in a block.
+        System.IO.File.AppendAllText(TestEnv.Work("Globals", "Subject.txt"), vbCrLf)
         timetableselected = "T1"
         F.TBlocks.Show()
         F.TBlocks.ComboBox1.Text = "BLK1"
