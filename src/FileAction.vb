@@ -1183,9 +1183,9 @@ Module FileAction
 
                 ' Read times from Times.txt
                 Dim timesData As String = File.ReadAllText(timesFile).Trim()
-                Dim slotTimes As String() = timesData.Split("|"c)
-                ' slotCount counts every "|"-separated part, including an empty one after a
-                ' trailing "|".
+                Dim slotTimes As String() = timesData.Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries)
+                ' slotCount counts the "|"-separated slots; the empty part after a trailing "|" is
+                ' dropped.
                 Dim slotCount As Integer = slotTimes.Length
 
                 ' Setup DataGridView
@@ -1215,18 +1215,18 @@ Module FileAction
                     Dim formName As String = formNames(f)
 
                     For s As Integer = 0 To slotCount - 1
-                        ' Each slot here is split on commas as time, minutes and flag, and all
+                        ' Each slot is "time flag minutes" (case 6), split on spaces, and all
                         ' three parts must be present.
-                        Dim timeParts As String() = slotTimes(s).Split(","c)
+                        Dim timeParts As String() = slotTimes(s).Split(" "c)
                         Dim displayTime As String = timeParts(0).Trim()
-                        Dim minutes As String = timeParts(1).Trim()
-                        Dim yardFlag As String = timeParts(2).Trim()
+                        Dim minutes As String = timeParts(2).Trim()
+                        Dim yardFlag As String = timeParts(1).Trim()
 
                         ' Row 0: Form name
                         Maintt.DataGridView1.Rows(0).Cells(colIdx).Value = formName
 
-                        ' Row 1: time and duration
-                        Maintt.DataGridView1.Rows(1).Cells(colIdx).Value = displayTime & " " & minutes & " " & yardFlag
+                        ' Row 1: time, flag and duration, as MaximumTeachingLessons reads them
+                        Maintt.DataGridView1.Rows(1).Cells(colIdx).Value = displayTime & " " & yardFlag & " " & minutes
 
                         colIdx += 1
                     Next
@@ -1649,7 +1649,7 @@ Module FileAction
                         Maintt.DataGridView1(0, a).Value = filest(a)
                     End If
                 Next
-                For a As Integer = 0 To Maintt.DataGridView1.Rows.Count - 1
+                For a As Integer = Maintt.DataGridView1.Rows.Count - 1 To 0 Step -1
 
                     If Len(Maintt.DataGridView1(0, a).Value) = 0 Then
 
@@ -1714,8 +1714,8 @@ Module FileAction
                     Dim value As String = data(2)
 
                     ' Extend rows if needed
-                    While Maintt.DataGridView1.Rows.Count <= rowIndex + 2
-                        ' Rows are added until row rowIndex + 2 exists, and columns until colIndex
+                    While Maintt.DataGridView1.Rows.Count <= rowIndex
+                        ' Rows are added until row rowIndex exists, and columns until colIndex
                         ' exists, so the file can grow the grid.
                         Maintt.DataGridView1.Rows.Add()
                     End While
@@ -1725,8 +1725,8 @@ Module FileAction
                         Maintt.DataGridView1.Columns.Add("Col" & Maintt.DataGridView1.Columns.Count, "Col" & Maintt.DataGridView1.Columns.Count)
                     End While
 
-                    ' The stored row number is placed two rows lower.
-                    Maintt.DataGridView1.Rows(rowIndex + 2).Cells(colIndex).Value = value
+                    ' The stored row is the grid row, header rows included, as case 170 writes it.
+                    Maintt.DataGridView1.Rows(rowIndex).Cells(colIndex).Value = value
 
                 Next
 
