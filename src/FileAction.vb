@@ -894,6 +894,7 @@ Module FileAction
                     ds = sr.ReadLine
                     Dim data As String() = ds.Split(element)
                     data.GetEnumerator()
+                    If data.Length < 3 Then Continue While
                     subdata(0) = data(2)
                     subdata(1) = data(0)
                     subdata(2) = data(1)
@@ -1013,7 +1014,8 @@ Module FileAction
                     Dim sr As StreamReader = My.Computer.FileSystem.OpenTextFileReader(mypath & "\" & constfoldername & "\" & "Globals\" & "Subject.txt")
                     While sr.Peek >= 0
                         Dim ds = sr.ReadLine
-                        ' Every subject line goes to TStaff.subitems. Field 1 values go to
+                        If Trim(ds) = "" Then Continue While
+                        ' Every non-blank subject line goes to TStaff.subitems. Field 1 values go to
                         ' ListBox1, once each.
                         TStaff.subitems.Add(Trim(ds))
                         Dim data As String() = ds.Split(element)
