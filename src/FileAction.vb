@@ -894,6 +894,7 @@ Module FileAction
                     ds = sr.ReadLine
                     Dim data As String() = ds.Split(element)
                     data.GetEnumerator()
+                    If data.Length < 3 Then Continue While
                     subdata(0) = data(2)
                     subdata(1) = data(0)
                     subdata(2) = data(1)
@@ -1013,7 +1014,8 @@ Module FileAction
                     Dim sr As StreamReader = My.Computer.FileSystem.OpenTextFileReader(mypath & "\" & constfoldername & "\" & "Globals\" & "Subject.txt")
                     While sr.Peek >= 0
                         Dim ds = sr.ReadLine
-                        ' Every subject line goes to TStaff.subitems. Field 1 values go to
+                        If Trim(ds) = "" Then Continue While
+                        ' Every non-blank subject line goes to TStaff.subitems. Field 1 values go to
                         ' ListBox1, once each.
                         TStaff.subitems.Add(Trim(ds))
                         Dim data As String() = ds.Split(element)
@@ -1183,9 +1185,9 @@ Module FileAction
 
                 ' Read times from Times.txt
                 Dim timesData As String = File.ReadAllText(timesFile).Trim()
-                Dim slotTimes As String() = timesData.Split("|"c)
-                ' slotCount counts every "|"-separated part, including an empty one after a
-                ' trailing "|".
+                Dim slotTimes As String() = timesData.Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries)
+                ' slotCount counts the "|"-separated slots; the empty part after a trailing "|" is
+                ' dropped.
                 Dim slotCount As Integer = slotTimes.Length
 
                 ' Setup DataGridView
@@ -1215,18 +1217,18 @@ Module FileAction
                     Dim formName As String = formNames(f)
 
                     For s As Integer = 0 To slotCount - 1
-                        ' Each slot here is split on commas as time, minutes and flag, and all
+                        ' Each slot is "time flag minutes" (case 6), split on spaces, and all
                         ' three parts must be present.
-                        Dim timeParts As String() = slotTimes(s).Split(","c)
+                        Dim timeParts As String() = slotTimes(s).Split(" "c)
                         Dim displayTime As String = timeParts(0).Trim()
-                        Dim minutes As String = timeParts(1).Trim()
-                        Dim yardFlag As String = timeParts(2).Trim()
+                        Dim minutes As String = timeParts(2).Trim()
+                        Dim yardFlag As String = timeParts(1).Trim()
 
                         ' Row 0: Form name
                         Maintt.DataGridView1.Rows(0).Cells(colIdx).Value = formName
 
-                        ' Row 1: time and duration
-                        Maintt.DataGridView1.Rows(1).Cells(colIdx).Value = displayTime & " " & minutes & " " & yardFlag
+                        ' Row 1: time, flag and duration, as MaximumTeachingLessons reads them
+                        Maintt.DataGridView1.Rows(1).Cells(colIdx).Value = displayTime & " " & yardFlag & " " & minutes
 
                         colIdx += 1
                     Next
@@ -1501,7 +1503,7 @@ Module FileAction
                         'fill secondform
                         For Each vari As String In filestsub
                             Dim line = vari.Split(","c)
-                            If sfol.Contains(line(0)) Then
+                            If line(0) <> "" AndAlso sfol.Contains(line(0)) Then
                                 ' The search starts at the combined length of fields 0 and 1. Each
                                 ' hit is listed once, so in "B1,X,3,MA,MA,EN" MA is found twice
                                 ' and listed twice.
@@ -1512,9 +1514,8 @@ Module FileAction
                                     start = sfol.IndexOf(snp, start)
                                     If start <> -1 Then
                                         occ += 1
-                                        ' After a hit, the search resumes one character before the
-                                        ' end of the match.
-                                        start = start + (snp.Length - 1)
+                                        ' After a hit, the search resumes at the end of the match.
+                                        start = start + snp.Length
                                     End If
                                 Loop Until start = -1
 
@@ -1650,7 +1651,7 @@ Module FileAction
                         Maintt.DataGridView1(0, a).Value = filest(a)
                     End If
                 Next
-                For a As Integer = 0 To Maintt.DataGridView1.Rows.Count - 1
+                For a As Integer = Maintt.DataGridView1.Rows.Count - 1 To 0 Step -1
 
                     If Len(Maintt.DataGridView1(0, a).Value) = 0 Then
 
@@ -1715,8 +1716,8 @@ Module FileAction
                     Dim value As String = data(2)
 
                     ' Extend rows if needed
-                    While Maintt.DataGridView1.Rows.Count <= rowIndex + 2
-                        ' Rows are added until row rowIndex + 2 exists, and columns until colIndex
+                    While Maintt.DataGridView1.Rows.Count <= rowIndex
+                        ' Rows are added until row rowIndex exists, and columns until colIndex
                         ' exists, so the file can grow the grid.
                         Maintt.DataGridView1.Rows.Add()
                     End While
@@ -1726,8 +1727,8 @@ Module FileAction
                         Maintt.DataGridView1.Columns.Add("Col" & Maintt.DataGridView1.Columns.Count, "Col" & Maintt.DataGridView1.Columns.Count)
                     End While
 
-                    ' The stored row number is placed two rows lower.
-                    Maintt.DataGridView1.Rows(rowIndex + 2).Cells(colIndex).Value = value
+                    ' The stored row is the grid row, header rows included, as case 170 writes it.
+                    Maintt.DataGridView1.Rows(rowIndex).Cells(colIndex).Value = value
 
                 Next
 
