@@ -1015,9 +1015,9 @@ Public Class TformTT
                 For j = 0 To TTblocktabler.ListBox1.Items.Count - 1
                     jo = Trim(TTblocktabler.ListBox1.Items.Item(j).ToString)        ' take the contents of each listbox line
                     For i = 0 To Maintt.DataGridView1.RowCount - 1      ' and check each row of the first column 
-                        ' Names of two characters or fewer, and empty cells, are skipped. Listbox
-                        ' lines are trimmed but Maintt names are not, so they must match exactly.
-                        If Len(Maintt.DataGridView1(0, i).Value) > 2 Then
+                        ' Empty cells are skipped. Listbox lines are trimmed but Maintt names are
+                        ' not, so they must match exactly.
+                        If Len(Maintt.DataGridView1(0, i).Value) > 0 Then
                             If Maintt.DataGridView1(0, i).Value.ToString = jo Then               ' we have a match so lets add to the timetable
                                 'Okay we have a match but do we have a conflict?
 
@@ -1042,7 +1042,7 @@ Public Class TformTT
                     jo = Trim(TTblocktabler.ListBox1.Items.Item(j).ToString)        ' take the contents of each listbox line
                     For i = 0 To Maintt.DataGridView1.RowCount - 1      ' and check each row of the first column 
 
-                        If Maintt.DataGridView1(0, i).Value.ToString = jo Then               ' we have a match so lets add to the main table
+                        If CStr(Maintt.DataGridView1(0, i).Value) = jo Then               ' we have a match so lets add to the main table
                             Maintt.DataGridView1(cellCount, i).Value = Trim(Label3.Text)   ' we have matched the coulmn and line so put this lesson here in the block
                         End If
                     Next

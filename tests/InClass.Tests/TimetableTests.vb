@@ -278,6 +278,24 @@ Public Class TimetableTests
     End Sub
 
     <Fact>
+    Public Sub Block_placed_on_a_slot_another_member_form_uses_is_refused()
+        Sample()
+        F.Maintt.DataGridView1(8, 3).Value = "SCI LAB CD"
+        ClickMain(0, 2)
+        F.Maittools.Button1.PerformClick()
+        ClickList(F.Tformttools.ListBox1, "*BLK1")
+        F.TTblocktabler.ListBox3.Items(0) = "AB" : F.TTblocktabler.ListBox4.Items(0) = "R02"
+        F.TTblocktabler.ListBox3.Items(1) = "KL" : F.TTblocktabler.ListBox4.Items(1) = "R01"
+        F.TTblocktabler.Button1.PerformClick()
+        ' With no saved day headers no slot is green, so a click places through the slot checks.
+        ClickCell(F.TformTT.DataGridView1, 2, 4)
+        Assert.Contains(Dialogs.Seen, Function(m) m.StartsWith("Block can't be placed here."))
+        Assert.Equal({"", "SCI LAB CD"}, {Cell(8, 2), Cell(8, 3)})
+        ClickCell(F.TformTT.DataGridView1, 3, 1)
+        Assert.Equal({"*BLK1|ENG R02 AB|MAT R01 KL|", "*BLK1|ENG R02 AB|MAT R01 KL|"}, {Cell(9, 2), Cell(9, 3)})
+    End Sub
+
+    <Fact>
     Public Sub Yard_duty_roster_is_saved_and_loaded_again()
         Dim t = Sample()
         F.Maintt.Button9.PerformClick()
