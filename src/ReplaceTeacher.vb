@@ -126,9 +126,9 @@ Public Class ReplaceTeacher
         End If
 
         If FileAction.numIndex = 3 Or FileAction.numIndex = 5 Then
-            ' Only text preceded by a space is replaced, and every such occurrence in the cell
-            ' changes.
-            Maintt.DataGridView1.Rows(fileaction2.int3).Cells(fileaction2.int1).Value = Maintt.DataGridView1.Rows(fileaction2.int3).Cells(fileaction2.int1).Value.ToString.Replace(" " & what, " " & therewith)
+            ' Only the whole code, preceded by a space and followed by a space, "|" or the end, is
+            ' replaced, and every such occurrence in the cell changes: room LAB stays for teacher LA.
+            Maintt.DataGridView1.Rows(fileaction2.int3).Cells(fileaction2.int1).Value = System.Text.RegularExpressions.Regex.Replace(Maintt.DataGridView1.Rows(fileaction2.int3).Cells(fileaction2.int1).Value.ToString, " " & System.Text.RegularExpressions.Regex.Escape(what) & "(?=[ |]|$)", " " & therewith)
         End If
 
         If FileAction.numIndex = 2 Or FileAction.numIndex = 4 Then
@@ -136,7 +136,7 @@ Public Class ReplaceTeacher
             For j = 1 To lastCol
                 For i = 2 To lastRow
                     If Maintt.DataGridView1.Rows(i).Cells(j).Style.BackColor = Color.LightGreen Then
-                        Maintt.DataGridView1.Rows(i).Cells(j).Value = Maintt.DataGridView1.Rows(i).Cells(j).Value.ToString.Replace(" " & what, " " & therewith)
+                        Maintt.DataGridView1.Rows(i).Cells(j).Value = System.Text.RegularExpressions.Regex.Replace(Maintt.DataGridView1.Rows(i).Cells(j).Value.ToString, " " & System.Text.RegularExpressions.Regex.Escape(what) & "(?=[ |]|$)", " " & therewith)
                     End If
                 Next
             Next
@@ -152,7 +152,7 @@ Public Class ReplaceTeacher
                 Dim cellValue As String = Maintt.DataGridView1.Item(currentCol, i).Value
                 If Not String.IsNullOrWhiteSpace(cellValue) Then
                     If cellValue.Contains(" " & what) Then
-                        Maintt.DataGridView1.Item(currentCol, i).Value = cellValue.Replace(" " & what, " " & therewith)
+                        Maintt.DataGridView1.Item(currentCol, i).Value = System.Text.RegularExpressions.Regex.Replace(cellValue, " " & System.Text.RegularExpressions.Regex.Escape(what) & "(?=[ |]|$)", " " & therewith)
                     End If
                 End If
             Next

@@ -471,9 +471,12 @@ Public Class TimetableTests
                       End Sub
         replace(1, F.Maintt.ChangeRoomToolStripMenuItem, "LAB")
         replace(2, F.Maintt.ChangeTeacherToolStripMenuItem, "KL")
+        ' The slot's other cells change only where the whole code matches: room LAB is not teacher LA.
+        grid(4, 2).Value = "ENG R02 LA" : grid(4, 4).Value = "SCI LAB CD"
+        replace(4, F.Maintt.ChangeTeacherToolStripMenuItem, "AB")
         PressCell(grid, 4, 4)
         F.Maittools.Button4.PerformClick()
-        Assert.Equal({"MAT LAB JS", "ENG R02 KL", "SCI LAB CD"}, {Cell(1, 2), Cell(2, 2), Cell(1, 4)})
+        Assert.Equal({"MAT LAB JS", "ENG R02 KL", "SCI LAB CD", "ENG R02 AB", "SCI LAB CD"}, {Cell(1, 2), Cell(2, 2), Cell(1, 4), Cell(4, 2), Cell(4, 4)})
         Dim saved = IO.File.ReadAllLines(Path.Combine(t, "TimeTable2.txt"))
         Assert.Contains("2,1,MAT LAB JS", saved)
         Assert.Contains("2,2,ENG R02 KL", saved)
