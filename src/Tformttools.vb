@@ -113,6 +113,7 @@ Public Class Tformttools
                 End If
                 ' With no teacher matched, Flexible falls back to the full teacher list.
                 If Flexible.ListBox3.Items.Count = 0 Then
+                    Flexible.ListBox1.Visible = True
                     Flexible.ListBox1.BringToFront()
                     Flexible.Text = "Teachers on list"
                 End If

@@ -432,7 +432,10 @@ Public Class TimetableTests
         F.Maintt.DataGridView1(9, 2).Value = "Study R03"
         ClickMain(0, 2)
         F.Maittools.Button1.PerformClick()
+        ' MAT lists its teachers; STU, which no teacher lists, brings the whole list back.
+        ClickList(F.Tformttools.ListBox1, "MAT")
         ClickList(F.Tformttools.ListBox1, "STU")
+        Assert.True(F.Flexible.ListBox1.Visible)
         F.Tformttools.Button2.PerformClick()
         F.TformTT.Button1.PerformClick()
         Assert.Equal("", Cell(9, 2))
