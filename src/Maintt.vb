@@ -551,7 +551,7 @@ SkipReplaceTeacherBlock:
                         Dim subWords = subBlock.Trim().Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
 
                         ' Skip sub-blocks beginning with "*" or too short
-                        If subWords(0).StartsWith("*") OrElse subWords.Length < 3 Then Continue For
+                        If subWords.Length < 3 OrElse subWords(0).StartsWith("*") Then Continue For
 
                         Dim roomCode = subWords(1).Trim()
                         Dim teacher = subWords(subWords.Length - 1).Trim()

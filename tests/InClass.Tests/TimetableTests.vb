@@ -106,8 +106,11 @@ Public Class TimetableTests
     <Fact>
     Public Sub Check_timetable_colours_clashes_red_missing_orange_orphans_yellow()
         Sample()
+        ' A blank part between two "|" is passed over.
+        F.Maintt.DataGridView1(9, 4).Value = "*BLK2|SCI LAB CD| |"
         F.Maintt.Button3.PerformClick()
         Dim colour = Function(c As Integer, r As Integer) F.Maintt.DataGridView1(c, r).Style.BackColor
+        Assert.Equal(Color.White, colour(9, 4))
         ' JS twice on Monday 9:35, room R01 twice on Monday 8:45.
         Assert.Equal(Color.Red, colour(1, 2))
         Assert.Equal(Color.Red, colour(2, 3))
