@@ -707,7 +707,7 @@ SkipReplaceTeacherBlock:
     Private Sub Techmove()
         ' Places the list beside ReplaceTeacher on its left, overlapping it by 20 px, with the
         ' same top and height.
-        for_teaxcherReplace.Left = ReplaceTeacher.Left - ReplaceTeacher.Width + 20
+        for_teaxcherReplace.Left = ReplaceTeacher.Left - for_teaxcherReplace.Width + 20
         for_teaxcherReplace.Top = ReplaceTeacher.Top
         for_teaxcherReplace.Height = ReplaceTeacher.Height
     End Sub
