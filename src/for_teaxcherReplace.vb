@@ -42,7 +42,7 @@ Public Class for_teaxcherReplace
             specCounter = 2
         End If
         Dim btn As Integer = FileAction.numIndex
-        If ReplaceTeacher.Visible And btn = 4 Or btn = 5 Then
+        If ReplaceTeacher.Visible And (btn = 4 Or btn = 5) Then
             If specCounter = 0 And btn = 4 Then
                 ChangeMainttSafe("all")
             End If
@@ -73,7 +73,7 @@ Public Class for_teaxcherReplace
                 End If
             End If
         End If
-        If ReplaceTeacher.Visible And btn = 2 Or btn = 3 Then
+        If ReplaceTeacher.Visible And (btn = 2 Or btn = 3) Then
             If specCounter = 0 Then
                 ChangeMainttSafe("all")
             End If
