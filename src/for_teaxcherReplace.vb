@@ -162,6 +162,8 @@ Public Class for_teaxcherReplace
     ''' The list is owner drawn, so every item is painted here.
     ''' </summary>
     Friend Sub ListBox1_DrawItem(sender As Object, e As DrawItemEventArgs) Handles ListBox1.DrawItem
+        ' Windows draws an empty list that has the focus with index -1.
+        If e.Index < 0 Then Return
         e.DrawBackground()
         e.Graphics.DrawString(ListBox1.Items(e.Index).ToString, e.Font, Brushes.Black, New PointF(e.Bounds.X, e.Bounds.Y))
         e.DrawFocusRectangle()
