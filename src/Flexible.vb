@@ -96,12 +96,12 @@ Public Class Flexible
     Private Sub TeacherTimeslotsAllotted()
         Dim rowCount = 0
         rowCount = Maintt.DataGridView1.RowCount
+        counter = 0
         For i = 1 To Maintt.DataGridView1.ColumnCount - 1
             For j = 2 To Maintt.DataGridView1.RowCount - 1
                 ' The match needs a leading space, so a code at the very start of the cell value
                 ' is not counted. Exit For leaves only the row loop, so counter rises by at most
-                ' one per column, never per cell. counter is not reset here; each call adds to the
-                ' running total.
+                ' one per column, never per cell. Each call counts afresh for currentteacher.
                 If Len(Maintt.DataGridView1(i, j).Value) > 0 AndAlso Maintt.DataGridView1(i, j).Value.ToString().Contains(" " & currentteacher) Then
                     counter += 1
                     Exit For
