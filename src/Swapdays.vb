@@ -61,7 +61,7 @@ Public Class Swapdays
         For col As Integer = 0 To Maintt.DataGridView1.ColumnCount - 1
             Dim cellValue As String = ""
             If Maintt.DataGridView1.Rows(0).Cells(col).Value IsNot Nothing Then
-                cellValue = Maintt.DataGridView1.Rows(0).Cells(col).Value.ToString()
+                cellValue = Maintt.DataGridView1.Rows(0).Cells(col).Value.ToString().Trim()
             End If
 
             ' Check if this is a source day column
