@@ -200,8 +200,8 @@ Public Class TformTT
                 End If
 
 
-                DataGridView1(j, k).Value = tempString.Trim
                 If j > (DataGridView1.ColumnCount - 1) Then Exit For
+                DataGridView1(j, k).Value = tempString.Trim
                 If k < (DataGridView1.RowCount - 1) Then
                     k = k + 1
                 Else
