@@ -42,7 +42,7 @@ Public Class for_teaxcherReplace
             specCounter = 2
         End If
         Dim btn As Integer = FileAction.numIndex
-        If ReplaceTeacher.Visible And btn = 4 Or btn = 5 Then
+        If ReplaceTeacher.Visible And (btn = 4 Or btn = 5) Then
             If specCounter = 0 And btn = 4 Then
                 ChangeMainttSafe("all")
             End If
@@ -73,7 +73,7 @@ Public Class for_teaxcherReplace
                 End If
             End If
         End If
-        If ReplaceTeacher.Visible And btn = 2 Or btn = 3 Then
+        If ReplaceTeacher.Visible And (btn = 2 Or btn = 3) Then
             If specCounter = 0 Then
                 ChangeMainttSafe("all")
             End If
@@ -162,6 +162,8 @@ Public Class for_teaxcherReplace
     ''' The list is owner drawn, so every item is painted here.
     ''' </summary>
     Friend Sub ListBox1_DrawItem(sender As Object, e As DrawItemEventArgs) Handles ListBox1.DrawItem
+        ' Windows draws an empty list that has the focus with index -1.
+        If e.Index < 0 Then Return
         e.DrawBackground()
         e.Graphics.DrawString(ListBox1.Items(e.Index).ToString, e.Font, Brushes.Black, New PointF(e.Bounds.X, e.Bounds.Y))
         e.DrawFocusRectangle()

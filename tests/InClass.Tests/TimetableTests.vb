@@ -106,8 +106,11 @@ Public Class TimetableTests
     <Fact>
     Public Sub Check_timetable_colours_clashes_red_missing_orange_orphans_yellow()
         Sample()
+        ' A blank part between two "|" is passed over.
+        F.Maintt.DataGridView1(9, 4).Value = "*BLK2|SCI LAB CD| |"
         F.Maintt.Button3.PerformClick()
         Dim colour = Function(c As Integer, r As Integer) F.Maintt.DataGridView1(c, r).Style.BackColor
+        Assert.Equal(Color.White, colour(9, 4))
         ' JS twice on Monday 9:35, room R01 twice on Monday 8:45.
         Assert.Equal(Color.Red, colour(1, 2))
         Assert.Equal(Color.Red, colour(2, 3))
@@ -278,6 +281,24 @@ Public Class TimetableTests
     End Sub
 
     <Fact>
+    Public Sub Block_placed_on_a_slot_another_member_form_uses_is_refused()
+        Sample()
+        F.Maintt.DataGridView1(8, 3).Value = "SCI LAB CD"
+        ClickMain(0, 2)
+        F.Maittools.Button1.PerformClick()
+        ClickList(F.Tformttools.ListBox1, "*BLK1")
+        F.TTblocktabler.ListBox3.Items(0) = "AB" : F.TTblocktabler.ListBox4.Items(0) = "R02"
+        F.TTblocktabler.ListBox3.Items(1) = "KL" : F.TTblocktabler.ListBox4.Items(1) = "R01"
+        F.TTblocktabler.Button1.PerformClick()
+        ' With no saved day headers no slot is green, so a click places through the slot checks.
+        ClickCell(F.TformTT.DataGridView1, 2, 4)
+        Assert.Contains(Dialogs.Seen, Function(m) m.StartsWith("Block can't be placed here."))
+        Assert.Equal({"", "SCI LAB CD"}, {Cell(8, 2), Cell(8, 3)})
+        ClickCell(F.TformTT.DataGridView1, 3, 1)
+        Assert.Equal({"*BLK1|ENG R02 AB|MAT R01 KL|", "*BLK1|ENG R02 AB|MAT R01 KL|"}, {Cell(9, 2), Cell(9, 3)})
+    End Sub
+
+    <Fact>
     Public Sub Yard_duty_roster_is_saved_and_loaded_again()
         Dim t = Sample()
         F.Maintt.Button9.PerformClick()
@@ -414,7 +435,10 @@ Public Class TimetableTests
         F.Maintt.DataGridView1(9, 2).Value = "Study R03"
         ClickMain(0, 2)
         F.Maittools.Button1.PerformClick()
+        ' MAT lists its teachers; STU, which no teacher lists, brings the whole list back.
+        ClickList(F.Tformttools.ListBox1, "MAT")
         ClickList(F.Tformttools.ListBox1, "STU")
+        Assert.True(F.Flexible.ListBox1.Visible)
         F.Tformttools.Button2.PerformClick()
         F.TformTT.Button1.PerformClick()
         Assert.Equal("", Cell(9, 2))
@@ -453,9 +477,12 @@ Public Class TimetableTests
                       End Sub
         replace(1, F.Maintt.ChangeRoomToolStripMenuItem, "LAB")
         replace(2, F.Maintt.ChangeTeacherToolStripMenuItem, "KL")
+        ' The slot's other cells change only where the whole code matches: room LAB is not teacher LA.
+        grid(4, 2).Value = "ENG R02 LA" : grid(4, 4).Value = "SCI LAB CD"
+        replace(4, F.Maintt.ChangeTeacherToolStripMenuItem, "AB")
         PressCell(grid, 4, 4)
         F.Maittools.Button4.PerformClick()
-        Assert.Equal({"MAT LAB JS", "ENG R02 KL", "SCI LAB CD"}, {Cell(1, 2), Cell(2, 2), Cell(1, 4)})
+        Assert.Equal({"MAT LAB JS", "ENG R02 KL", "SCI LAB CD", "ENG R02 AB", "SCI LAB CD"}, {Cell(1, 2), Cell(2, 2), Cell(1, 4), Cell(4, 2), Cell(4, 4)})
         Dim saved = IO.File.ReadAllLines(Path.Combine(t, "TimeTable2.txt"))
         Assert.Contains("2,1,MAT LAB JS", saved)
         Assert.Contains("2,2,ENG R02 KL", saved)
