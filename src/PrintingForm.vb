@@ -125,11 +125,8 @@ Public Class PrintingForm
     End Sub
 #Region "Print preview required for these"
     Private Sub DailyChanges_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
-        ' MyprinPre runs before the file check, so the document is printed or previewed whatever
-        ' the file check finds. The preview below opens again only when today's change file
-        ' exists.
+        ' The document is printed or previewed only when today's change file exists.
         printNum = 15
-        MyprinPre()
         '======================================================
         Dim numday As Integer
         numday = DateTime.Now.DayOfYear
@@ -137,8 +134,7 @@ Public Class PrintingForm
         ' "45C.txt" in the daylyorg folder under Globals.
         Dim mychangefile As String = mypath + "\" + constfoldername + "\Globals\" + daylyorg + "\" + numday.ToString + "C.txt"
         If My.Computer.FileSystem.FileExists(mychangefile) Then
-            PrintPreviewDialog1.Document = PrintDocument1
-            PrintPreviewDialog1.ShowDialog()
+            MyprinPre()
         Else
             MsgBox("Today no absences recorded")
         End If

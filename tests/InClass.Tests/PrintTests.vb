@@ -230,7 +230,6 @@ Public Class PrintTests
         Directory.CreateDirectory(dir)
         Dim covers = {day & " Monday 8:45 JS 7A Covered by:  KL", day & " Monday 9:35 JS 7A Covered by:  CD"}
         File.WriteAllLines(Path.Combine(dir, day & "C.txt"), covers)
-        ClosePreviewSoon()
         Assert.True(Pages(PF.PrintDocument1, Sub() PF.Button15.PerformClick()) >= 1)
         Assert.Equal(covers, TempListC)
     End Sub
