@@ -1055,8 +1055,9 @@ Public Class PrintingForm
             Dim LineHeight As Single = CurrentFont.GetHeight(100)
             Dim PosX As Single
             Dim linesOnPage As Single = 0
-            ' Rounded count of 14 pt lines in the margin height.
-            linesOnPage = CInt(e.MarginBounds.Height / CurrentFont.GetHeight(100))
+            ' Count of 14 pt lines that fit between the first entry, one line below 80, and the
+            ' bottom margin.
+            linesOnPage = Int((marginBottom - 80) / LineHeight) - 1
             Static changeCounter As Integer = 0
             Dim text As String = ""
             Dim myCount As Integer = TempListC.Count
@@ -1076,9 +1077,9 @@ Public Class PrintingForm
             yPos = 80
             While changeCounter < TempListC.Count
                 text = TempListC.Item(changeCounter).ToString
-                ' The check comes before drawing, so entries 0 to linesOnPage are drawn, which is
-                ' linesOnPage + 1 per page. changeCounter stays Static to resume on the next page.
-                If listcounter2 > linesOnPage Then
+                ' The check comes before drawing, so entries 0 to linesOnPage - 1 are drawn.
+                ' changeCounter stays Static to resume on the next page.
+                If listcounter2 >= linesOnPage Then
                     text = Nothing
                     Exit While
                 End If

@@ -70,6 +70,27 @@ Public Class PrintTests
         closer.Start()
     End Sub
 
+    ''' <summary>Runs a print job through the printing controller and gives the text of the PDF the CUPS queue wrote.</summary>
+    Private Function Printed(job As Action) As String
+        PF.PrintDocument1.PrintController = New StandardPrintController()
+        Dim since As DateTime = DateTime.Now.AddSeconds(-1)
+        Dim folders = {Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"), "/var/spool/cups-pdf"}
+        job()
+        Dim pdf As FileInfo = Nothing
+        For wait As Integer = 1 To 100
+            pdf = folders.Where(Function(d) Directory.Exists(d)).SelectMany(Function(d) New DirectoryInfo(d).GetFiles("*.pdf", SearchOption.AllDirectories)).
+                Where(Function(f) f.LastWriteTime >= since).OrderByDescending(Function(f) f.LastWriteTime).FirstOrDefault()
+            If pdf IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(300)
+        Next
+        Assert.NotNull(pdf)
+        Threading.Thread.Sleep(500)
+        Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return text
+    End Function
+
     Private Function Column(col As Integer) As String()
         Return Enumerable.Range(0, PO.DataGridView1.RowCount).Select(Function(r) CStr(PO.DataGridView1(col, r).Value)).ToArray()
     End Function
@@ -232,6 +253,11 @@ Public Class PrintTests
         File.WriteAllLines(Path.Combine(dir, day & "C.txt"), covers)
         Assert.True(Pages(PF.PrintDocument1, Sub() PF.Button15.PerformClick()) >= 1)
         Assert.Equal(covers, TempListC)
+        ' A list longer than a page prints every cover on the paper.
+        Dim absent = Enumerable.Range(1, 60).Select(Function(n) "T" & n.ToString("000")).ToArray()
+        File.WriteAllLines(Path.Combine(dir, day & "C.txt"), absent.Select(Function(t) day & " Monday 8:45 " & t & " 7A Covered by:  KL"))
+        Dim text As String = Printed(Sub() PF.Button15.PerformClick())
+        Assert.Equal(absent, absent.Where(Function(t) text.Contains(t & " 7A")))
     End Sub
 
     ''' <summary>
@@ -272,22 +298,8 @@ Public Class PrintTests
         PF.CheckBox1.Checked = True
         ClosePreviewSoon()
         Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PF.Button20.PerformClick()))
-        Dim since As DateTime = DateTime.Now.AddSeconds(-1)
-        Dim folders = {Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"), "/var/spool/cups-pdf"}
         PF.CheckBox1.Checked = False
-        PF.Button20.PerformClick()
-        Dim pdf As FileInfo = Nothing
-        For wait As Integer = 1 To 100
-            pdf = folders.Where(Function(d) Directory.Exists(d)).SelectMany(Function(d) New DirectoryInfo(d).GetFiles("*.pdf", SearchOption.AllDirectories)).
-                Where(Function(f) f.LastWriteTime >= since).OrderByDescending(Function(f) f.LastWriteTime).FirstOrDefault()
-            If pdf IsNot Nothing Then Exit For
-            Threading.Thread.Sleep(300)
-        Next
-        Assert.NotNull(pdf)
-        Threading.Thread.Sleep(500)
-        Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim text As String = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
+        Dim text As String = Printed(Sub() PF.Button20.PerformClick())
         Assert.Contains("Test School : T1 : TimeTabler", text)
         Assert.Matches("Forms on list 3: +Page: 1", text)
         Assert.Contains("Keep Notes for Forms:", text)
