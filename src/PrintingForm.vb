@@ -572,10 +572,10 @@ Public Class PrintingForm
             End If
             e.Graphics.DrawString(PrintingOptions.ListBox1.SelectedItem.ToString, printFont, Brushes.Black, marginLeft, marginTop + 20, New StringFormat)
             e.Graphics.DrawLine(myPen, p1, p2)
-            ' Lines that fit between the margins. For example, 1000 / 15.7 rounds to 64, and the
-            ' loop below then draws 65 lines since it allows lineNum = linesPerPage.
-            linesPerPage = printableHeight / printFont.GetHeight(100)
-            While lineNum <= linesPerPage
+            ' Lines that fit between the first line, 40 below the top margin, and the bottom margin.
+            ' For example, (1000 - 40) / 15.7 gives 61, and the loop below draws lines 0 to 60.
+            linesPerPage = Int((printableHeight - 40) / printFont.GetHeight(100))
+            While lineNum < linesPerPage
                 If (NumChars = -1) Then
                     ' Each grid column from index 1 is one entry: the value in row 1 followed by
                     ' GetTeacher for that column. Leaving here ends the job, because HasMorePages
@@ -635,8 +635,8 @@ Public Class PrintingForm
             e.Graphics.DrawLine(myPen, p1, p2)
             e.Graphics.DrawString(PrintingOptions.ListBox1.SelectedItem.ToString, printFont, Brushes.Black, marginLeft, marginTop + 20, New StringFormat)
             e.Graphics.DrawLine(myPen, p1, p2)
-            linesPerPage = printableHeight / printFont.GetHeight(100)
-            While lineNum <= linesPerPage
+            linesPerPage = Int((printableHeight - 40) / printFont.GetHeight(100))
+            While lineNum < linesPerPage
                 If (NumChars = -1) Then
                     ' Same wrapping scheme as the staff list, using GetRooms for each column from
                     ' index 1.

@@ -126,6 +126,11 @@ Public Class PrintTests
         PO.RadioButton2.Checked = True
         Assert.Equal({"KL ", "AB CD KL ", "AB CD JS KL ", "AB CD JS KL "}, Enumerable.Range(1, 4).Select(Function(c) GetTeacher(c)))
         Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PO.Button1.PerformClick()))
+        ' A day that fills a page prints every line on the paper: each of 400 teachers is free in all 4 slots.
+        Dim staff = Enumerable.Range(1, 400).Select(Function(n) "T" & n.ToString("000")).ToArray()
+        File.WriteAllLines(Path.Combine(FileAction.mypath, "IcWork", "Globals", "Staff.txt"), staff.Select(Function(t) "Name,First," & t & ",80,MAT"))
+        Dim text As String = Printed(Sub() PO.Button1.PerformClick())
+        Assert.Equal(staff.Length * 4, text.Split().Count(Function(w) staff.Contains(w)))
     End Sub
 
     <Fact>
