@@ -373,7 +373,7 @@ Public Class PrintingForm
         GC.Collect()
         ' Resets position fields after each job so the next job or the preview's own print starts
         ' from the top.
-        If printNum = 1 Then
+        If printNum = 1 Or printNum = 6 Or printNum = 7 Or printNum = 8 Or printNum = 15 Then
             PageNumber = 1
             lineNum = 0
             yPos = 0

@@ -183,6 +183,10 @@ Public Class PrintTests
         Assert.Equal({"Tuesday", "*BLK1|MAT R01 JS|ENG R02 AB|", "MAT R01"}, Column(2).Take(3))
         Assert.Equal("Friday", PO.DataGridView1(5, 0).Value)
         Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PO.Button1.PerformClick()))
+        ' On A5 the days run over two pages; the next print starts at page 1.
+        PF.PrintDocument1.DefaultPageSettings.PaperSize = PF.PrintDocument1.PrinterSettings.PaperSizes.Cast(Of PaperSize)().First(Function(p) p.PaperName = "A5")
+        Assert.Equal(2, Pages(PF.PrintDocument1, Sub() PO.Button1.PerformClick()))
+        Assert.Equal(1, GetType(PrintingForm).GetField("PageNumber", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(PF))
     End Sub
 
     <Fact>
@@ -263,6 +267,8 @@ Public Class PrintTests
         File.WriteAllLines(Path.Combine(dir, day & "C.txt"), absent.Select(Function(t) day & " Monday 8:45 " & t & " 7A Covered by:  KL"))
         Dim text As String = Printed(Sub() PF.Button15.PerformClick())
         Assert.Equal(absent, absent.Where(Function(t) text.Contains(t & " 7A")))
+        ' The next list print starts at page 1.
+        Assert.Equal(1, GetType(PrintingForm).GetField("PageNumber", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(PF))
     End Sub
 
     ''' <summary>
