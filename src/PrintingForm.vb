@@ -236,8 +236,9 @@ Public Class PrintingForm
             Dim currentWidth As Integer = PrintingOptions.DataGridView1.RowHeadersWidth
             pages.Add(currentPage, New PageDetails)
             For Each column As DataGridViewColumn In PrintingOptions.DataGridView1.Columns
-                ' Hidden columns get zero width so they add nothing to the running width below.
-                If Not column.Visible Then column.Width = 0
+                ' Hidden columns get the least width a column allows (below it the setter throws),
+                ' so they add next to nothing to the running width below.
+                If Not column.Visible Then column.Width = column.MinimumWidth
             Next
 
             For i As Integer = 0 To PrintingOptions.DataGridView1.Columns.Count - 1
