@@ -434,7 +434,7 @@ Public Class PrintingForm
         If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not PrintDocument1.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
         'Paper margins
         ' Mono leaves PrintableArea empty; the page bounds are used in its place.
-        Dim area As RectangleF = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea
+        Dim area As RectangleF = e.PageSettings.PrintableArea
         If area.IsEmpty Then area = e.PageBounds
         Dim marginLeft As Single = area.Left + 10
         Dim marginRight As Single = area.Right - 20
