@@ -1090,7 +1090,7 @@ Public Class PrintingForm
                 listcounter2 += 1
             End While
             ' text is Nothing only when the page filled before the list ran out.
-            If text = Nothing Then
+            If text Is Nothing Then
                 e.HasMorePages = True
                 PageNumber += 1
             Else
