@@ -850,6 +850,7 @@ Public Class PrintingForm
             e.Graphics.DrawString(stHeaderprint, CurrentFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, CurrentFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, CurrentFont, Brushes.Black, 700, marginBottom)
+            If (printListstaff.Count = 0) Then Exit Sub
             While staffLine <= lPP - 10
                 ' listcounter2 is shared with the room list and the wrapped list. Finishing the
                 ' list resets it to 0 so the next job starts at the first entry.
@@ -936,6 +937,7 @@ Public Class PrintingForm
             e.Graphics.DrawString(mytxt & "Page: " & PageNumber, CurrentFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("  PAGE: " & PageNumber, CurrentFont, Brushes.Black, 700, marginBottom)
             Dim text As String = ""
+            If (printListRooms.Count = 0) Then Exit Sub
             While roomLine < lPP - 10
                 text = printListRooms(listcounter2).ToString
                 y = marginTop + 20 + (roomLine * CurrentFont.GetHeight(100))
@@ -966,6 +968,7 @@ Public Class PrintingForm
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, 700, marginBottom)
             Dim text As String = ""
+            If (printList.Count = 0) Then Exit Sub
             While subjectLine < lPP - 10
                 ' listcounter is shared by the subjects, blocks and classes lists. Each resets it
                 ' to 0 when it finishes.
@@ -1177,6 +1180,7 @@ Public Class PrintingForm
             Static formLine As Integer = 0
             lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             Dim text As String = ""
+            If (allprintforms.Count = 0) Then Exit Sub
 
             ' formLine steps by 2, so a blank line is left between notes and each page holds about
             ' half as many entries.
