@@ -1175,7 +1175,7 @@ Public Class PrintingForm
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("Keep Notes for Forms:", printFont, Brushes.Black, marginLeft, marginTop + 10, New StringFormat)
-            e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, marginBottom + 10, marginBottom)
+            e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, 700, marginBottom)
             Dim lineheight2 As Integer = 0
             Static formLine As Integer = 0
             lPP = e.MarginBounds.Height / printFont.GetHeight(100)
