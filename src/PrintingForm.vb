@@ -433,9 +433,10 @@ Public Class PrintingForm
         ' 100 dpi (hundredths of an inch) rather than from the Graphics.
         If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not PrintDocument1.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
         'Paper margins
-        ' Mono leaves PrintableArea empty; the page bounds are used in its place.
+        ' Mono leaves PrintableArea empty; the margin bounds, the whole page with the zero margins
+        ' of BeginPrint, are used in its place (Mono's PageBounds stays portrait on a landscape page).
         Dim area As RectangleF = e.PageSettings.PrintableArea
-        If area.IsEmpty Then area = e.PageBounds
+        If area.IsEmpty Then area = e.MarginBounds
         Dim marginLeft As Single = area.Left + 10
         Dim marginRight As Single = area.Right - 20
         Dim marginTop As Single = area.Top + 60

@@ -236,6 +236,9 @@ Public Class PrintTests
         Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PF.Button20.PerformClick()))
         Assert.Equal("Forms on list 3", mytxt)
         Assert.Equal({"7A", "7B", "8A"}, AllprintForms)
+        ' On a landscape page (Page Setup) the page number stands at the page's foot.
+        PF.PrintDocument1.DefaultPageSettings.Landscape = True
+        Assert.Contains("PAGE 1", Printed(Sub() PF.Button11.PerformClick()))
     End Sub
 
     ''' <summary>The page lists printListstaff, filled by fileaction2 case 12.</summary>
