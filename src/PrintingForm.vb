@@ -125,11 +125,8 @@ Public Class PrintingForm
     End Sub
 #Region "Print preview required for these"
     Private Sub DailyChanges_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
-        ' MyprinPre runs before the file check, so the document is printed or previewed whatever
-        ' the file check finds. The preview below opens again only when today's change file
-        ' exists.
+        ' The document is printed or previewed only when today's change file exists.
         printNum = 15
-        MyprinPre()
         '======================================================
         Dim numday As Integer
         numday = DateTime.Now.DayOfYear
@@ -137,8 +134,7 @@ Public Class PrintingForm
         ' "45C.txt" in the daylyorg folder under Globals.
         Dim mychangefile As String = mypath + "\" + constfoldername + "\Globals\" + daylyorg + "\" + numday.ToString + "C.txt"
         If My.Computer.FileSystem.FileExists(mychangefile) Then
-            PrintPreviewDialog1.Document = PrintDocument1
-            PrintPreviewDialog1.ShowDialog()
+            MyprinPre()
         Else
             MsgBox("Today no absences recorded")
         End If
@@ -240,8 +236,9 @@ Public Class PrintingForm
             Dim currentWidth As Integer = PrintingOptions.DataGridView1.RowHeadersWidth
             pages.Add(currentPage, New PageDetails)
             For Each column As DataGridViewColumn In PrintingOptions.DataGridView1.Columns
-                ' Hidden columns get zero width so they add nothing to the running width below.
-                If Not column.Visible Then column.Width = 0
+                ' Hidden columns get the least width a column allows (below it the setter throws),
+                ' so they add next to nothing to the running width below.
+                If Not column.Visible Then column.Width = column.MinimumWidth
             Next
 
             For i As Integer = 0 To PrintingOptions.DataGridView1.Columns.Count - 1
@@ -377,7 +374,7 @@ Public Class PrintingForm
         GC.Collect()
         ' Resets position fields after each job so the next job or the preview's own print starts
         ' from the top.
-        If printNum = 1 Then
+        If printNum = 1 Or printNum = 6 Or printNum = 7 Or printNum = 8 Or printNum = 15 Then
             PageNumber = 1
             lineNum = 0
             yPos = 0
@@ -436,9 +433,10 @@ Public Class PrintingForm
         ' 100 dpi (hundredths of an inch) rather than from the Graphics.
         If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not PrintDocument1.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
         'Paper margins
-        ' Mono leaves PrintableArea empty; the page bounds are used in its place.
-        Dim area As RectangleF = PrintDialog1.PrinterSettings.DefaultPageSettings.PrintableArea
-        If area.IsEmpty Then area = e.PageBounds
+        ' Mono leaves PrintableArea empty; the margin bounds, the whole page with the zero margins
+        ' of BeginPrint, are used in its place (Mono's PageBounds stays portrait on a landscape page).
+        Dim area As RectangleF = e.PageSettings.PrintableArea
+        If area.IsEmpty Then area = e.MarginBounds
         Dim marginLeft As Single = area.Left + 10
         Dim marginRight As Single = area.Right - 20
         Dim marginTop As Single = area.Top + 60
@@ -576,10 +574,10 @@ Public Class PrintingForm
             End If
             e.Graphics.DrawString(PrintingOptions.ListBox1.SelectedItem.ToString, printFont, Brushes.Black, marginLeft, marginTop + 20, New StringFormat)
             e.Graphics.DrawLine(myPen, p1, p2)
-            ' Lines that fit between the margins. For example, 1000 / 15.7 rounds to 64, and the
-            ' loop below then draws 65 lines since it allows lineNum = linesPerPage.
-            linesPerPage = printableHeight / printFont.GetHeight(100)
-            While lineNum <= linesPerPage
+            ' Lines that fit between the first line, 40 below the top margin, and the bottom margin.
+            ' For example, (1000 - 40) / 15.7 gives 61, and the loop below draws lines 0 to 60.
+            linesPerPage = Int((printableHeight - 40) / printFont.GetHeight(100))
+            While lineNum < linesPerPage
                 If (NumChars = -1) Then
                     ' Each grid column from index 1 is one entry: the value in row 1 followed by
                     ' GetTeacher for that column. Leaving here ends the job, because HasMorePages
@@ -639,8 +637,8 @@ Public Class PrintingForm
             e.Graphics.DrawLine(myPen, p1, p2)
             e.Graphics.DrawString(PrintingOptions.ListBox1.SelectedItem.ToString, printFont, Brushes.Black, marginLeft, marginTop + 20, New StringFormat)
             e.Graphics.DrawLine(myPen, p1, p2)
-            linesPerPage = printableHeight / printFont.GetHeight(100)
-            While lineNum <= linesPerPage
+            linesPerPage = Int((printableHeight - 40) / printFont.GetHeight(100))
+            While lineNum < linesPerPage
                 If (NumChars = -1) Then
                     ' Same wrapping scheme as the staff list, using GetRooms for each column from
                     ' index 1.
@@ -853,6 +851,7 @@ Public Class PrintingForm
             e.Graphics.DrawString(stHeaderprint, CurrentFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, CurrentFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, CurrentFont, Brushes.Black, 700, marginBottom)
+            If (printListstaff.Count = 0) Then Exit Sub
             While staffLine <= lPP - 10
                 ' listcounter2 is shared with the room list and the wrapped list. Finishing the
                 ' list resets it to 0 so the next job starts at the first entry.
@@ -939,6 +938,7 @@ Public Class PrintingForm
             e.Graphics.DrawString(mytxt & "Page: " & PageNumber, CurrentFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("  PAGE: " & PageNumber, CurrentFont, Brushes.Black, 700, marginBottom)
             Dim text As String = ""
+            If (printListRooms.Count = 0) Then Exit Sub
             While roomLine < lPP - 10
                 text = printListRooms(listcounter2).ToString
                 y = marginTop + 20 + (roomLine * CurrentFont.GetHeight(100))
@@ -969,6 +969,7 @@ Public Class PrintingForm
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, 700, marginBottom)
             Dim text As String = ""
+            If (printList.Count = 0) Then Exit Sub
             While subjectLine < lPP - 10
                 ' listcounter is shared by the subjects, blocks and classes lists. Each resets it
                 ' to 0 when it finishes.
@@ -1059,8 +1060,9 @@ Public Class PrintingForm
             Dim LineHeight As Single = CurrentFont.GetHeight(100)
             Dim PosX As Single
             Dim linesOnPage As Single = 0
-            ' Rounded count of 14 pt lines in the margin height.
-            linesOnPage = CInt(e.MarginBounds.Height / CurrentFont.GetHeight(100))
+            ' Count of 14 pt lines that fit between the first entry, one line below 80, and the
+            ' bottom margin.
+            linesOnPage = Int((marginBottom - 80) / LineHeight) - 1
             Static changeCounter As Integer = 0
             Dim text As String = ""
             Dim myCount As Integer = TempListC.Count
@@ -1080,9 +1082,9 @@ Public Class PrintingForm
             yPos = 80
             While changeCounter < TempListC.Count
                 text = TempListC.Item(changeCounter).ToString
-                ' The check comes before drawing, so entries 0 to linesOnPage are drawn, which is
-                ' linesOnPage + 1 per page. changeCounter stays Static to resume on the next page.
-                If listcounter2 > linesOnPage Then
+                ' The check comes before drawing, so entries 0 to linesOnPage - 1 are drawn.
+                ' changeCounter stays Static to resume on the next page.
+                If listcounter2 >= linesOnPage Then
                     text = Nothing
                     Exit While
                 End If
@@ -1092,7 +1094,7 @@ Public Class PrintingForm
                 listcounter2 += 1
             End While
             ' text is Nothing only when the page filled before the list ran out.
-            If text = Nothing Then
+            If text Is Nothing Then
                 e.HasMorePages = True
                 PageNumber += 1
             Else
@@ -1174,11 +1176,12 @@ Public Class PrintingForm
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("Keep Notes for Forms:", printFont, Brushes.Black, marginLeft, marginTop + 10, New StringFormat)
-            e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, marginBottom + 10, marginBottom)
+            e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, 700, marginBottom)
             Dim lineheight2 As Integer = 0
             Static formLine As Integer = 0
             lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             Dim text As String = ""
+            If (allprintforms.Count = 0) Then Exit Sub
 
             ' formLine steps by 2, so a blank line is left between notes and each page holds about
             ' half as many entries.

@@ -70,6 +70,27 @@ Public Class PrintTests
         closer.Start()
     End Sub
 
+    ''' <summary>Runs a print job through the printing controller and gives the text of the PDF the CUPS queue wrote.</summary>
+    Private Function Printed(job As Action) As String
+        PF.PrintDocument1.PrintController = New StandardPrintController()
+        Dim since As DateTime = DateTime.Now.AddSeconds(-1)
+        Dim folders = {Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"), "/var/spool/cups-pdf"}
+        job()
+        Dim pdf As FileInfo = Nothing
+        For wait As Integer = 1 To 100
+            pdf = folders.Where(Function(d) Directory.Exists(d)).SelectMany(Function(d) New DirectoryInfo(d).GetFiles("*.pdf", SearchOption.AllDirectories)).
+                Where(Function(f) f.LastWriteTime >= since).OrderByDescending(Function(f) f.LastWriteTime).FirstOrDefault()
+            If pdf IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(300)
+        Next
+        Assert.NotNull(pdf)
+        Threading.Thread.Sleep(500)
+        Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return text
+    End Function
+
     Private Function Column(col As Integer) As String()
         Return Enumerable.Range(0, PO.DataGridView1.RowCount).Select(Function(r) CStr(PO.DataGridView1(col, r).Value)).ToArray()
     End Function
@@ -105,6 +126,11 @@ Public Class PrintTests
         PO.RadioButton2.Checked = True
         Assert.Equal({"KL ", "AB CD KL ", "AB CD JS KL ", "AB CD JS KL "}, Enumerable.Range(1, 4).Select(Function(c) GetTeacher(c)))
         Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PO.Button1.PerformClick()))
+        ' A day that fills a page prints every line on the paper: each of 400 teachers is free in all 4 slots.
+        Dim staff = Enumerable.Range(1, 400).Select(Function(n) "T" & n.ToString("000")).ToArray()
+        File.WriteAllLines(Path.Combine(FileAction.mypath, "IcWork", "Globals", "Staff.txt"), staff.Select(Function(t) "Name,First," & t & ",80,MAT"))
+        Dim text As String = Printed(Sub() PO.Button1.PerformClick())
+        Assert.Equal(staff.Length * 4, text.Split().Count(Function(w) staff.Contains(w)))
     End Sub
 
     <Fact>
@@ -157,6 +183,10 @@ Public Class PrintTests
         Assert.Equal({"Tuesday", "*BLK1|MAT R01 JS|ENG R02 AB|", "MAT R01"}, Column(2).Take(3))
         Assert.Equal("Friday", PO.DataGridView1(5, 0).Value)
         Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PO.Button1.PerformClick()))
+        ' On A5 the days run over two pages; the next print starts at page 1.
+        PF.PrintDocument1.DefaultPageSettings.PaperSize = PF.PrintDocument1.PrinterSettings.PaperSizes.Cast(Of PaperSize)().First(Function(p) p.PaperName = "A5")
+        Assert.Equal(2, Pages(PF.PrintDocument1, Sub() PO.Button1.PerformClick()))
+        Assert.Equal(1, GetType(PrintingForm).GetField("PageNumber", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(PF))
     End Sub
 
     <Fact>
@@ -206,6 +236,9 @@ Public Class PrintTests
         Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PF.Button20.PerformClick()))
         Assert.Equal("Forms on list 3", mytxt)
         Assert.Equal({"7A", "7B", "8A"}, AllprintForms)
+        ' On a landscape page (Page Setup) the page number stands at the page's foot.
+        PF.PrintDocument1.DefaultPageSettings.Landscape = True
+        Assert.Contains("PAGE 1", Printed(Sub() PF.Button11.PerformClick()))
     End Sub
 
     ''' <summary>The page lists printListstaff, filled by fileaction2 case 12.</summary>
@@ -230,9 +263,15 @@ Public Class PrintTests
         Directory.CreateDirectory(dir)
         Dim covers = {day & " Monday 8:45 JS 7A Covered by:  KL", day & " Monday 9:35 JS 7A Covered by:  CD"}
         File.WriteAllLines(Path.Combine(dir, day & "C.txt"), covers)
-        ClosePreviewSoon()
         Assert.True(Pages(PF.PrintDocument1, Sub() PF.Button15.PerformClick()) >= 1)
         Assert.Equal(covers, TempListC)
+        ' A list longer than a page prints every cover on the paper.
+        Dim absent = Enumerable.Range(1, 60).Select(Function(n) "T" & n.ToString("000")).ToArray()
+        File.WriteAllLines(Path.Combine(dir, day & "C.txt"), absent.Select(Function(t) day & " Monday 8:45 " & t & " 7A Covered by:  KL"))
+        Dim text As String = Printed(Sub() PF.Button15.PerformClick())
+        Assert.Equal(absent, absent.Where(Function(t) text.Contains(t & " 7A")))
+        ' The next list print starts at page 1.
+        Assert.Equal(1, GetType(PrintingForm).GetField("PageNumber", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(PF))
     End Sub
 
     ''' <summary>
@@ -273,22 +312,8 @@ Public Class PrintTests
         PF.CheckBox1.Checked = True
         ClosePreviewSoon()
         Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PF.Button20.PerformClick()))
-        Dim since As DateTime = DateTime.Now.AddSeconds(-1)
-        Dim folders = {Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"), "/var/spool/cups-pdf"}
         PF.CheckBox1.Checked = False
-        PF.Button20.PerformClick()
-        Dim pdf As FileInfo = Nothing
-        For wait As Integer = 1 To 100
-            pdf = folders.Where(Function(d) Directory.Exists(d)).SelectMany(Function(d) New DirectoryInfo(d).GetFiles("*.pdf", SearchOption.AllDirectories)).
-                Where(Function(f) f.LastWriteTime >= since).OrderByDescending(Function(f) f.LastWriteTime).FirstOrDefault()
-            If pdf IsNot Nothing Then Exit For
-            Threading.Thread.Sleep(300)
-        Next
-        Assert.NotNull(pdf)
-        Threading.Thread.Sleep(500)
-        Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim text As String = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
+        Dim text As String = Printed(Sub() PF.Button20.PerformClick())
         Assert.Contains("Test School : T1 : TimeTabler", text)
         Assert.Matches("Forms on list 3: +Page: 1", text)
         Assert.Contains("Keep Notes for Forms:", text)
