@@ -75,7 +75,7 @@ Module Mconstr
                         If lesson.Contains(" " & grabbeditem & "|") Then
                             Dim needed() As String = lesson.Split(CChar("|"))
                             For jj = 0 To needed.Length - 1
-                                If needed(jj).Contains(grabbeditem) Then
+                                If needed(jj).EndsWith(" " & grabbeditem) Then
                                     Dim toAdd0() As String = needed(jj).Split(" "c)
                                     toadd = localcls & " " & toAdd0(0) & " " & toAdd0(1)
                                 End If
@@ -86,7 +86,7 @@ Module Mconstr
                         End If
                     End If
                     If Len(lesson) > 0 And Not lesson.StartsWith("*") Then
-                        If lesson.Contains(" " & grabbeditem) Then
+                        If lesson.EndsWith(" " & grabbeditem) Then
                             Dim needed() As String = lesson.Split(CChar(" "))
                             Staffttable.DataGridView1.Item(i, ii).Value = Trim(localcls & " " & needed(0) & " " & needed(1))
                         End If
@@ -130,7 +130,7 @@ Module Mconstr
                         If lesson.Contains(" " & grabbeditem & " ") Then
                             Dim needed() As String = lesson.Split(CChar("|"))
                             For jj = 0 To needed.Length - 1
-                                If needed(jj).Contains(grabbeditem) Then
+                                If needed(jj).Contains(" " & grabbeditem & " ") Then
                                     Dim toAdd0() As String = needed(jj).Split(" "c)
                                     toadd = localcls & " " & toAdd0(0) & " " & toAdd0(1)
                                 End If
@@ -233,7 +233,7 @@ Module Mconstr
                 Dim ii As Integer
                 For ii = 2 To frrows
                     If Len(Maintt.DataGridView1.Rows(ii).Cells(chk).Value) > 0 Then
-                        If CStr(Maintt.DataGridView1.Rows(ii).Cells(chk).Value).Contains(" " & proofer) Then
+                        If CStr(Maintt.DataGridView1.Rows(ii).Cells(chk).Value).Split(" "c, "|"c).Contains(proofer) Then
                             ' These tests use dataval, the text read before the cut. The appended
                             ' text starts from value, the text after it.
                             If dataval = "" Then

@@ -10,8 +10,8 @@ Public Class TimetableTests
         End Get
     End Property
 
-    ''' <summary>Writes the sample files, selects T1 and opens Maintt with Maittools.</summary>
-    Private Shared Function Sample() As String
+    ''' <summary>Writes the sample files (and any extra lessons), selects T1 and opens Maintt with Maittools.</summary>
+    Private Shared Function Sample(ParamArray extraLessons As String()) As String
         Dim dir = TestEnv.Fresh()
         Dim g = Path.Combine(dir, "IcWork", "Globals"), t = Path.Combine(dir, "IcWork", "T1")
         Directory.CreateDirectory(g) : Directory.CreateDirectory(t)
@@ -23,8 +23,8 @@ Public Class TimetableTests
         Write(Path.Combine(t, "Times.txt"), "8:45 T 50|9:35 T 50|10:25 N 20|10:45 T 50|")
         Write(Path.Combine(t, "Classes.txt"), "7A,13,MAT 5,ENG 4,STU 1", "7B,9,MAT 5,ENG 4")
         Write(Path.Combine(t, "Blocks.txt"), "BLK1,Option block,3,7A,7B,MAT,ENG")
-        Write(Path.Combine(t, "TimeTable2.txt"), "2,1,MAT R01 JS", "3,1,ENG R02 AB", "4,1,SCI R01 CD", "2,2,ENG R02 JS", "3,2,MAT R03 JS",
-              "2,5,*BLK1|MAT R01 JS|ENG R02 AB|", "3,5,*BLK1|MAT R01 JS|ENG R02 AB|", "4,5,HIS R03 JS", "4,6,HIS R09 ZZ", "2,6,MAT R01", "3,6,Study R02")
+        Write(Path.Combine(t, "TimeTable2.txt"), {"2,1,MAT R01 JS", "3,1,ENG R02 AB", "4,1,SCI R01 CD", "2,2,ENG R02 JS", "3,2,MAT R03 JS",
+              "2,5,*BLK1|MAT R01 JS|ENG R02 AB|", "3,5,*BLK1|MAT R01 JS|ENG R02 AB|", "4,5,HIS R03 JS", "4,6,HIS R09 ZZ", "2,6,MAT R01", "3,6,Study R02"}.Concat(extraLessons).ToArray())
         Global.InClass.FileAction.timetableselected = "T1"
         Global.InClass.FileAction.selrow = 0
         F.Maintt.Show()
@@ -397,7 +397,8 @@ Public Class TimetableTests
 
     <Fact>
     Public Sub Room_timetable_holds_the_block_lesson()
-        Sample()
+        ' Thursday 8:45: a block with rooms LAB and LAB2.
+        Sample("2,13,*BLK1|MAT LAB JS|ENG LAB2 AB|", "3,13,*BLK1|MAT LAB JS|ENG LAB2 AB|")
         ClickMain(0, 2)
         F.Maittools.Button1.PerformClick()
         F.Tformttools.Button3.PerformClick()
@@ -406,6 +407,26 @@ Public Class TimetableTests
         Assert.Equal("8A SCI CD", CStr(F.Staffttable.DataGridView1(1, 1).Value))
         Assert.Equal("7B MAT R01", CStr(F.Staffttable.DataGridView1(2, 1).Value))
         Assert.Equal("7A MAT", CStr(F.Staffttable.DataGridView1(2, 2).Value))
+        F.Flexible.ListBox2.SelectedItem = "LAB,Science lab"
+        Raise(F.Flexible.ListBox2, "OnClick", EventArgs.Empty)
+        Assert.Equal("7B MAT LAB", CStr(F.Staffttable.DataGridView1(4, 1).Value))
+    End Sub
+
+    ''' <summary>Teacher LA's code starts the room LAB: the editor and the staff timetable show only LA's lessons.</summary>
+    <Fact>
+    Public Sub Staff_timetable_holds_only_the_teacher_s_lessons()
+        Dim t = Sample("4,4,SCI LAB CD", "2,9,*BLK1|ENG R02 LA|MAT LAB JS|", "3,9,*BLK1|ENG R02 LA|MAT LAB JS|")
+        IO.File.AppendAllText(Path.Combine(t, "..", "Globals", "Staff.txt"), "Lam,Anne,LA,50,ENG" & vbCrLf)
+        ClickMain(0, 2)
+        F.Maittools.Button1.PerformClick()
+        ClickList(F.Tformttools.ListBox1, "ENG")
+        F.Flexible.ListBox3.SelectedItem = "LA"
+        Raise(F.Flexible.ListBox3, "OnClick", EventArgs.Empty)
+        ' Monday 10:45 is free for LA (CD teaches in LAB then).
+        Assert.Equal("", CStr(F.TformTT.DataGridView1(1, 4).Value))
+        F.Tformttools.Button5.PerformClick()
+        Assert.Equal("", CStr(F.Staffttable.DataGridView1(1, 4).Value))
+        Assert.Equal("7B ENG R02", CStr(F.Staffttable.DataGridView1(3, 1).Value))
     End Sub
 
     <Fact>
