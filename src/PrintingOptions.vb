@@ -168,9 +168,8 @@ Public Class PrintingOptions
                 Next
             End If
             If printNum = 8 Then
-                ' Steps through the first four rooms by fixed index, so the list must hold at
-                ' least four items or SetSelected throws.
-                For i = 0 To 3
+                ' Steps through every room, as the class branch above steps through every class.
+                For i = 0 To ListBox1.Items.Count - 1
                     ListBox1.SetSelected(i, True)
                     currentroom = ListBox1.SelectedItem.ToString
                     ListBox1.SetSelected(i, False)

@@ -312,8 +312,9 @@ Module forRooms8
                         mDesc = Maintt.DataGridView1.Item(k, row).Value.ToString 'callled "CTT" in the class timetable code
                         mtime = Maintt.DataGridView1.Item(0, row).Value.ToString 'callled "CTT" in the class timetable code
 
-                        ' Contains necessary cell value and targeted room
-                        If mDesc.Contains(mform) Then
+                        ' Contains necessary cell value and targeted room: the room is a word
+                        ' between spaces, so room R1 does not match R10.
+                        If (mDesc & " ").Contains(" " & mform & " ") Then
 
                             ' Sort out the strings from the doubled up entries
                             ' Decide what to do based on the first character being an asterisk
@@ -325,7 +326,7 @@ Module forRooms8
                                 ' the leading asterisk. For example, "*|a b c" splits into "*" and
                                 ' "a b c", and only "a b c" is tested.
                                 For element = 1 To strelement.Length - 1
-                                    If strelement(element).Contains(mform) Then
+                                    If (strelement(element) & " ").Contains(" " & mform & " ") Then
                                         Dim strasplit() As String
                                         strasplit = strelement(element).Split(" ")
                                         ' Parts 0 and 2 are kept and part 1 is dropped, so "a b c"
@@ -426,8 +427,10 @@ Module forRooms8
 
                         mDesc = mDesc1.ToString ' Contains description
                         mtime = mtime1.ToString ' Contains timeslot
-                        ' Contains necessary cell value and targeted teacher
-                        If mDesc.Contains(mform) Then
+                        ' Contains necessary cell value and targeted teacher. mform is a list
+                        ' entry such as " JS", so it matches only as the last word of the cell
+                        ' or of a block part, and J does not match JS.
+                        If (mDesc & "|").Contains(mform & "|") Then
                             Dim resultString As String
                             ' Decide what to do based on the first character being an asterisk
                             If mDesc.StartsWith("*") Then
@@ -436,7 +439,7 @@ Module forRooms8
                                 ' Unlike RoomTable8, element 0 (the part before the first "|") is
                                 ' also tested against currentteacher.
                                 For Each element As String In strelement
-                                    If element.Contains(mform) Then
+                                    If element.EndsWith(mform) Then
                                         Dim strasplit() As String = element.Split(" ")
                                         resultString = FormatCell(mtime, strasplit)
                                         If resultString <> String.Empty Then

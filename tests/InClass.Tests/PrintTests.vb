@@ -171,6 +171,13 @@ Public Class PrintTests
         Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PO.Button1.PerformClick()))
         PO.Show()
         Assert.Equal(4, Pages(PF.PrintDocument1, Sub() PO.RadioButton4.PerformClick()))
+        ' A teacher whose code is part of another's (J, JS) has none of the other's lessons.
+        File.AppendAllText(Path.Combine(FileAction.mypath, "IcWork", "Globals", "Staff.txt"), "Jones,Jo,J,50,HIS" & vbCrLf)
+        PO.Button2.PerformClick()
+        PF.Button7.PerformClick()
+        PO.ListBox1.SelectedItem = " J"
+        Assert.Equal({"Monday", "", "", "", ""}, Column(1).Take(5))
+        Assert.Equal({"Tuesday", "", "", "", ""}, Column(2).Take(5))
     End Sub
 
     <Fact>
@@ -183,6 +190,20 @@ Public Class PrintTests
         Assert.Equal({"Monday", "8A SCI CD", ""}, Column(1).Take(3))
         Assert.Equal({"Tuesday", "7B MAT JS", "7A MAT"}, Column(2).Take(3))
         Assert.Equal(1, Pages(PF.PrintDocument1, Sub() PO.Button1.PerformClick()))
+        ' All rooms prints each room; OK then prints the one selected and each room once more.
+        PO.Show()
+        Assert.Equal(5, Pages(PF.PrintDocument1, Sub() PO.RadioButton4.PerformClick()))
+        Dim printed As New List(Of String)
+        Dim room As PrintPageEventHandler = Sub(s, e) printed.Add(currentroom)
+        AddHandler PF.PrintDocument1.PrintPage, room
+        Pages(PF.PrintDocument1, Sub() PO.Button1.PerformClick())
+        Assert.Equal({"R03", "GYM", "LAB", "R01", "R02", "R03"}, printed)
+        ' A room whose code starts another's (R0, R01) has none of the other's lessons.
+        File.AppendAllText(Path.Combine(FileAction.mypath, "IcWork", "Globals", "Rooms.txt"), "R0,Room 0" & vbCrLf)
+        PF.Button8.PerformClick()
+        PO.ListBox1.SelectedItem = "R0"
+        Assert.Equal({"Monday", "", ""}, Column(1).Take(3))
+        Assert.Equal({"Tuesday", "", ""}, Column(2).Take(3))
     End Sub
 
     <Fact>
