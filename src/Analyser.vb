@@ -234,6 +234,7 @@ Handles PrintDocument1.PrintPage
 700, xBottom)   ' Sets position of page number
 
         Dim solidBrush As New System.Drawing.SolidBrush(System.Drawing.Color.Black)
+        Dim lineFormat As New StringFormat()
 
 
         Do While count < linesPerPage
@@ -246,7 +247,7 @@ Handles PrintDocument1.PrintPage
 
             yPosition = xTop + (count * printFont.GetHeight(100))
 
-            e.Graphics.DrawString(line, printFont, solidBrush, xLeft, yPosition, New StringFormat())
+            e.Graphics.DrawString(line, printFont, solidBrush, xLeft, yPosition, lineFormat)
 
             count += 1
 
@@ -254,10 +255,9 @@ Handles PrintDocument1.PrintPage
 
         '  Text within the "If block" shapes the final look of printed pages
         ' Check whether the page has been filled.
-        If count >= linesPerPage Then
+        If count >= linesPerPage AndAlso myReader.Peek() <> -1 Then
 
-            ' More pages are requested whenever this page filled, even when the text ended exactly
-            ' on its last line.
+            ' More pages are requested only when this page filled and text remains.
             e.HasMorePages = True
 
             'increment page count here
@@ -274,6 +274,8 @@ Handles PrintDocument1.PrintPage
         End If
 
         solidBrush.Dispose()
+        lineFormat.Dispose()
+        WatermarkFont.Dispose()
 
     End Sub
 
