@@ -113,6 +113,8 @@ Public Class ReplaceTeacher
         Dim lastCol As Integer = Maintt.DataGridView1.ColumnCount() - 1
         Dim what As String = Label4.Text
         Dim therewith As String = Label5.Text
+        ' The code as a whole word: after a space, before a space, "|" or the end (LA, not LA in LAB).
+        Dim wholeCode As String = " " & System.Text.RegularExpressions.Regex.Escape(what) & "(?=[ |]|$)"
         Dim i As Integer = 0
         Dim j As Integer = 0
 
@@ -126,9 +128,9 @@ Public Class ReplaceTeacher
         End If
 
         If FileAction.numIndex = 3 Or FileAction.numIndex = 5 Then
-            ' Only the whole code, preceded by a space and followed by a space, "|" or the end, is
-            ' replaced, and every such occurrence in the cell changes: room LAB stays for teacher LA.
-            Maintt.DataGridView1.Rows(fileaction2.int3).Cells(fileaction2.int1).Value = System.Text.RegularExpressions.Regex.Replace(Maintt.DataGridView1.Rows(fileaction2.int3).Cells(fileaction2.int1).Value.ToString, " " & System.Text.RegularExpressions.Regex.Escape(what) & "(?=[ |]|$)", " " & therewith)
+            ' Only the whole code is replaced, and every such occurrence in the cell changes: room LAB
+            ' stays for teacher LA.
+            Maintt.DataGridView1.Rows(fileaction2.int3).Cells(fileaction2.int1).Value = System.Text.RegularExpressions.Regex.Replace(Maintt.DataGridView1.Rows(fileaction2.int3).Cells(fileaction2.int1).Value.ToString, wholeCode, " " & therewith)
         End If
 
         If FileAction.numIndex = 2 Or FileAction.numIndex = 4 Then
@@ -136,7 +138,7 @@ Public Class ReplaceTeacher
             For j = 1 To lastCol
                 For i = 2 To lastRow
                     If Maintt.DataGridView1.Rows(i).Cells(j).Style.BackColor = Color.LightGreen Then
-                        Maintt.DataGridView1.Rows(i).Cells(j).Value = System.Text.RegularExpressions.Regex.Replace(Maintt.DataGridView1.Rows(i).Cells(j).Value.ToString, " " & System.Text.RegularExpressions.Regex.Escape(what) & "(?=[ |]|$)", " " & therewith)
+                        Maintt.DataGridView1.Rows(i).Cells(j).Value = System.Text.RegularExpressions.Regex.Replace(Maintt.DataGridView1.Rows(i).Cells(j).Value.ToString, wholeCode, " " & therewith)
                     End If
                 Next
             Next
@@ -152,7 +154,7 @@ Public Class ReplaceTeacher
                 Dim cellValue As String = Maintt.DataGridView1.Item(currentCol, i).Value
                 If Not String.IsNullOrWhiteSpace(cellValue) Then
                     If cellValue.Contains(" " & what) Then
-                        Maintt.DataGridView1.Item(currentCol, i).Value = System.Text.RegularExpressions.Regex.Replace(cellValue, " " & System.Text.RegularExpressions.Regex.Escape(what) & "(?=[ |]|$)", " " & therewith)
+                        Maintt.DataGridView1.Item(currentCol, i).Value = System.Text.RegularExpressions.Regex.Replace(cellValue, wholeCode, " " & therewith)
                     End If
                 End If
             Next
