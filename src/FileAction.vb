@@ -263,7 +263,6 @@ Module FileAction
 
                     For Each line As String In lines
                         Dim parts As String() = line.Split(delimiter)
-                        parts.GetEnumerator()
                         ' A Classes.txt line is "class,total,item,item,...". The class must be in
                         ' usedclass, and lines with an empty name never match. Every matching line
                         ' adds its items, so a class listed twice shows its items twice.
@@ -300,7 +299,6 @@ Module FileAction
                     For Each line As String In lines
                         If Len(line.Trim) > 0 Then
                             Dim parts As String() = line.Split(delimiter)
-                            parts.GetEnumerator()
                             ' Keeps every non-blank line whose trimmed name differs from
                             ' usedclass. Any text already in mytxt stays at the front of the
                             ' rewritten file, so it should be empty on entry.
@@ -382,7 +380,6 @@ Module FileAction
 
                     For Each line As String In lines
                         Dim parts As String() = line.Split(delimiter)
-                        parts.GetEnumerator()
                         ' Only the block name in field 0 is listed, and blank names are skipped.
                         If Len(parts(0).Trim()) > 0 Then
                             TBlocks.ComboBox1.Items.Add(parts(0))
@@ -425,7 +422,6 @@ Module FileAction
                     For Each line As String In lines
                         If line.Trim().Length > 0 Then
                             Dim parts As String() = line.Split(delimiter)
-                            parts.GetEnumerator()
                             ' A line lists the block as "name field2" when any field equals
                             ' usedclass, the block name included. A line with the class in two
                             ' fields is listed twice.
@@ -455,7 +451,6 @@ Module FileAction
                     For Each line As String In lines
                         If line.Trim().Length > 0 Then
                             Dim parts As String() = line.Split(delimiter)
-                            parts.GetEnumerator()
                             For index As Integer = 0 To parts.Length - 1
                                 ' After the first match, TformTT.wanted holds the whole trimmed
                                 ' line, so later lines are compared against that text instead of
@@ -512,7 +507,6 @@ Module FileAction
                     Dim classname As String = My.Computer.FileSystem.ReadAllText(fileName)
                     Dim element As Char() = New Char(0) {","c}
                     Dim data As String() = Trim(classname).Split(element)
-                    data.GetEnumerator()
                     ' Init.txt must have at least 18 fields or this index throws, outside any Try.
                     ' A comma in mynotes becomes a field separator and shifts every later field,
                     ' including field 18 read by MaximumTeachingLessons.
@@ -660,7 +654,6 @@ Module FileAction
                     Dim element() As Char = New Char(0) {","c}
                     For Each line As String In filest
                         Dim data As String() = line.Split(element)
-                        data.GetEnumerator()
                         ' Field 2 of each staff line is the teacher code looked up below.
                         tempForms.Add(data(2))
                     Next
@@ -731,7 +724,6 @@ Module FileAction
                     Dim element() As Char = New Char(0) {","c}
                     For Each line As String In filest
                         Dim data As String() = line.Split(element)
-                        data.GetEnumerator()
                         ' The room code is field 0 of Rooms.txt. In grid cells, the room is word
                         ' 1.
                         tempForms.Add(data(0))
@@ -791,7 +783,6 @@ Module FileAction
                 ' and TimeSlots. Fields 8, 9, 15 and 16 tick a check box when non-blank. Fewer
                 ' than 18 fields makes this throw.
                 Dim data As String() = Trim(value).Split(element)
-                data.GetEnumerator()
                 InitialSetup.TextBox1.Text = data(0)
                 InitialSetup.TextBox3.Text = data(1)
                 InitialSetup.TextBox4.Text = data(2)
@@ -893,7 +884,6 @@ Module FileAction
                 While sr.Peek >= 0
                     ds = sr.ReadLine
                     Dim data As String() = ds.Split(element)
-                    data.GetEnumerator()
                     If data.Length < 3 Then Continue While
                     subdata(0) = data(2)
                     subdata(1) = data(0)
@@ -1019,7 +1009,6 @@ Module FileAction
                         ' ListBox1, once each.
                         TStaff.subitems.Add(Trim(ds))
                         Dim data As String() = ds.Split(element)
-                        data.GetEnumerator()
                         If TStaff.ListBox1.Items.Contains(Trim(data(1))) = False Then
                             TStaff.ListBox1.Items.Add(Trim(data(1)))
                         End If
@@ -1107,7 +1096,6 @@ Module FileAction
                 Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt"), delimiter As Char = ","c
                 For index As Integer = 0 To filest.Length - 1
                     Dim data As String() = filest(index).Split(delimiter)
-                    data.GetEnumerator()
                     ' The first three fields fill the text boxes and fields from 4 on are listed.
                     ' Every matching line adds its items.
                     If usedfile = data(2) And Len(data(2)) > 0 Then
@@ -1126,7 +1114,6 @@ Module FileAction
                 Dim counter As Integer = 0
                 For Each line As String In filest
                     Dim data As String() = line.Split(element)
-                    data.GetEnumerator()
                     ' The file is deleted on the first line only, after its contents are already
                     ' in filest. Each kept line is then appended back through case 117, which
                     ' re-sorts the file each time.
@@ -1261,7 +1248,6 @@ Module FileAction
                         weekdays.Add(token) ' Includes "30 August Sunday"
                     End If
                 Next
-                fields.GetEnumerator()
                 If Integer.TryParse(fields(0), daysincycle) = False Then
 
                     daysincycle = 0
@@ -1290,7 +1276,6 @@ Module FileAction
                     For Each line As String In lines
                         If line.Trim().Length > 0 Then
                             Dim parts As String() = line.Split(delimiter)
-                            parts.GetEnumerator()
                             If parts.Length >= 3 Then
                                 ' The code is padded to 3, field 0 to 10 and field 1 to 15, then
                                 ' fields from 3 on follow, each with a comma. The running number
@@ -1337,7 +1322,6 @@ Module FileAction
                 For Each item As String In data
                     count += 1
                     Dim subdata As String() = item.Split(element)
-                    subdata.GetEnumerator()
                     ' Each line needs three fields, laid out as field 2 padded to 35, field 0 to
                     ' 7, a space, then field 1 to 7, behind a number padded to 5.
                     subvar = subdata(2).PadRight(35) & subdata(0).PadRight(7) & " " & subdata(1).PadRight(7)
@@ -1411,7 +1395,6 @@ Module FileAction
                 For Each line As String In filest
                     If line <> String.Empty Then
                         data = line.Split(delimiter)
-                        data.GetEnumerator()
                         ' Keeps every block whose trimmed name differs from blocktodelete. mytxt
                         ' should be empty on entry, or its text leads the new file.
                         If Trim(blocktodelete) <> Trim(data(0)) Then
@@ -1625,7 +1608,6 @@ Module FileAction
                 Dim data As String()
                 For Each line As String In filest
                     data = line.Split(element)
-                    data.GetEnumerator()
                     ' If several lines match, Label12 ends with the last one.
                     If currentteacher = data(2) And Len(data(2)) > 0 Then
                         TformTT.Label12.Text = line
@@ -1643,7 +1625,6 @@ Module FileAction
                     ' characters go to column 0 only.
                     If Len(filest(a)) > 3 Then
                         data = filest(a).Split(element)
-                        data.GetEnumerator()
                         For b As Integer = 0 To Maintt.DataGridView1.Columns.Count - 1
                             Maintt.DataGridView1(b, a).Value = data(b)
                         Next
