@@ -752,7 +752,7 @@ Module FileAction
                                     For pt As Integer = 1 To parts.Length - 1
                                         Dim words As String() = parts(pt).Split(" "c)
                                         For wd As Integer = 0 To words.Length - 1
-                                            If wd = 1 AndAlso Not tempForms.Contains(words(wd).ToString) AndAlso words(wd).ToString <> "" Then
+                                            If wd = 1 AndAlso Not tempForms.Contains(words(wd)) AndAlso words(wd) <> "" Then
                                                 Maintt.DataGridView1.CurrentCell = Maintt.DataGridView1.Rows(rw).Cells(cl)
                                                 If Len(Trim(CStr(Maintt.DataGridView1.CurrentCell.Value))) > 7 Then
                                                     Maintt.DataGridView1.CurrentCell.Style.BackColor = Color.Pink
@@ -786,12 +786,12 @@ Module FileAction
                 InitialSetup.TextBox1.Text = data(0)
                 InitialSetup.TextBox3.Text = data(1)
                 InitialSetup.TextBox4.Text = data(2)
-                InitialSetup.TextBox2.Text = data(17).ToString
-                TimeSlots.Label2.Text = data(17).ToString
-                InitialSetup.CheckBox6.Checked = data(8).ToString.Trim <> String.Empty
-                InitialSetup.CheckBox7.Checked = data(9).ToString.Trim <> String.Empty
-                InitialSetup.CheckBox9.Checked = data(15).ToString.Trim <> String.Empty
-                InitialSetup.CheckBox8.Checked = data(16).ToString.Trim <> String.Empty
+                InitialSetup.TextBox2.Text = data(17)
+                TimeSlots.Label2.Text = data(17)
+                InitialSetup.CheckBox6.Checked = data(8).Trim <> String.Empty
+                InitialSetup.CheckBox7.Checked = data(9).Trim <> String.Empty
+                InitialSetup.CheckBox9.Checked = data(15).Trim <> String.Empty
+                InitialSetup.CheckBox8.Checked = data(16).Trim <> String.Empty
             Case 106
                 Dim timesFile As String = Path.Combine(mypath, constfoldername, timetableselected, "Times.txt")
                 If File.Exists(timesFile) Then
@@ -922,7 +922,7 @@ Module FileAction
                 ' adds an empty entry.
                 Dim data As String() = Trim(ds).Split(element)
                 For Each v As String In data
-                    TClasses.ListBox1.Items.Add(v.ToString)
+                    TClasses.ListBox1.Items.Add(v)
                 Next
             Case 113 ' remove teacher from staff.txt
                 'prepare the data
@@ -1099,7 +1099,7 @@ Module FileAction
                     ' The first three fields fill the text boxes and fields from 4 on are listed.
                     ' Every matching line adds its items.
                     If usedfile = data(2) And Len(data(2)) > 0 Then
-                        TStaff.TextBox1.Text = data(0).ToString
+                        TStaff.TextBox1.Text = data(0)
                         TStaff.TextBox2.Text = data(1)
                         TStaff.TextBox3.Text = data(2)
                         For vari As Integer = 4 To data.Length - 1
@@ -1261,8 +1261,7 @@ Module FileAction
                 My.Computer.FileSystem.WriteAllText(mypath & "\" & constfoldername & "\Globals\" & "Notes.txt", mynotes, False)
             Case 125 ' obtains mynote value from Notes.txt'
                 ' ReadAllText throws if Notes.txt is missing; case 10 creates it empty.
-                Dim value As String = My.Computer.FileSystem.ReadAllText(mypath & "\" & constfoldername & "\Globals\" & "Notes.txt")
-                mynotes = value
+                mynotes = My.Computer.FileSystem.ReadAllText(mypath & "\" & constfoldername & "\Globals\" & "Notes.txt")
             Case 126 '! print staff
                 printListstaff.Clear()
                 Dim staffFile As String = Path.Combine(mypath, constfoldername, "Globals", "Staff.txt")
