@@ -61,7 +61,7 @@ Module FileAction
     ''' </summary>
     Friend Sub Myfileaction(num As Integer)
 
-        Dim dir As String
+        Dim timesPath As String
 
         Select Case num
             Case 0 '!test for existence of current file'
@@ -191,17 +191,17 @@ Module FileAction
                     MessageBox.Show("Unexpected error saving YardTimes.txt: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Case 606  '!write timeslot times
-                dir = mypath & "\" & constfoldername & "\" & timetableselected & "\TimeslotTimes.txt"
+                timesPath = mypath & "\" & constfoldername & "\" & timetableselected & "\TimeslotTimes.txt"
                 ' Replaces TimeslotTimes.txt. There is no Try here, so an I/O error reaches the
                 ' caller.
-                Dim times As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(dir, False)
+                Dim times As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(timesPath, False)
                 times.WriteLine(mytxt)
                 times.Close()
             Case 607  '!read yard times
-                dir = mypath & "\" & constfoldername & "\" & timetableselected & "\YardTimes.txt"
-                If My.Computer.FileSystem.FileExists(dir) Then
+                timesPath = mypath & "\" & constfoldername & "\" & timetableselected & "\YardTimes.txt"
+                If My.Computer.FileSystem.FileExists(timesPath) Then
 
-                    Dim yardTimesTxt As String = My.Computer.FileSystem.ReadAllText(dir)
+                    Dim yardTimesTxt As String = My.Computer.FileSystem.ReadAllText(timesPath)
 
                 End If
 
