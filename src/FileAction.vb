@@ -275,8 +275,8 @@ Module FileAction
                                 ' Label16 shows the second space-separated word of an item
                                 ' containing STU. A later STU item overwrites an earlier one.
                                 If parts(index).Contains("STU") Then
-                                    Dim tx As String() = parts(index).Split(New Char() {" "c})
-                                    TClasses.Label16.Text = tx(1)
+                                    Dim words As String() = parts(index).Split(New Char() {" "c})
+                                    TClasses.Label16.Text = words(1)
                                 End If
                             Next
                         End If
@@ -393,15 +393,15 @@ Module FileAction
                 End Try
 
             Case 23 '! print current allotments
-                Dim selctfile As String = Path.Combine(mypath, constfoldername, timetableselected, "TimetabledBlocks.txt")
+                Dim timetabledBlocksFile As String = Path.Combine(mypath, constfoldername, timetableselected, "TimetabledBlocks.txt")
                 timetableBlocks.Clear()
-                If Not File.Exists(selctfile) Then Exit Sub
+                If Not File.Exists(timetabledBlocksFile) Then Exit Sub
                 Try
-                    For Each titem As String In File.ReadLines(selctfile)
+                    For Each blockLine As String In File.ReadLines(timetabledBlocksFile)
                         ' Keeps every timetabled block line except those starting with the block
                         ' shown in TformTT.Label3. That text is compared untrimmed here and
                         ' trimmed in case 2301.
-                        If Not titem.StartsWith(TformTT.Label3.Text) Then timetableBlocks.Add(titem)
+                        If Not blockLine.StartsWith(TformTT.Label3.Text) Then timetableBlocks.Add(blockLine)
                     Next
                 Catch ex As IOException
                     MessageBox.Show("Could not read TimetabledBlocks.txt: " & ex.Message, "Load Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -472,16 +472,16 @@ Module FileAction
                 End Try
 
             Case 2301 '!load rooms and teachers of the timetabled block
-                Dim selctfile As String = Path.Combine(mypath, constfoldername, timetableselected, "TimetabledBlocks.txt")
-                If Not File.Exists(selctfile) Then Exit Sub
+                Dim timetabledBlocksFile As String = Path.Combine(mypath, constfoldername, timetableselected, "TimetabledBlocks.txt")
+                If Not File.Exists(timetabledBlocksFile) Then Exit Sub
                 Try
-                    For Each titem As String In File.ReadAllLines(selctfile)
+                    For Each blockLine As String In File.ReadAllLines(timetabledBlocksFile)
                         ' Only lines starting with the block in Label3 count. In each comma entry
                         ' that does not start with "*" and has at least four space-separated
                         ' words, word 2 goes to the room list and word 3 to the teacher list, each
                         ' passed to Mconstr.Noclashes with R or T.
-                        If titem.StartsWith(Trim(TformTT.Label3.Text)) Then
-                            For Each entry As String In titem.Split(","c)
+                        If blockLine.StartsWith(Trim(TformTT.Label3.Text)) Then
+                            For Each entry As String In blockLine.Split(","c)
                                 If Not entry.StartsWith("*") Then
                                     Dim words As String() = entry.Split(" "c)
                                     If words.Length >= 4 Then
@@ -504,20 +504,20 @@ Module FileAction
                 Dim fileName As String = mypath & "\" & constfoldername & "\" & timetableselected & "\Init.txt"
                 If My.Computer.FileSystem.FileExists(fileName) Then
 
-                    Dim classname As String = My.Computer.FileSystem.ReadAllText(fileName)
+                    Dim initText As String = My.Computer.FileSystem.ReadAllText(fileName)
                     Dim element As Char() = New Char(0) {","c}
-                    Dim data As String() = Trim(classname).Split(element)
+                    Dim data As String() = Trim(initText).Split(element)
                     ' Init.txt must have at least 18 fields or this index throws, outside any Try.
                     ' A comma in mynotes becomes a field separator and shifts every later field,
                     ' including field 18 read by MaximumTeachingLessons.
                     data(17) = mynotes
-                    Dim tins As String = data(0)
+                    Dim rejoined As String = data(0)
                     ' Rejoins the fields with commas, so all other fields are written back as
                     ' read, apart from spaces trimmed off both ends of the whole text.
                     For vari As Integer = 1 To data.Length - 1
-                        tins = tins & "," & data(vari)
+                        rejoined = rejoined & "," & data(vari)
                     Next
-                    My.Computer.FileSystem.WriteAllText(mypath & "\" & constfoldername & "\" & timetableselected & "\Init.txt", tins, False)
+                    My.Computer.FileSystem.WriteAllText(mypath & "\" & constfoldername & "\" & timetableselected & "\Init.txt", rejoined, False)
 
                 End If
             Case 100 '!populate forms'
