@@ -523,21 +523,21 @@ Module FileAction
             Case 100 '!populate forms'
                 For Each Foldername As String In My.Computer.FileSystem.GetDirectories(mypath & "\" & constfoldername)
                     If Len(Foldername) > 0 Then
-                        Dim fname As String = mypath & "\" & constfoldername
-                        Dim wr As String '! counts back in Foldername to return folder name only '
+                        Dim workingFolder As String = mypath & "\" & constfoldername
+                        Dim nameOnly As String '! counts back in Foldername to return folder name only '
                         Dim lenfolname, lenpath, lenres As Int32
                         lenfolname = Len(Foldername)
-                        lenpath = Len(fname)
+                        lenpath = Len(workingFolder)
                         ' The folder name is the full path minus the working-folder path and its
                         ' separator. A 16-character subfolder path under a 13-character working
                         ' path gives lenres 2, the last two characters.
                         lenres = lenfolname - lenpath
                         lenres = lenres - 1
-                        wr = Right(Foldername, lenres)
+                        nameOnly = Right(Foldername, lenres)
                         ' Folders with exactly these names are not listed. Current is added once
                         ' after the loop, so it always appears last.
-                        If wr <> "Backups" And wr <> "Globals" And wr <> "Current" Then
-                            TimeTablerTools.ListBox1.Items.Add(wr)
+                        If nameOnly <> "Backups" And nameOnly <> "Globals" And nameOnly <> "Current" Then
+                            TimeTablerTools.ListBox1.Items.Add(nameOnly)
                         End If
                     End If
                 Next
@@ -548,18 +548,18 @@ Module FileAction
 
                 For Each backupDirectory As String In backupDirectories
                     ' Get the folder's name
-                    Dim dis As New IO.DirectoryInfo(backupDirectory)
+                    Dim backupInfo As New IO.DirectoryInfo(backupDirectory)
 
                     ' DirectoryInfo.Name is the last part of the path, the backup folder's own
                     ' name.
-                    TimeTablerTools.ListBox2.Items.Add(dis.Name)
+                    TimeTablerTools.ListBox2.Items.Add(backupInfo.Name)
                 Next
             Case 103 '!open the working folder
                 ' Mono opens no folder by itself, so it is handed to the desktop opener there.
                 System.Diagnostics.Process.Start(If(Type.GetType("Mono.Runtime") Is Nothing, "explorer.exe", "xdg-open"), Path.Combine(mypath, constfoldername))
             Case 104 ' get form totals
-                Dim filePath As String = Path.Combine(mypath, constfoldername, "Globals")
-                Dim formsFile As String = Path.Combine(filePath, "Forms.txt")
+                Dim globalsFolder As String = Path.Combine(mypath, constfoldername, "Globals")
+                Dim formsFile As String = Path.Combine(globalsFolder, "Forms.txt")
                 If Not File.Exists(formsFile) Then Return
                 Try
                     ' Forms.txt holds one comma-separated list. Names are trimmed and empty items
