@@ -583,14 +583,14 @@ Module FileAction
 
             Case 1042  ' Load subject and class 
                 tempForms.Clear()
-                Dim forms As New List(Of String)
+                Dim classEntries As New List(Of String)
                 Dim result As String = String.Empty
-                'get forms
+                'get subjects
                 Dim filePath As String = Path.Combine(mypath, constfoldername, "Globals", "Subject.txt")
                 If My.Computer.FileSystem.FileExists(filePath) Then
-                    Dim lins As String() = File.ReadAllLines(filePath)
-                    For Each formname As String In lins
-                        tempForms.Add(formname)
+                    Dim subjectLines As String() = File.ReadAllLines(filePath)
+                    For Each subjectLine As String In subjectLines
+                        tempForms.Add(subjectLine)
                     Next
                 Else
                     MsgBox("Can't find subject file", vbCritical)
@@ -601,28 +601,28 @@ Module FileAction
                 If My.Computer.FileSystem.FileExists(classFile) Then
                     Dim classLines As String() = File.ReadAllLines(classFile)
                     For Each classline As String In classLines
-                        forms.Add(classline)
+                        classEntries.Add(classline)
                     Next
                 End If
 
                 ' For each subject (field 0 of Subject.txt), sums the numbers attached to it
                 ' across all class lines. The subject MA with the class line "7A,6,MA 5,EN 4" adds
                 ' 5, and the output line is "MA 5".
-                For Each var In tempForms
+                For Each subjectLine In tempForms
                     Dim total As Integer = 0
-                    Dim data As String() = var.Split(","c)
+                    Dim data As String() = subjectLine.Split(","c)
                     Dim subject As String = data(0)
-                    For Each vari As String In forms
+                    For Each classEntry As String In classEntries
                         ' Contains is a substring test at both levels, so a code that is part of
                         ' another code, such as MA in MAT, also takes that code's numbers.
-                        If vari.Contains("," & subject) Then
-                            Dim col As String() = vari.Split(New Char() {","c})
-                            For Each svar As String In col
-                                If svar.Contains(data(0)) Then
+                        If classEntry.Contains("," & subject) Then
+                            Dim fields As String() = classEntry.Split(New Char() {","c})
+                            For Each field As String In fields
+                                If field.Contains(data(0)) Then
                                     Dim digit As Integer
                                     ' The number is the second space-separated word of the field;
                                     ' a non-number adds 0.
-                                    If Integer.TryParse(svar.Split(" "c)(1), digit) = False Then
+                                    If Integer.TryParse(field.Split(" "c)(1), digit) = False Then
 
                                         digit = 0
 
