@@ -42,7 +42,7 @@ Module FileAction
     Friend printListBlocks As New List(Of String)
     Friend listit As String '! for listboxitem
     Friend printList As New List(Of String)
-    Friend tempForms As New List(Of String)
+    Friend tempItems As New List(Of String)
     Friend timetableBlocks As New List(Of String)
     Friend printNum As Integer = 0, dayToPrint As String = String.Empty
     Friend roomselected As String = String.Empty
@@ -582,7 +582,7 @@ Module FileAction
                 Myfileaction(104)
 
             Case 1042  ' Load subject and class 
-                tempForms.Clear()
+                tempItems.Clear()
                 Dim classEntries As New List(Of String)
                 Dim result As String = String.Empty
                 'get subjects
@@ -590,7 +590,7 @@ Module FileAction
                 If My.Computer.FileSystem.FileExists(filePath) Then
                     Dim subjectLines As String() = File.ReadAllLines(filePath)
                     For Each subjectLine As String In subjectLines
-                        tempForms.Add(subjectLine)
+                        tempItems.Add(subjectLine)
                     Next
                 Else
                     MsgBox("Can't find subject file", vbCritical)
@@ -608,7 +608,7 @@ Module FileAction
                 ' For each subject (field 0 of Subject.txt), sums the numbers attached to it
                 ' across all class lines. The subject MA with the class line "7A,6,MA 5,EN 4" adds
                 ' 5, and the output line is "MA 5".
-                For Each subjectLine In tempForms
+                For Each subjectLine In tempItems
                     Dim total As Integer = 0
                     Dim data As String() = subjectLine.Split(","c)
                     Dim subject As String = data(0)
@@ -648,14 +648,14 @@ Module FileAction
                 roomnumber = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Rooms.txt").Length
             Case 11802 '!mark teachers on the timetable who are not on the staff list
                 Dim found As Boolean = False
-                tempForms.Clear()
+                tempItems.Clear()
                 If My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt") Then
                     Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt")
                     Dim element() As Char = New Char(0) {","c}
                     For Each line As String In filest
                         Dim data As String() = line.Split(element)
                         ' Field 2 of each staff line is the teacher code looked up below.
-                        tempForms.Add(data(2))
+                        tempItems.Add(data(2))
                     Next
                     ' Rows 0 and 1 are headers and column 0 holds form names, so the scan starts
                     ' at row 2, column 1.
@@ -670,7 +670,7 @@ Module FileAction
                                 If Not entry.StartsWith("*") AndAlso entry <> "" AndAlso entry <> "Study" Then
                                     Dim words As String() = entry.Split(" "c)
                                     For wd As Integer = 0 To words.Length - 1
-                                        If wd = 2 AndAlso Not tempForms.Contains(words(wd)) Then
+                                        If wd = 2 AndAlso Not tempItems.Contains(words(wd)) Then
                                             ' Setting CurrentCell moves the selection, so after
                                             ' the scan the last flagged cell is selected.
                                             Maintt.DataGridView1.CurrentCell = Maintt.DataGridView1.Rows(rw).Cells(cl)
@@ -692,7 +692,7 @@ Module FileAction
                                         For wd As Integer = 0 To words.Length - 1
                                             If wd = 2 Then
                                                 Dim teacher As String = words(wd)
-                                                If Not tempForms.Contains(teacher) AndAlso Not String.IsNullOrEmpty(teacher) Then
+                                                If Not tempItems.Contains(teacher) AndAlso Not String.IsNullOrEmpty(teacher) Then
                                                     Maintt.DataGridView1.CurrentCell = Maintt.DataGridView1.Rows(rw).Cells(cl)
                                                     Dim current As Object = Maintt.DataGridView1.CurrentCell.Value
                                                     If current IsNot Nothing AndAlso Trim(current.ToString).Length > 7 Then
@@ -715,10 +715,10 @@ Module FileAction
                 Else
                     MessageBox.Show("No teacher artifacts found")
                 End If
-                tempForms.Clear()
+                tempItems.Clear()
             Case 11803 '!mark rooms on the timetable that are not on the rooms list
                 Dim found As Boolean = False
-                tempForms.Clear()
+                tempItems.Clear()
                 If My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Rooms.txt") Then
                     Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Rooms.txt")
                     Dim element() As Char = New Char(0) {","c}
@@ -726,7 +726,7 @@ Module FileAction
                         Dim data As String() = line.Split(element)
                         ' The room code is field 0 of Rooms.txt. In grid cells, the room is word
                         ' 1.
-                        tempForms.Add(data(0))
+                        tempItems.Add(data(0))
                     Next
                     For rw As Integer = 2 To Maintt.DataGridView1.Rows.Count - 1
                         For cl As Integer = 1 To Maintt.DataGridView1.ColumnCount - 1
@@ -737,7 +737,7 @@ Module FileAction
                                 If Not entry.StartsWith("*") AndAlso entry <> "" AndAlso entry <> "Study" Then
                                     Dim words As String() = entry.Split(" "c)
                                     For wd As Integer = 0 To words.Length - 1
-                                        If wd = 1 AndAlso Not tempForms.Contains(words(wd)) Then
+                                        If wd = 1 AndAlso Not tempItems.Contains(words(wd)) Then
                                             Maintt.DataGridView1.CurrentCell = Maintt.DataGridView1.Rows(rw).Cells(cl)
                                             ' Flagging needs more than seven characters of cell
                                             ' text, for plain and "*" entries alike.
@@ -752,7 +752,7 @@ Module FileAction
                                     For pt As Integer = 1 To parts.Length - 1
                                         Dim words As String() = parts(pt).Split(" "c)
                                         For wd As Integer = 0 To words.Length - 1
-                                            If wd = 1 AndAlso Not tempForms.Contains(words(wd)) AndAlso words(wd) <> "" Then
+                                            If wd = 1 AndAlso Not tempItems.Contains(words(wd)) AndAlso words(wd) <> "" Then
                                                 Maintt.DataGridView1.CurrentCell = Maintt.DataGridView1.Rows(rw).Cells(cl)
                                                 If Len(Trim(CStr(Maintt.DataGridView1.CurrentCell.Value))) > 7 Then
                                                     Maintt.DataGridView1.CurrentCell.Style.BackColor = Color.Pink
@@ -771,7 +771,7 @@ Module FileAction
                 Else
                     MessageBox.Show("No room artifacts found")
                 End If
-                tempForms.Clear()
+                tempItems.Clear()
             Case 105 '!new configuration file'
                 Dim initFile As String = Path.Combine(mypath, constfoldername, timetableselected, "Init.txt")
 
