@@ -650,9 +650,9 @@ Module FileAction
                 Dim found As Boolean = False
                 tempItems.Clear()
                 If My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt") Then
-                    Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt")
+                    Dim staffLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt")
                     Dim element() As Char = New Char(0) {","c}
-                    For Each line As String In filest
+                    For Each line As String In staffLines
                         Dim data As String() = line.Split(element)
                         ' Field 2 of each staff line is the teacher code looked up below.
                         tempItems.Add(data(2))
@@ -927,7 +927,7 @@ Module FileAction
             Case 113 ' remove teacher from staff.txt
                 'prepare the data
                 Dim staffFile As String = Path.Combine(mypath, constfoldername, "Globals", "Staff.txt")
-                Dim MSurname As String = Trim(TStaff.TextBox3.Text)
+                Dim teacherCode As String = Trim(TStaff.TextBox3.Text)
                 ' timetablelist serves as scratch here and is emptied on every path, discarding
                 ' anything case 41 loaded.
                 timetablelist.Clear()
@@ -940,7 +940,7 @@ Module FileAction
                             Dim parts As String() = line.Split(delimiter)
                             ' Drops lines whose field 2 equals the surname box, and also lines
                             ' with fewer than three fields.
-                            If parts.Length >= 3 AndAlso parts(2) <> MSurname Then
+                            If parts.Length >= 3 AndAlso parts(2) <> teacherCode Then
                                 timetablelist.Add(line)
                             End If
                         End If
@@ -1029,18 +1029,18 @@ Module FileAction
                 sw.WriteLine(mytxt)
                 sw.Close()
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt") Then Exit Sub
-                Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt")
-                Array.Sort(filest)
+                Dim staffLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt")
+                Array.Sort(staffLines)
                 If (My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt")) = True Then
                     My.Computer.FileSystem.DeleteFile(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt")
                 End If
                 sw = My.Computer.FileSystem.OpenTextFileWriter(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt", True)
 
                 Dim m As Integer
-                For m = 0 To filest.Length - 1
+                For m = 0 To staffLines.Length - 1
                     ' Blank lines are dropped on the rewrite.
-                    If Len(filest(m).Trim) > 0 Then
-                        sw.WriteLine(filest(m))
+                    If Len(staffLines(m).Trim) > 0 Then
+                        sw.WriteLine(staffLines(m))
                     End If
                 Next
                 sw.Close()
@@ -1093,9 +1093,9 @@ Module FileAction
                 End Try
             Case 119 '1 list staff to form completions
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt") Then Exit Sub
-                Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt"), delimiter As Char = ","c
-                For index As Integer = 0 To filest.Length - 1
-                    Dim data As String() = filest(index).Split(delimiter)
+                Dim staffLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt"), delimiter As Char = ","c
+                For index As Integer = 0 To staffLines.Length - 1
+                    Dim data As String() = staffLines(index).Split(delimiter)
                     ' The first three fields fill the text boxes and fields from 4 on are listed.
                     ' Every matching line adds its items.
                     If usedfile = data(2) And Len(data(2)) > 0 Then
@@ -1109,13 +1109,13 @@ Module FileAction
                 Next
             Case 1200 '!rewrite staff.txt without the teacher in usedfile
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt") Then Exit Sub
-                Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt")
+                Dim staffLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt")
                 Dim element() As Char = New Char(0) {","c}
                 Dim counter As Integer = 0
-                For Each line As String In filest
+                For Each line As String In staffLines
                     Dim data As String() = line.Split(element)
                     ' The file is deleted on the first line only, after its contents are already
-                    ' in filest. Each kept line is then appended back through case 117, which
+                    ' in staffLines. Each kept line is then appended back through case 117, which
                     ' re-sorts the file each time.
                     If counter = 0 Then
                         Myfileaction(300)
@@ -1270,7 +1270,7 @@ Module FileAction
                     Dim lines As String() = File.ReadAllLines(staffFile)
                     Dim delimiter As Char = ","c
                     Dim str As String = ""
-                    Dim fmattr As String = ""
+                    Dim extraFields As String = ""
                     Dim i As Integer = 1
                     For Each line As String In lines
                         If line.Trim().Length > 0 Then
@@ -1281,12 +1281,12 @@ Module FileAction
                                 ' in front is padded to 5.
                                 str = Trim(str) & parts(2).PadRight(3) & " " & parts(0).PadRight(10) & " " & parts(1).PadRight(15)
                                 For Var As Integer = 3 To parts.Length - 1
-                                    fmattr &= parts(Var) & ","
+                                    extraFields &= parts(Var) & ","
 
                                 Next
-                                str = str & fmattr
+                                str = str & extraFields
                                 printListstaff.Add(i.ToString.PadRight(5) & str)
-                                fmattr = String.Empty
+                                extraFields = String.Empty
                                 str = String.Empty
                                 i += 1
                             End If
@@ -1304,8 +1304,8 @@ Module FileAction
             Case 1261 '! list staff names
                 printListstaff.Clear()
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt") Then Exit Sub
-                Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt")
-                For Each line As String In filest
+                Dim staffLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt")
+                For Each line As String In staffLines
                     Dim data As String() = line.Split(","c)
                     printListstaff.Add(data(2))
                 Next
@@ -1602,10 +1602,10 @@ Module FileAction
 
             Case 153 '! to reply to selectedIndexChanged'
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt") Then Exit Sub
-                Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt")
+                Dim staffLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt")
                 Dim element() As Char = New Char(0) {","c}
                 Dim data As String()
-                For Each line As String In filest
+                For Each line As String In staffLines
                     data = line.Split(element)
                     ' If several lines match, Label12 ends with the last one.
                     If currentteacher = data(2) And Len(data(2)) > 0 Then
