@@ -720,9 +720,9 @@ Module FileAction
                 Dim found As Boolean = False
                 tempItems.Clear()
                 If My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Rooms.txt") Then
-                    Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Rooms.txt")
+                    Dim roomLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Rooms.txt")
                     Dim element() As Char = New Char(0) {","c}
-                    For Each line As String In filest
+                    For Each line As String In roomLines
                         Dim data As String() = line.Split(element)
                         ' The room code is field 0 of Rooms.txt. In grid cells, the room is word
                         ' 1.
@@ -993,8 +993,8 @@ Module FileAction
                     Next
                 End If
                 If Flexible.Visible Then
-                    For Each roomx As String In roomsLines
-                        Flexible.ListBox2.Items.Add(roomx)
+                    For Each room As String In roomsLines
+                        Flexible.ListBox2.Items.Add(room)
                     Next
                 End If
             Case 116 '! load subjects into staf combobox
@@ -1330,8 +1330,8 @@ Module FileAction
             Case 1281 '! print rooms
                 printListRooms.Clear()
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Rooms.txt") Then Exit Sub
-                Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Rooms.txt")
-                For Each line As String In filest
+                Dim roomLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Rooms.txt")
+                For Each line As String In roomLines
                     Dim data As String() = line.Split(","c)
                     printListRooms.Add(data(0))
                 Next
@@ -1347,8 +1347,8 @@ Module FileAction
             Case 1282 '! list rooms
                 printListRooms.Clear()
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Rooms.txt") Then Exit Sub
-                Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Rooms.txt")
-                For Each line As String In filest
+                Dim roomLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Rooms.txt")
+                For Each line As String In roomLines
                     Dim data As String() = line.Split(","c)
                     printListRooms.Add(data(0))
                 Next
@@ -1357,8 +1357,8 @@ Module FileAction
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & timetableselected & "\Blocks.txt") Then
                     Exit Sub
                 End If
-                Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & timetableselected & "\Blocks.txt")
-                For Each item As String In filest
+                Dim blockLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & timetableselected & "\Blocks.txt")
+                For Each item As String In blockLines
                     printList.Add(item)
                 Next
                 mytxt = "Blocks for Timetable"
@@ -1368,8 +1368,8 @@ Module FileAction
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & timetableselected & "\TimetabledBlocks.txt") Then
                     Exit Sub
                 End If
-                Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & timetableselected & "\TimetabledBlocks.txt")
-                For Each item As String In filest
+                Dim blockLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & timetableselected & "\TimetabledBlocks.txt")
+                For Each item As String In blockLines
                     printList.Add(item)
                 Next
                 mytxt = "Blocks on Timetable"
@@ -1379,8 +1379,8 @@ Module FileAction
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & timetableselected & "\Classes.txt") Then
                     Exit Sub
                 End If
-                Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & timetableselected & "\Classes.txt")
-                For Each item As String In filest
+                Dim classLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & timetableselected & "\Classes.txt")
+                For Each item As String In classLines
                     printList.Add(item)
                 Next
                 mytxt = "Classes on list"
@@ -1388,10 +1388,10 @@ Module FileAction
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & timetableselected & "\Blocks.txt") Then
                     Exit Sub
                 End If
-                Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & timetableselected & "\Blocks.txt")
+                Dim blockLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & timetableselected & "\Blocks.txt")
                 Dim delimiter As Char = ","c
                 Dim data As String()
-                For Each line As String In filest
+                For Each line As String In blockLines
                     If line <> String.Empty Then
                         data = line.Split(delimiter)
                         ' Keeps every block whose trimmed name differs from blocktodelete. mytxt
@@ -1615,20 +1615,20 @@ Module FileAction
 
             Case 161 ' show current allotments only
                 If Not (My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & timetableselected & "\" & "TimeTable2.txt")) Then Exit Sub
-                Dim filest As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & timetableselected & "\" & "TimeTable2.txt")
+                Dim timetableLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & timetableselected & "\" & "TimeTable2.txt")
                 Dim element() As Char = New Char(0) {","c}
                 Dim data As String()
-                For a As Integer = 0 To filest.Length - 1
+                For a As Integer = 0 To timetableLines.Length - 1
                     ' Lines longer than three characters are split into one value per grid column
                     ' and need at least as many fields as there are columns. Lines of one to three
                     ' characters go to column 0 only.
-                    If Len(filest(a)) > 3 Then
-                        data = filest(a).Split(element)
+                    If Len(timetableLines(a)) > 3 Then
+                        data = timetableLines(a).Split(element)
                         For b As Integer = 0 To Maintt.DataGridView1.Columns.Count - 1
                             Maintt.DataGridView1(b, a).Value = data(b)
                         Next
-                    ElseIf Len(filest(a)) > 0 And Len(filest(a)) < 4 Then
-                        Maintt.DataGridView1(0, a).Value = filest(a)
+                    ElseIf Len(timetableLines(a)) > 0 And Len(timetableLines(a)) < 4 Then
+                        Maintt.DataGridView1(0, a).Value = timetableLines(a)
                     End If
                 Next
                 For a As Integer = Maintt.DataGridView1.Rows.Count - 1 To 0 Step -1
