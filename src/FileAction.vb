@@ -873,7 +873,7 @@ Module FileAction
                 End Try
             Case 110 '! load form listbox with staff subjects
                 Dim element() As Char = New Char(0) {","c}
-                Dim ds As String
+                Dim line As String
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\Globals\" & "Subject.txt") Then Exit Sub
                 Dim sr As StreamReader
                 sr = My.Computer.FileSystem.OpenTextFileReader(mypath & "\" & constfoldername & "\" & "Globals\" & "Subject.txt")
@@ -882,8 +882,8 @@ Module FileAction
                 ' field 2, field 0, field 1.
                 subdata = New String(5) {}
                 While sr.Peek >= 0
-                    ds = sr.ReadLine
-                    Dim data As String() = ds.Split(element)
+                    line = sr.ReadLine
+                    Dim data As String() = line.Split(element)
                     If data.Length < 3 Then Continue While
                     subdata(0) = data(2)
                     subdata(1) = data(0)
@@ -895,18 +895,18 @@ Module FileAction
 
             Case 111 ' List classes
                 Dim element() As Char = New Char(0) {","c}
-                Dim ds As String = ""
+                Dim line As String = ""
                 Dim subdata As String()
                 TClasses.ListBox2.Items.Clear()
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Subject.txt") Then Exit Sub
                 Dim sr As StreamReader = My.Computer.FileSystem.OpenTextFileReader(mypath & "\" & constfoldername & "\" & "Globals\" & "Subject.txt")
                 While sr.Peek >= 0
-                    ds = sr.ReadLine
-                    If ds.Trim <> "" Then
-                        subdata = ds.Split(element)
+                    line = sr.ReadLine
+                    If line.Trim <> "" Then
+                        subdata = line.Split(element)
                         If subdata.Length > 0 Then
                             ' The item is built from the trimmed field 0 and the whole line.
-                            TClasses.ListBox2.Items.Add(New ListItemWithData(subdata(0).Trim, ds))
+                            TClasses.ListBox2.Items.Add(New ListItemWithData(subdata(0).Trim, line))
                         End If
                     End If
                 End While
@@ -915,14 +915,14 @@ Module FileAction
             Case 112 '  Read forms from file into listbox and split into useful items
 
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Forms.txt") Then Exit Sub
-                Dim ds As String
-                ds = My.Computer.FileSystem.ReadAllText(mypath & "\" & constfoldername & "\" & "Globals\" & "Forms.txt")
+                Dim formsText As String
+                formsText = My.Computer.FileSystem.ReadAllText(mypath & "\" & constfoldername & "\" & "Globals\" & "Forms.txt")
                 Dim element() As Char = New Char(0) {","c}
                 ' Unlike case 104, items are neither trimmed nor filtered, so a trailing comma
                 ' adds an empty entry.
-                Dim data As String() = Trim(ds).Split(element)
-                For Each v As String In data
-                    TClasses.ListBox1.Items.Add(v)
+                Dim data As String() = Trim(formsText).Split(element)
+                For Each formName As String In data
+                    TClasses.ListBox1.Items.Add(formName)
                 Next
             Case 113 ' remove teacher from staff.txt
                 'prepare the data
@@ -973,11 +973,11 @@ Module FileAction
                 Dim sr As StreamReader
                 sr = My.Computer.FileSystem.OpenTextFileReader(mypath & "\" & constfoldername & "\" & "Globals\" & "Subject.txt")
                 While sr.Peek >= 0
-                    Dim ds As String = sr.ReadLine
-                    If ds.Trim <> "" Then
-                        Dim subdata() As String = ds.Split(element)
+                    Dim line As String = sr.ReadLine
+                    If line.Trim <> "" Then
+                        Dim subdata() As String = line.Split(element)
                         If subdata.Length > 0 Then
-                            TBlocks.ListBox3.Items.Add(New ListItemWithData(subdata(0).Trim, ds))
+                            TBlocks.ListBox3.Items.Add(New ListItemWithData(subdata(0).Trim, line))
                         End If
                     End If
                 End While
@@ -1003,12 +1003,12 @@ Module FileAction
 
                     Dim sr As StreamReader = My.Computer.FileSystem.OpenTextFileReader(mypath & "\" & constfoldername & "\" & "Globals\" & "Subject.txt")
                     While sr.Peek >= 0
-                        Dim ds = sr.ReadLine
-                        If Trim(ds) = "" Then Continue While
+                        Dim line = sr.ReadLine
+                        If Trim(line) = "" Then Continue While
                         ' Every non-blank subject line goes to TStaff.subitems. Field 1 values go to
                         ' ListBox1, once each.
-                        TStaff.subitems.Add(Trim(ds))
-                        Dim data As String() = ds.Split(element)
+                        TStaff.subitems.Add(Trim(line))
+                        Dim data As String() = line.Split(element)
                         If TStaff.ListBox1.Items.Contains(Trim(data(1))) = False Then
                             TStaff.ListBox1.Items.Add(Trim(data(1)))
                         End If
@@ -1234,9 +1234,9 @@ Module FileAction
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & timetableselected & "\" & "Init.txt") Then
                     Exit Sub
                 End If
-                Dim ds As String = My.Computer.FileSystem.ReadAllText(mypath & "\" & constfoldername & "\" & timetableselected & "\" & "Init.txt")
+                Dim initText As String = My.Computer.FileSystem.ReadAllText(mypath & "\" & constfoldername & "\" & timetableselected & "\" & "Init.txt")
                 Dim element() As Char = New Char(0) {","c}
-                Dim fields As String() = Trim(ds).Split(element)
+                Dim fields As String() = Trim(initText).Split(element)
                 weekdays.Clear()
 
                 ' Only grab strings that *look* like days
@@ -1314,17 +1314,17 @@ Module FileAction
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\Globals\" & "Subject.txt") Then
                     Exit Sub
                 End If
-                Dim data As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\Globals\" & "Subject.txt")
+                Dim subjectLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\Globals\" & "Subject.txt")
                 Dim element() As Char = New Char(0) {","c}
-                Dim subvar As String
+                Dim subjectEntry As String
                 Dim count As Integer
-                For Each item As String In data
+                For Each item As String In subjectLines
                     count += 1
                     Dim subdata As String() = item.Split(element)
                     ' Each line needs three fields, laid out as field 2 padded to 35, field 0 to
                     ' 7, a space, then field 1 to 7, behind a number padded to 5.
-                    subvar = subdata(2).PadRight(35) & subdata(0).PadRight(7) & " " & subdata(1).PadRight(7)
-                    printList.Add(count.ToString.PadRight(5) & subvar)
+                    subjectEntry = subdata(2).PadRight(35) & subdata(0).PadRight(7) & " " & subdata(1).PadRight(7)
+                    printList.Add(count.ToString.PadRight(5) & subjectEntry)
                 Next
                 mytxt = "Subjects on record " & count.ToString
             Case 1281 '! print rooms
@@ -1520,8 +1520,8 @@ Module FileAction
 
             Case 140 ' after load subject and class load listbox with data in class form
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Subject.txt") Then Exit Sub
-                Dim comments As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Subject.txt")
-                For Each line As String In comments
+                Dim subjectLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Subject.txt")
+                For Each line As String In subjectLines
                     Flexible.subTags.Add(line)
                 Next
             Case 150 ' populate Tformttools listbox'
