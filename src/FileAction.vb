@@ -1418,28 +1418,28 @@ Module FileAction
                 TBlocks.ListBox2.Items.Clear()
                 TBlocks.ListBox4.Items.Clear()
                 Dim blocksFile As String = Path.Combine(mypath, constfoldername, timetableselected, "Blocks.txt")
-                Dim filest As List(Of String)
+                Dim blockLines As List(Of String)
                 If My.Computer.FileSystem.FileExists(blocksFile) Then
-                    filest = File.ReadAllLines(blocksFile).ToList
+                    blockLines = File.ReadAllLines(blocksFile).ToList
                 Else
                     MsgBox("No Blocks file found")
                     Exit Sub
                 End If
-                Dim filestx As String
+                Dim formsText As String
                 Dim formsFile As String = Path.Combine(mypath, constfoldername, "Globals", "Forms.txt")
                 If My.Computer.FileSystem.FileExists(formsFile) Then
 
-                    filestx = File.ReadAllText(formsFile)
+                    formsText = File.ReadAllText(formsFile)
 
                 Else
                     MsgBox("No Forms file found")
 
                     Exit Sub
                 End If
-                Dim filestsub As List(Of String)
+                Dim subjectLines As List(Of String)
                 Dim subjectsFile As String = Path.Combine(mypath, constfoldername, "Globals", "Subject.txt")
                 If My.Computer.FileSystem.FileExists(subjectsFile) Then
-                    filestsub = File.ReadAllLines(subjectsFile).ToList
+                    subjectLines = File.ReadAllLines(subjectsFile).ToList
                 Else
                     MsgBox("No Subjects file found")
                     Exit Sub
@@ -1447,69 +1447,69 @@ Module FileAction
 
                 ' Form names are matched by finding ",name" in the block line. This is a substring
                 ' test, so a name that begins a longer name also matches.
-                Dim subject As List(Of String) = filestx.Split(","c).ToList()
-                For Each blockLine As String In filest
-                    Dim sfol As String() = blockLine.Split(","c)
-                    If Trim(blselct) = Trim(sfol(0)) Then
-                        TBlocks.TextBox1.Text = Trim(sfol(1))
+                Dim formNames As List(Of String) = formsText.Split(","c).ToList()
+                For Each blockLine As String In blockLines
+                    Dim blockFields As String() = blockLine.Split(","c)
+                    If Trim(blselct) = Trim(blockFields(0)) Then
+                        TBlocks.TextBox1.Text = Trim(blockFields(1))
 
-                        Dim sp As Integer
-                        If Integer.TryParse(sfol(2), sp) Then
+                        Dim lessons As Integer
+                        If Integer.TryParse(blockFields(2), lessons) Then
                             ' NumericUpDown throws if field 2 lies outside its Minimum to Maximum
                             ' range. A non-number sets 0.
-                            TBlocks.NumericUpDown1.Value = sp
+                            TBlocks.NumericUpDown1.Value = lessons
                         Else
                             TBlocks.NumericUpDown1.Value = 0
                         End If
-                        For Each vari As String In subject
-                            If blockLine.Contains("," & vari) Then
+                        For Each formName As String In formNames
+                            If blockLine.Contains("," & formName) Then
                                 ' Forms go to TBlocks when it is visible, else to TTblocktabler
                                 ' when that is visible, else nowhere.
                                 If TBlocks.Visible = True Then
-                                    If TBlocks.ListBox2.Items.Contains(vari) = False Then
-                                        TBlocks.ListBox2.Items.Add(vari)
+                                    If TBlocks.ListBox2.Items.Contains(formName) = False Then
+                                        TBlocks.ListBox2.Items.Add(formName)
                                     End If
                                 ElseIf TTblocktabler.Visible = True Then
-                                    If TTblocktabler.ListBox1.Items.Contains(vari) = False Then
-                                        TTblocktabler.ListBox1.Items.Add(vari)
+                                    If TTblocktabler.ListBox1.Items.Contains(formName) = False Then
+                                        TTblocktabler.ListBox1.Items.Add(formName)
                                     End If
                                 End If
                             End If
                         Next
                     End If
                 Next
-                For Each sfol As String In filest
-                    Dim sfol1 As String() = sfol.Split(","c)
-                    If Trim(blselct) = Trim(sfol1(0)) Then
+                For Each blockLine As String In blockLines
+                    Dim blockFields As String() = blockLine.Split(","c)
+                    If Trim(blselct) = Trim(blockFields(0)) Then
 
                         'fill secondform
-                        For Each vari As String In filestsub
-                            Dim line = vari.Split(","c)
-                            If line(0) <> "" AndAlso sfol.Contains(line(0)) Then
+                        For Each subjectLine As String In subjectLines
+                            Dim subjectFields = subjectLine.Split(","c)
+                            If subjectFields(0) <> "" AndAlso blockLine.Contains(subjectFields(0)) Then
                                 ' The search starts at the combined length of fields 0 and 1. Each
                                 ' hit is listed once, so in "B1,X,3,MA,MA,EN" MA is found twice
                                 ' and listed twice.
-                                Dim start As Integer = Len(sfol1(0)) + Len(sfol1(1))
-                                Dim occ As Integer = 0
-                                Dim snp As String = line(0)
+                                Dim start As Integer = Len(blockFields(0)) + Len(blockFields(1))
+                                Dim occurrences As Integer = 0
+                                Dim subjectCode As String = subjectFields(0)
                                 Do
-                                    start = sfol.IndexOf(snp, start)
+                                    start = blockLine.IndexOf(subjectCode, start)
                                     If start <> -1 Then
-                                        occ += 1
+                                        occurrences += 1
                                         ' After a hit, the search resumes at the end of the match.
-                                        start = start + snp.Length
+                                        start = start + subjectCode.Length
                                     End If
                                 Loop Until start = -1
 
                                 ' Unlike the first pass, the target here depends only on whether
                                 ' TTblocktabler is visible.
                                 If TTblocktabler.Visible = False Then
-                                    For index As Integer = 1 To occ
-                                        TBlocks.ListBox4.Items.Add(line(0))
+                                    For index As Integer = 1 To occurrences
+                                        TBlocks.ListBox4.Items.Add(subjectFields(0))
                                     Next
                                 Else
-                                    For index As Integer = 1 To occ
-                                        TTblocktabler.ListBox2.Items.Add(line(0))
+                                    For index As Integer = 1 To occurrences
+                                        TTblocktabler.ListBox2.Items.Add(subjectFields(0))
                                     Next
                                 End If
                             End If
