@@ -1893,7 +1893,7 @@ Module FileAction
     ''' Nothing.
     ''' </summary>
     Public Function Silence(ByVal e As KeyEventArgs) As String
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
         End If
         Return Nothing
