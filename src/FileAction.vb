@@ -1526,7 +1526,7 @@ Module FileAction
                 Next
             Case 150 ' populate Tformttools listbox'
 
-                '0. Make sure Tformttools exists
+                ' Make sure Tformttools exists
                 If Not Tformttools.Visible Then
                     Tformttools.Show()
                     ' DoEvents lets the newly shown form process its pending messages before its
@@ -1535,7 +1535,7 @@ Module FileAction
                     System.Threading.Thread.Sleep(50)
                 End If
 
-                '1. Make sure its UI is fully constructed
+                ' Make sure its UI is fully constructed
                 If Tformttools.ListBox1 Is Nothing Then
                     ' Force the form to process pending UI updates
                     System.Windows.Forms.Application.DoEvents()
@@ -1545,7 +1545,7 @@ Module FileAction
                     If Tformttools.ListBox1 Is Nothing Then Exit Sub
                 End If
 
-                '2. Load data from File
+                ' Load data from file
                 Dim filePath As String = Path.Combine(mypath, constfoldername, timetableselected, "Classes.txt")
                 If Not File.Exists(filePath) Then Exit Sub
 
