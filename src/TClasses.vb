@@ -35,7 +35,7 @@ Partial Public Class TClasses
         End If
     End Sub
     Private Sub Saveclass()
-        Dim txtstring As String
+        Dim classLine As String
         Dim d As Integer
 
         'Check that Classes.txt file exists
@@ -50,14 +50,14 @@ Partial Public Class TClasses
             ' With no class chosen the message shows, but the reset steps below still run.
             If Me.Label8.Text <> String.Empty And FileAction.usedclass <> String.Empty Then
                 ' Saved line is class, total, then each ListBox4 entry, e.g. "7A,9,MAT 5,ENG 4".
-                txtstring = FileAction.usedclass & "," & Trim(Me.Label8.Text)
+                classLine = FileAction.usedclass & "," & Trim(Me.Label8.Text)
                 For d = 0 To ListBox4.Items.Count - 1
-                    txtstring = txtstring & "," & ListBox4.Items.Item(d).ToString
+                    classLine = classLine & "," & ListBox4.Items.Item(d).ToString
                 Next
-                txtstring = txtstring.Trim
+                classLine = classLine.Trim
                 ' mytxt is read by Myfileaction(12) and is cleared at the end of Saveclass whether
                 ' or not anything was written.
-                FileAction.mytxt = txtstring
+                FileAction.mytxt = classLine
                 FileAction.Myfileaction(12)
             Else
                 MsgBox("Nothing to save")
@@ -114,8 +114,8 @@ Partial Public Class TClasses
     End Sub
     Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Dim num_string As String
-        Dim o As ListItemWithData
-        Dim num_period As String = "" 'temporary value
+        Dim subjectItem As ListItemWithData
+        Dim subjectCode As String = "" 'temporary value
         Dim total As Integer
         If Label5.Text = "Class:" Then
             MsgBox("Please select a Form")
@@ -124,9 +124,9 @@ Partial Public Class TClasses
         If Not ListBox2.SelectedItem Is Nothing Then
             ' ListBox2 items are ListItemWithData; Display is the code written into ListBox4 and
             ' Data is the full title shown on hover.
-            o = ListBox2.SelectedItem
-            If Len(Trim(o.Display)) > 0 Then
-                num_period = Trim(o.Display)
+            subjectItem = ListBox2.SelectedItem
+            If Len(Trim(subjectItem.Display)) > 0 Then
+                subjectCode = Trim(subjectItem.Display)
             End If
         Else
             MsgBox("You need to select a Subject")
@@ -144,7 +144,7 @@ Partial Public Class TClasses
         End If
 
         ' Add Periods when STU is selected
-        If num_period = "STU" Then
+        If subjectCode = "STU" Then
             ' Store the Study Time in Label16.Text when "STU" is selected
             Label16.Text = Trim(NumericUpDown1.Text)
 
@@ -176,8 +176,8 @@ Partial Public Class TClasses
             Label8.Text = total ' Now display the total allocation
         End If
 
-        ' Concatenating num_period and NumericUpDown1.Text then assign to num_string
-        num_string = Trim(num_period) + " " + Trim(NumericUpDown1.Text)
+        ' Concatenating subjectCode and NumericUpDown1.Text then assign to num_string
+        num_string = Trim(subjectCode) + " " + Trim(NumericUpDown1.Text)
 
         ' Add num_string into ListBox4
         ListBox4.Items.Add(num_string)
@@ -266,19 +266,19 @@ Partial Public Class TClasses
 
     Private Sub Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim m As Integer
-        Dim t As MsgBoxResult
-        Dim iar2 As Integer
+        Dim answer As MsgBoxResult
+        Dim itemCount As Integer
 
         'If there are Period nos in ListBox4, either delete 1, or delete all
         If ListBox4.SelectedItems.Count > 0 Then
             ListBox4.Items.Remove(ListBox4.SelectedItem)
             CalcPeriods()
         Else
-            t = MsgBox("All items will get deleted!", MsgBoxStyle.YesNo, "Delete item or all")
-            Select Case t
+            answer = MsgBox("All items will get deleted!", MsgBoxStyle.YesNo, "Delete item or all")
+            Select Case answer
                 Case MsgBoxResult.Yes
-                    iar2 = ListBox4.Items.Count
-                    For m = 0 To iar2
+                    itemCount = ListBox4.Items.Count
+                    For m = 0 To itemCount
                         ListBox4.Items.Clear()
                         Label8.Text = "0"
                     Next m
@@ -391,7 +391,7 @@ Partial Public Class TClasses
     ''' </summary>
     Private Sub CountLessons()
         Dim timesContent As String = ""
-        Dim nlrnperiods As Integer = 0
+        Dim teachingSlots As Integer = 0
         Dim days As Integer = 0
         Dim result As Integer = 0
 
@@ -405,7 +405,7 @@ Partial Public Class TClasses
             If timesContent <> "" Then
                 Dim timesArr() As String = timesContent.Split("|"c)
                 ' The spaces around T keep a T inside a word from being counted.
-                nlrnperiods = timesArr.Count(Function(lesson) lesson.Contains(" T "))
+                teachingSlots = timesArr.Count(Function(lesson) lesson.Contains(" T "))
             End If
         End If
 
@@ -413,9 +413,9 @@ Partial Public Class TClasses
         If My.Computer.FileSystem.FileExists(initFilePath) Then
             Dim initContent As String = My.Computer.FileSystem.ReadAllText(initFilePath).Trim()
             If Not String.IsNullOrWhiteSpace(initContent) Then
-                Dim actiFileLine() As String = initContent.Split(","c)
-                If actiFileLine.Length > 0 Then
-                    If Integer.TryParse(actiFileLine(0).Trim(), days) = False Then
+                Dim initFields() As String = initContent.Split(","c)
+                If initFields.Length > 0 Then
+                    If Integer.TryParse(initFields(0).Trim(), days) = False Then
                         MessageBox.Show("Invalid value for number of days.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End If
                 End If
@@ -423,7 +423,7 @@ Partial Public Class TClasses
         End If
 
         ' Calculate total lessons
-        result = nlrnperiods * days
+        result = teachingSlots * days
 
         ' Update the label
         Label13.Text = result.ToString()
