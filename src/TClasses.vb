@@ -27,10 +27,9 @@ Partial Public Class TClasses
             FileAction.Myfileaction(114)  'Get Data info
             ' Fills Label13 from Times.txt and Init.txt of the selected timetable.
             CountLessons()
-            Dim iar As Integer = ListBox1.Items.Count - 1
             ' Must follow Myfileaction(111), since it drops whatever item is last in ListBox1 at
             ' this point.
-            ListBox1.Items.RemoveAt(iar)  'Last item is the Classnumbers listing, not needed for this
+            ListBox1.Items.RemoveAt(ListBox1.Items.Count - 1)  'Last item is the Classnumbers listing, not needed for this
             click3flag = 0
         End If
     End Sub
@@ -290,10 +289,8 @@ Partial Public Class TClasses
     End Sub
 
     Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
-        Dim vc As Decimal
-        vc = NumericUpDown1.Value
         ' The cap keeps every lesson count at two digits or fewer for ListBox4_DoubleClick.
-        If vc > 99 Then
+        If NumericUpDown1.Value > 99 Then
             MsgBox("99 is highest number of lessons possible")
             NumericUpDown1.Value = 99
         End If
@@ -358,9 +355,6 @@ Partial Public Class TClasses
         Dim itm As ListItemWithData
         If ListBox2.SelectedIndex <> -1 Then
             itm = ListBox2.SelectedItem
-
-            Dim itdisplay As String = itm.Display
-            Dim itdata As String = itm.Data
 
             ' This is only a warning; the subject stays selected.
             If NumericUpDown1.Value = 0 Then
