@@ -59,78 +59,78 @@ Public Class Wishlist
         End Set
     End Property
 
-    Private Function IsitRealTimetablerName(name1 As String) As String
-        Dim it1realT As Boolean = False
+    Private Function IsitRealTimetablerName(name As String) As String
+        Dim matches As Boolean = False
         ' Hash the provided name for comparison
-        Dim hashedName1 As String = Myhash(Trim(name1))
+        Dim hashedName As String = Myhash(Trim(name))
         ' Check if the stored name is empty and the input name is not empty
-        If My.Settings._id1 = "" And name1 <> "" Then
-            My.Settings._id1 = hashedName1
+        If My.Settings._id1 = "" And name <> "" Then
+            My.Settings._id1 = hashedName
             My.Settings.Save()
         End If
-        If My.Settings._id1 <> "" And name1 <> "" Then
+        If My.Settings._id1 <> "" And name <> "" Then
             ' Compare the hashed names
-            If String.Equals(My.Settings._id1, hashedName1) Then
-                it1realT = True
+            If String.Equals(My.Settings._id1, hashedName) Then
+                matches = True
             End If
         End If
-        Return it1realT.ToString()
+        Return matches.ToString()
     End Function
 
-    Private Function IsitRealTimetablerPass(Password1 As String) As String
-        Dim hashedPass11 As String = Myhash(Trim(Password1))
-        Dim it2realT As Boolean = False
+    Private Function IsitRealTimetablerPass(password As String) As String
+        Dim hashedPassword As String = Myhash(Trim(password))
+        Dim matches As Boolean = False
         ' Check if the stored value is empty and the input is not empty
-        If My.Settings._id2 = "" And Password1 <> "" Then
-            My.Settings._id2 = hashedPass11
+        If My.Settings._id2 = "" And password <> "" Then
+            My.Settings._id2 = hashedPassword
             My.Settings.Save()
         End If
-        If My.Settings._id2 <> "" And Password1 <> "" Then
+        If My.Settings._id2 <> "" And password <> "" Then
             ' Compare the hashed values
-            If String.Equals(My.Settings._id2, hashedPass11) Then
-                it2realT = True
+            If String.Equals(My.Settings._id2, hashedPassword) Then
+                matches = True
             End If
         End If
-        Return it2realT.ToString()
+        Return matches.ToString()
     End Function
 
-    Private Function IsitRealOrganiserName(name2 As String) As String
-        Dim hashedName2 As String = Myhash(Trim(name2))
-        Dim it3realO As Boolean = False
+    Private Function IsitRealOrganiserName(name As String) As String
+        Dim hashedName As String = Myhash(Trim(name))
+        Dim matches As Boolean = False
         ' Check if the stored name is empty and the input name is not empty
-        If My.Settings._id3 = "" And name2 <> "" Then
-            My.Settings._id3 = hashedName2
+        If My.Settings._id3 = "" And name <> "" Then
+            My.Settings._id3 = hashedName
             My.Settings.Save()
         End If
-        If My.Settings._id3 <> "" And name2 <> "" Then
+        If My.Settings._id3 <> "" And name <> "" Then
             ' Compare the hashed names
-            If String.Equals(My.Settings._id3, hashedName2) Then
-                it3realO = True
+            If String.Equals(My.Settings._id3, hashedName) Then
+                matches = True
             End If
         End If
-        Return it3realO.ToString()
+        Return matches.ToString()
     End Function
 
-    Private Function IsitRealOrganiserPass(passw2 As String) As String
-        Dim hashedPass2 As String = Myhash(Trim(passw2))
-        Dim it4realO As Boolean = False
+    Private Function IsitRealOrganiserPass(password As String) As String
+        Dim hashedPassword As String = Myhash(Trim(password))
+        Dim matches As Boolean = False
         ' Check if the stored value is empty and the input is not empty
-        If My.Settings._id4 = "" And passw2 <> "" Then
-            My.Settings._id4 = hashedPass2
+        If My.Settings._id4 = "" And password <> "" Then
+            My.Settings._id4 = hashedPassword
             My.Settings.Save()
         End If
-        If My.Settings._id4 <> "" And passw2 <> "" Then
+        If My.Settings._id4 <> "" And password <> "" Then
             ' Compare the hashed values
-            If String.Equals(My.Settings._id4, hashedPass2) Then
-                it4realO = True
+            If String.Equals(My.Settings._id4, hashedPassword) Then
+                matches = True
             End If
         End If
-        Return it4realO.ToString()
+        Return matches.ToString()
     End Function
 
-    Private Function Myhash(p As String) As String
+    Private Function Myhash(text As String) As String
         Using md5Hasher As MD5 = MD5.Create()
-            Dim bytehash = md5Hasher.ComputeHash(Encoding.UTF8.GetBytes(p))
+            Dim bytehash = md5Hasher.ComputeHash(Encoding.UTF8.GetBytes(text))
             Dim sb As StringBuilder = New StringBuilder()
             For i = 0 To bytehash.Length - 1
                 sb.Append(bytehash(i).ToString("X2"))
