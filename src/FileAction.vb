@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Shared state for all forms. Myfileaction takes its inputs and returns its results through these
 ''' fields (mytxt, timetableselected, usedclass, usedfile and the lists), so set them before a call

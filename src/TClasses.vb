@@ -1,5 +1,4 @@
 Option Explicit On
-Imports System.IO
 Partial Public Class TClasses
     Inherits System.Windows.Forms.Form
     Friend click3flag As Integer

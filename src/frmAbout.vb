@@ -1,7 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-
-
 Public Class frmAbout
 
     Private Const AppVersion As String = "Vers. 1.2"
