@@ -1769,7 +1769,7 @@ Module FileAction
         Dim foundTeacher As Boolean = False
         Dim totalCycleMinutes As Integer = 0
         Dim periodMinutes As Integer = 0
-        Dim teachCount As Integer = 0
+        Dim teachingMinutes As Integer = 0
         Dim maxTeachingMinutesPerCycle As Integer = 0
 
         ' Load current teacher's max teaching percent from Staff.txt
@@ -1833,7 +1833,7 @@ Module FileAction
         maxTeachingMinutesPerCycle = CInt(totalCycleMinutes * maxTeachPercent / 100)
 
         ' Go through each form column in maintt.DataGridView1
-        teachCount = 0
+        teachingMinutes = 0
 
         ' Column 0 holds form names. Every other column is one time slot of one form, with its
         ' header text in row 1 and entries from row 2 down.
@@ -1859,7 +1859,7 @@ Module FileAction
                     If String.IsNullOrWhiteSpace(entryText) Then Continue For
 
                     If entryText.Contains(teacherTag) Then
-                        teachCount += periodMinutes
+                        teachingMinutes += periodMinutes
                         ' Each slot column adds its minutes at most once, even if the teacher
                         ' appears on several rows. The same slot in another form's column adds
                         ' again. Three T columns of 50 minutes each holding the teacher give 150.
@@ -1872,15 +1872,15 @@ Module FileAction
         If Staffttable IsNot Nothing Then
 
             Staffttable.Label5.Text = maxTeachingMinutesPerCycle.ToString()
-            Staffttable.Label3.Text = teachCount.ToString()
+            Staffttable.Label3.Text = teachingMinutes.ToString()
             ' Pink only when strictly over the limit; a load equal to the limit shows green.
-            Staffttable.Label3.BackColor = If(teachCount > maxTeachingMinutesPerCycle, Color.LightPink, Color.LightGreen)
+            Staffttable.Label3.BackColor = If(teachingMinutes > maxTeachingMinutesPerCycle, Color.LightPink, Color.LightGreen)
         End If
 
         If TformTT IsNot Nothing Then
             TformTT.Label14.Text = maxTeachingMinutesPerCycle.ToString()
-            TformTT.Label11.Text = teachCount.ToString()
-            TformTT.Label11.BackColor = If(teachCount > maxTeachingMinutesPerCycle, Color.LightPink, Color.LightGreen)
+            TformTT.Label11.Text = teachingMinutes.ToString()
+            TformTT.Label11.BackColor = If(teachingMinutes > maxTeachingMinutesPerCycle, Color.LightPink, Color.LightGreen)
         End If
 
     End Sub
