@@ -4,7 +4,7 @@
 ''' and read them straight after.
 ''' </summary>
 Module FileAction
-    Friend blselct, newfoldername As String
+    Friend blockselected, newfoldername As String
     Friend folderExists As Boolean
     Friend usedfile As String
     Friend teachingtime As Single
@@ -1448,7 +1448,7 @@ Module FileAction
                 Dim formNames As List(Of String) = formsText.Split(","c).ToList()
                 For Each blockLine As String In blockLines
                     Dim blockFields As String() = blockLine.Split(","c)
-                    If Trim(blselct) = Trim(blockFields(0)) Then
+                    If Trim(blockselected) = Trim(blockFields(0)) Then
                         TBlocks.TextBox1.Text = Trim(blockFields(1))
 
                         Dim lessons As Integer
@@ -1478,7 +1478,7 @@ Module FileAction
                 Next
                 For Each blockLine As String In blockLines
                     Dim blockFields As String() = blockLine.Split(","c)
-                    If Trim(blselct) = Trim(blockFields(0)) Then
+                    If Trim(blockselected) = Trim(blockFields(0)) Then
 
                         'fill secondform
                         For Each subjectLine As String In subjectLines

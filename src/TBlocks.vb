@@ -14,7 +14,7 @@ Public Class TBlocks
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         If ComboBox1.SelectedIndex = -1 Then Exit Sub
-        blselct = ComboBox1.SelectedItem.ToString
+        blockselected = ComboBox1.SelectedItem.ToString
         Myfileaction(132)
     End Sub
 

@@ -615,7 +615,7 @@ Public Class TformTT
                 If Trim(DataGridView1.CurrentCell.Value.ToString).StartsWith("*") Then
                     Dim findRemove As String() = DataGridView1.CurrentCell.Value.ToString.Remove(0, 1).Split(CChar("|"))
                     wanted = findRemove(0)
-                    FileAction.blselct = wanted
+                    FileAction.blockselected = wanted
                     TTblocktabler.Show()
                     Myfileaction2(63)
                     Myfileaction(28)                    'this is the allotments for now

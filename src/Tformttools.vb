@@ -123,7 +123,7 @@ Public Class Tformttools
             If mytxt(0).StartsWith("*") Then
                 TformTT.Label3.Text = Trim(mytxt(0))
                 TformTT.Label4.Text = mytxt(1)
-                blselct = mytxt(0).Replace("*", "")
+                blockselected = mytxt(0).Replace("*", "")
                 ' A block count of "0" stops here, before the block lists are cleared and
                 ' reloaded.
                 If mytxt(1) <> "0" Then
