@@ -1,12 +1,12 @@
 ''' <summary>
 ''' Shared state for all forms. Myfileaction takes its inputs and returns its results through these
-''' fields (mytxt, timetableselected, usedclass, usedfile and the lists), so set them before a call
+''' fields (mytxt, timetableselected, usedclass, usedteacher and the lists), so set them before a call
 ''' and read them straight after.
 ''' </summary>
 Module FileAction
     Friend blockselected, newfoldername As String
     Friend folderExists As Boolean
-    Friend usedfile As String
+    Friend usedteacher As String
     Friend teachingtime As Single
     Friend flexibleHeading As String
     Friend globTxt As String = "InClass"
@@ -1096,7 +1096,7 @@ Module FileAction
                     Dim data As String() = staffLines(index).Split(delimiter)
                     ' The first three fields fill the text boxes and fields from 4 on are listed.
                     ' Every matching line adds its items.
-                    If usedfile = data(2) And Len(data(2)) > 0 Then
+                    If usedteacher = data(2) And Len(data(2)) > 0 Then
                         TStaff.TextBox1.Text = data(0)
                         TStaff.TextBox2.Text = data(1)
                         TStaff.TextBox3.Text = data(2)
@@ -1105,7 +1105,7 @@ Module FileAction
                         Next
                     End If
                 Next
-            Case 1200 '!rewrite staff.txt without the teacher in usedfile
+            Case 1200 '!rewrite staff.txt without the teacher in usedteacher
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt") Then Exit Sub
                 Dim staffLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Staff.txt")
                 Dim element() As Char = New Char(0) {","c}
@@ -1118,7 +1118,7 @@ Module FileAction
                     If counter = 0 Then
                         Myfileaction(300)
                     End If
-                    If usedfile <> data(2) Then
+                    If usedteacher <> data(2) Then
                         mytxt = line
                         Myfileaction(117)
                         mytxt = ""

@@ -8,14 +8,14 @@ Public Class TStaff
     Friend teachertimetabled As Integer = 0
 
     Private Sub TStaff_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        usedfile = ""
+        usedteacher = ""
         Myfileaction(116)
         If IsDisposed Then Exit Sub
         Myfileaction(118)
     End Sub
 
     Private Sub ClearBoxes()
-        usedfile = ""
+        usedteacher = ""
         TextBox1.Text = ""
         TextBox2.Text = ""
         TextBox3.Text = ""
@@ -26,13 +26,13 @@ Public Class TStaff
     Private Sub ListBox4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox4.SelectedIndexChanged
         If ListBox4.SelectedIndex = -1 Then Exit Sub
         ClearBoxes()
-        usedfile = ListBox4.SelectedItem.ToString
+        usedteacher = ListBox4.SelectedItem.ToString
         Myfileaction(119)
         ' Case 119 leaves the teaching percentage (field 3) to the form.
         For Each line As String In File.ReadAllLines(Path.Combine(mypath, constfoldername, "Globals", "Staff.txt"))
             Dim data As String() = line.Split(","c)
             Dim percent As Integer
-            If data.Length > 3 AndAlso data(2) = usedfile Then
+            If data.Length > 3 AndAlso data(2) = usedteacher Then
                 NumericUpDown1.Value = If(Integer.TryParse(data(3), percent) AndAlso percent >= 0 AndAlso percent <= 100, percent, 100)
             End If
         Next
@@ -68,11 +68,11 @@ Public Class TStaff
             MsgBox("Please give a teacher code of 2 letters, and names without commas.")
             Exit Sub
         End If
-        If ListBox4.Items.Contains(code) AndAlso code <> usedfile Then
+        If ListBox4.Items.Contains(code) AndAlso code <> usedteacher Then
             MsgBox("The code " & code & " is already used by another teacher.")
             Exit Sub
         End If
-        If usedfile <> "" Then
+        If usedteacher <> "" Then
             Myfileaction(1200)
         Else
             coveraction.Addnew(code)
