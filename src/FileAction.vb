@@ -24,7 +24,7 @@ Module FileAction
     ''' All data lives under the program's start-up folder, with constfoldername as the working
     ''' folder beneath it.
     ''' </summary>
-    Friend fromfile, tofile, formselected, formnumber As String, teachernumber, roomnumber As Integer, mypath As String = Application.StartupPath
+    Friend fromfolder, tofolder, formselected, formnumber As String, teachernumber, roomnumber As Integer, mypath As String = Application.StartupPath
     Friend timetableselected As String = String.Empty
     Friend daysincycle As Integer, currentallotIndex As Integer = 0
     Friend fullteachingtimes, personteachingtime, adjustteachingtime, adjusttime As Decimal
@@ -1711,9 +1711,9 @@ Module FileAction
                 Next
 
             Case 195 'copy directory'
-                ' fromfile and tofile are folder names under the working folder. Existing files in
+                ' fromfolder and tofolder are folder names under the working folder. Existing files in
                 ' the target are overwritten.
-                My.Computer.FileSystem.CopyDirectory(mypath & "\" & constfoldername & "\" & fromfile, mypath & "\" & constfoldername & "\" & tofile, True)
+                My.Computer.FileSystem.CopyDirectory(mypath & "\" & constfoldername & "\" & fromfolder, mypath & "\" & constfoldername & "\" & tofolder, True)
             Case 200 '!delete current directory
                 If Not Len(timetableselected) > 0 Then Exit Sub
                 ' Sends the folder to the Recycle Bin with the usual dialogs. If the user cancels,
@@ -1724,9 +1724,9 @@ Module FileAction
             Case 201 ' create current 
                 If Directory.Exists(mypath & "\" & constfoldername & "\Current") Then
                     ' The old Current folder is removed first, so the copy starts from empty.
-                    ' fromfile and tofile must be set.
+                    ' fromfolder and tofolder must be set.
                     My.Computer.FileSystem.DeleteDirectory(mypath & "\" & constfoldername & "\Current", FileIO.DeleteDirectoryOption.DeleteAllContents)
-                    My.Computer.FileSystem.CopyDirectory(mypath & "\" & constfoldername & "\" & fromfile, mypath & "\" & constfoldername & "\" & tofile, True)
+                    My.Computer.FileSystem.CopyDirectory(mypath & "\" & constfoldername & "\" & fromfolder, mypath & "\" & constfoldername & "\" & tofolder, True)
                     My.Computer.FileSystem.CopyFile(mypath & "\" & constfoldername & "\Globals\Forms.txt", mypath & "\" & constfoldername & "\Current\Forms.txt", True)
                 Else
                     MsgBox("Directory doesn't exist")

@@ -59,12 +59,12 @@ Public Class TimeTablerTools
 
     Private Sub Copy_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If Not TimetablePicked() Then Exit Sub
-        tofile = AskNewName("Copy " & timetableselected & " to the new timetable:")
-        If tofile = "" Then Exit Sub
-        fromfile = timetableselected
+        tofolder = AskNewName("Copy " & timetableselected & " to the new timetable:")
+        If tofolder = "" Then Exit Sub
+        fromfolder = timetableselected
         Myfileaction(195)
         ReloadLists()
-        ListBox1.SelectedItem = tofile
+        ListBox1.SelectedItem = tofolder
     End Sub
 
     Private Sub Delete_Click(sender As Object, e As EventArgs) Handles Button3.Click
@@ -101,10 +101,10 @@ Public Class TimeTablerTools
             Exit Sub
         End If
         Myfileaction(413)
-        fromfile = timetableselected
-        tofile = "Current"
+        fromfolder = timetableselected
+        tofolder = "Current"
         Myfileaction(201)
-        MsgBox(fromfile & " is now the current timetable.")
+        MsgBox(fromfolder & " is now the current timetable.")
     End Sub
 
     Private Sub OpenFolder_Click(sender As Object, e As EventArgs) Handles Button7.Click
