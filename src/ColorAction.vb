@@ -5,12 +5,12 @@ Module ColorAction
     Dim jR As Integer               'rows
 
     ' Dynamic maxima, read from the grid shown now
-    ReadOnly Property intC As Integer
+    ReadOnly Property lastColumnIndex As Integer
         Get
             Return Maintt.DataGridView1.ColumnCount - 1
         End Get
     End Property
-    ReadOnly Property intR As Integer
+    ReadOnly Property lastRowIndex As Integer
         Get
             Return Maintt.DataGridView1.RowCount - 1
         End Get
@@ -24,8 +24,8 @@ Module ColorAction
         ' "exceptblue" - will remove all colors except blue and white,
         ' "onlyblue" - will remove only blue
 
-        For i As Integer = 1 To Math.Min(intC, Maintt.DataGridView1.ColumnCount - 1)
-            For j As Integer = 2 To Math.Min(intR, Maintt.DataGridView1.RowCount - 1)
+        For i As Integer = 1 To Math.Min(lastColumnIndex, Maintt.DataGridView1.ColumnCount - 1)
+            For j As Integer = 2 To Math.Min(lastRowIndex, Maintt.DataGridView1.RowCount - 1)
                 Dim cell = Maintt.DataGridView1(i, j)
                 ' InheritedStyle gives the colour actually shown, defaults included, so a cell
                 ' with no colour of its own still compares. Color.Equals also compares how the
@@ -72,8 +72,8 @@ Module ColorAction
         str = " " & str
 
         ' iC and jR are the module fields, shared with every other loop in this module.
-        For iC = 1 To intC
-            For jR = 2 To intR
+        For iC = 1 To lastColumnIndex
+            For jR = 2 To lastRowIndex
                 ' Trim turns an empty cell value into "", so empty cells are skipped before CStr
                 ' is reached.
                 If Trim(Maintt.DataGridView1(iC, jR).Value) <> "" Then
@@ -94,7 +94,7 @@ Module ColorAction
 
         ' This local iC hides the module field, so only column Maintt.intc1 is searched.
         Dim iC As Integer = Maintt.intc1
-        For jR = 2 To intR
+        For jR = 2 To lastRowIndex
             If Trim(Maintt.DataGridView1(iC, jR).Value) <> "" Then
                 If CStr(Maintt.DataGridView1(iC, jR).Value).Contains(str) Then
                     Maintt.DataGridView1(iC, jR).Style.BackColor = Color.LightGreen
@@ -114,7 +114,7 @@ Module ColorAction
         If str.Contains(",") Then str = str.Split(","c)(0)
         str = " " & str
         Dim iC As Integer = Maintt.colind
-        For jR = 2 To intR
+        For jR = 2 To lastRowIndex
             If Trim(Maintt.DataGridView1(iC, jR).Value) <> "" Then
                 If CStr(Maintt.DataGridView1(iC, jR).Value).Contains(str) Then
 
@@ -133,8 +133,8 @@ Module ColorAction
 
         If str.Contains(",") Then str = str.Split(","c)(0)
         str = " " & str
-        For iC = 1 To intC
-            For jR = 2 To intR
+        For iC = 1 To lastColumnIndex
+            For jR = 2 To lastRowIndex
                 If Trim(Maintt.DataGridView1(iC, jR).Value) <> "" Then
                     If CStr(Maintt.DataGridView1(iC, jR).Value).Contains(str) Then
 
@@ -148,7 +148,7 @@ Module ColorAction
 
 
     Friend Sub Plusgrid()
-        For iC = 1 To intC
+        For iC = 1 To lastColumnIndex
             ' Only columns from 35 to 200 wide grow, by 5 on each call. Narrower columns stay as
             ' they are.
             If Maintt.DataGridView1.Columns(iC).Width >= 35 And _
@@ -161,20 +161,20 @@ Module ColorAction
         ' pt.
         If Maintt.DataGridView1.Columns(1).Width > 50 And _
             Maintt.DataGridView1.Columns(1).Width < 60 Then
-            For iC = 1 To intC
+            For iC = 1 To lastColumnIndex
                 Maintt.DataGridView1.Columns(iC).DefaultCellStyle.Font = _
                    New Font("Microsoft Sans Serif", 7)
             Next
         End If
         If Maintt.DataGridView1.Columns(1).Width > 60 And _
             Maintt.DataGridView1.Columns(1).Width < 80 Then
-            For iC = 1 To intC
+            For iC = 1 To lastColumnIndex
                 Maintt.DataGridView1.Columns(iC).DefaultCellStyle.Font = _
                    New Font("Microsoft Sans Serif", 8)
             Next
         End If
         If Maintt.DataGridView1.Columns(1).Width > 80 Then
-            For iC = 1 To intC
+            For iC = 1 To lastColumnIndex
                 Maintt.DataGridView1.Columns(iC).DefaultCellStyle.Font = _
                    New Font("Microsoft Sans Serif", 10)
             Next
@@ -182,7 +182,7 @@ Module ColorAction
     End Sub
 
     Friend Sub Minusgrid()
-        For iC = 1 To intC
+        For iC = 1 To lastColumnIndex
             ' Only columns over 40 shrink, by 5 each call, so a shrinking width stops between 36
             ' and 40.
             If Maintt.DataGridView1.Columns(iC).Width > 40 Then _
@@ -191,14 +191,14 @@ Module ColorAction
         Next
         If Maintt.DataGridView1.Columns(1).Width < 80 And _
            Maintt.DataGridView1.Columns(1).Width > 60 Then
-            For iC = 1 To intC
+            For iC = 1 To lastColumnIndex
                 Maintt.DataGridView1.Columns(iC).DefaultCellStyle.Font = _
                    New Font("Microsoft Sans Serif", 8)
             Next
         End If
         If Maintt.DataGridView1.Columns(1).Width < 60 And _
            Maintt.DataGridView1.Columns(1).Width > 50 Then
-            For iC = 1 To intC
+            For iC = 1 To lastColumnIndex
                 Maintt.DataGridView1.Columns(iC).DefaultCellStyle.Font = _
                    New Font("Microsoft Sans Serif", 7)
             Next
@@ -206,7 +206,7 @@ Module ColorAction
         ' Below 50 gives 6 pt. Plusgrid never sets this size, and it sets no font at all at 50 or
         ' under.
         If Maintt.DataGridView1.Columns(1).Width < 50 Then
-            For iC = 1 To intC
+            For iC = 1 To lastColumnIndex
                 Maintt.DataGridView1.Columns(iC).DefaultCellStyle.Font = _
                    New Font("Microsoft Sans Serif", 6)
             Next
