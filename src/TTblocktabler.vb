@@ -19,7 +19,7 @@ Public Class TTblocktabler
     ' --------------------------------------------------------------------------------------------
     ' Allows for the creation of blocks
     ' --------------------------------------------------------------------------------------------
-    Public Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Public Sub TTblocktabler_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Text = My.Resources._BlockManager
         Left = TformTT.Left
@@ -41,19 +41,19 @@ Public Class TTblocktabler
     ' --------------------------------------------------------------------------------------------
     Friend Sub Del_room()
         If ListBox4.Items.Count > 0 Then
-            Dim teach As String = "--"
-            Dim room As String
-            Dim kk As String
+            Dim room As String = "--"
+            Dim roomMarker As String
+            Dim withoutMarker As String
             listind = ListBox4.SelectedIndex
-            teach = ListBox4.SelectedItem.ToString
+            room = ListBox4.SelectedItem.ToString
             ' Room markers in the grid have the form R(name). Only cells holding both the name and
             ' the marker are changed, and only the marker text is removed.
-            room = "R(" & teach & ")"
+            roomMarker = "R(" & room & ")"
             For Each row As DataGridViewRow In TformTT.DataGridView1.Rows
                 For Each cell As DataGridViewCell In row.Cells
-                    If Len(cell.Value) > 0 AndAlso (cell.Value.ToString.Contains(teach) And cell.Value.ToString.Contains(room)) Then
-                        kk = cell.Value.ToString.Replace(room, "")
-                        cell.Value = Trim(kk)
+                    If Len(cell.Value) > 0 AndAlso (cell.Value.ToString.Contains(room) And cell.Value.ToString.Contains(roomMarker)) Then
+                        withoutMarker = cell.Value.ToString.Replace(roomMarker, "")
+                        cell.Value = Trim(withoutMarker)
                     End If
                 Next
             Next
@@ -70,26 +70,26 @@ Public Class TTblocktabler
     ' Del_Teacher deletes a teacher from listboxes
     ' --------------------------------------------------------------------------------------------
     Friend Sub Del_teacher()
-        Dim teach As String = "--"
-        Dim room As String = ""
-        Dim kk As String
+        Dim teacher As String = "--"
+        Dim teacherMarker As String = ""
+        Dim withoutMarker As String
         ' With no selection, falls back to the row last picked in ListBox2.
         If ListBox3.SelectedIndex = -1 Then ListBox3.SelectedIndex = listind
 
         If ListBox3.Items.Count > 0 And Not (ListBox3.SelectedIndex = -1) Then
-            teach = ListBox3.SelectedItem.ToString
+            teacher = ListBox3.SelectedItem.ToString
             listind = ListBox3.SelectedIndex
             ' Teacher markers in the grid have the form T(name).
-            room = "T(" & teach & ")"
+            teacherMarker = "T(" & teacher & ")"
             For Each row As DataGridViewRow In TformTT.DataGridView1.Rows
                 For Each cell As DataGridViewCell In row.Cells
-                    If Len(cell.Value) > 0 AndAlso (cell.Value.ToString.Contains(teach) And cell.Value.ToString.Contains(room)) Then
-                        kk = cell.Value.ToString.Replace(room, "")
-                        cell.Value = Trim(kk)
+                    If Len(cell.Value) > 0 AndAlso (cell.Value.ToString.Contains(teacher) And cell.Value.ToString.Contains(teacherMarker)) Then
+                        withoutMarker = cell.Value.ToString.Replace(teacherMarker, "")
+                        cell.Value = Trim(withoutMarker)
                     End If
                 Next
             Next
-            kk = ""
+            withoutMarker = ""
         End If
         TformTT.Refresh()
         currentteacher = ""
@@ -105,25 +105,24 @@ Public Class TTblocktabler
             Exit Sub
         End If
         HighlightValidBlockSlots()
-        Dim T As Integer = ListBox1.Items.Count - 1 'last element, number of form groups
-        Dim F As Integer = ListBox2.Items.Count - 1
-        Dim R As Integer = ListBox3.Items.Count - 1
-        Dim S As Integer = ListBox4.Items.Count - 1 'last element, number of rooms
+        Dim lastSubjectIndex As Integer = ListBox2.Items.Count - 1
+        Dim lastTeacherIndex As Integer = ListBox3.Items.Count - 1
+        Dim lastRoomIndex As Integer = ListBox4.Items.Count - 1 'last element, number of rooms
         Dim InputStr As String = ""
         Dim InputStr2 As String = ""
         Dim nodeteacher As New List(Of String)
         Dim noderoom As New List(Of String)
         Label6.Text = ""
-        Dim kk As String = TformTT.Label3.Text
+        Dim blockLabel As String = TformTT.Label3.Text
         ' Keeps only the first 5 characters, the block name, so a "|subject room teacher" tail
         ' from an earlier assemble is not appended twice.
-        If Len(kk) > 5 Then TformTT.Label3.Text = kk.Substring(0, 5)
+        If Len(blockLabel) > 5 Then TformTT.Label3.Text = blockLabel.Substring(0, 5)
 
         'cycle through until template exists in tempblock.txt.
         If Label6.Text <> "" Then
             TformTT.Label3.Text = Label6.Text
-            Dim jj As String = Trim(Trim(Label6.Text)) : TformTT.Label3.Text = Label6.Text
-            Dim wholeline() As String = jj.Split("|")
+            Dim assembledText As String = Trim(Label6.Text) : TformTT.Label3.Text = Label6.Text
+            Dim wholeline() As String = assembledText.Split("|")
             Dim m, n As Integer
             For m = 1 To wholeline.Length - 2
                 wholeline(m) = Trim(wholeline(m))
@@ -138,7 +137,7 @@ Public Class TTblocktabler
 
         'Template didn't exist so assemble all information from datagridview into general pattern.
         'first make teacherroom string
-        If F = R And R = S Then
+        If lastSubjectIndex = lastTeacherIndex And lastTeacherIndex = lastRoomIndex Then
             For k = 0 To ListBox2.Items.Count - 1
                 ' Builds "|subject room teacher" per row, e.g. Ma/R1/AB and En/R2/CD give "|Ma R1
                 ' AB|En R2 CD". Names containing spaces would break the split in Label6_Click.
@@ -168,7 +167,7 @@ Public Class TTblocktabler
         ' field this creates.
         Label6.Text = Trim(TformTT.Label3.Text) & Trim(InputStr & "|")
         TformTT.Label3.Text = Label6.Text
-        Dim by As String = Label6.Text
+        Dim blockText As String = Label6.Text
 
         Dim greenCount As Integer = 0
         For Each row As DataGridViewRow In TformTT.DataGridView1.Rows
@@ -210,7 +209,7 @@ Public Class TTblocktabler
             For Each row As DataGridViewRow In TformTT.DataGridView1.Rows
                 For Each cell As DataGridViewCell In row.Cells
                     If cell.Style.BackColor = Color.LightGreen OrElse cell.Style.BackColor = Color.White Then
-                        cell.Value = by
+                        cell.Value = blockText
                         cell.Style.BackColor = Color.Empty
                     End If
                 Next
@@ -219,34 +218,34 @@ Public Class TTblocktabler
                 Dim mainRow As Integer = TformTT.greenRows(rowIndex)
                 Dim mainCol As Integer = TformTT.greenCols(rowIndex)
 
-                ' 1. Get the labels from the timetable (TformTT)
-                Dim subjectLabel As String = TformTT.DataGridView1.Rows(0).Cells(mainCol).Value.ToString.Trim
+                ' Get the labels from the timetable (TformTT)
+                Dim dayLabel As String = TformTT.DataGridView1.Rows(0).Cells(mainCol).Value.ToString.Trim
                 ' Row 0 of TformTT holds the column label and column 0 holds the row label. Both
                 ' must match rows 0 and 1 of a Maintt column.
-                Dim teacherLabel As String = TformTT.DataGridView1.Rows(mainRow).Cells(0).Value.ToString.Trim
+                Dim periodLabel As String = TformTT.DataGridView1.Rows(mainRow).Cells(0).Value.ToString.Trim
 
-                ' 2. Find the corresponding column in Maintt (root timetable)
+                ' Find the corresponding column in Maintt (root timetable)
                 Dim mainttCol As Integer = -1
                 For j As Integer = 1 To Maintt.DataGridView1.ColumnCount - 1
                     If (Maintt.DataGridView1.Rows(0).Cells(j).Value IsNot Nothing AndAlso
-                       Maintt.DataGridView1.Rows(0).Cells(j).Value.ToString.Trim = subjectLabel) And
+                       Maintt.DataGridView1.Rows(0).Cells(j).Value.ToString.Trim = dayLabel) And
                        (Maintt.DataGridView1.Rows(1).Cells(j).Value IsNot Nothing AndAlso
-                       Maintt.DataGridView1.Rows(1).Cells(j).Value.ToString.Trim = teacherLabel) Then
+                       Maintt.DataGridView1.Rows(1).Cells(j).Value.ToString.Trim = periodLabel) Then
                         mainttCol = j
                         Exit For
                     End If
                 Next
 
-                ' 3. Now, for each room in ListBox1.Items, fill in the correct row and column in Maintt
+                ' Now, for each form group in ListBox1.Items, fill in the correct row and column in Maintt
                 If mainttCol <> -1 Then
-                    For Each room As Object In ListBox1.Items
-                        Dim roomLabel As String = room.ToString.Trim
+                    For Each formGroup As Object In ListBox1.Items
+                        Dim formGroupLabel As String = formGroup.ToString.Trim
                         For Each ttRow As DataGridViewRow In Maintt.DataGridView1.Rows
                             ' Start from row 2 (skip headers)
                             If ttRow.Index > 1 AndAlso ttRow.Cells(0).Value IsNot Nothing AndAlso
-                               ttRow.Cells(0).Value.ToString.Trim = roomLabel Then
-                                ' Write the block name (by) into the cell where room row meets subject column
-                                Maintt.DataGridView1.Rows(ttRow.Index).Cells(mainttCol).Value = by
+                               ttRow.Cells(0).Value.ToString.Trim = formGroupLabel Then
+                                ' Write the block name (blockText) into the cell where the form group row meets the slot column
+                                Maintt.DataGridView1.Rows(ttRow.Index).Cells(mainttCol).Value = blockText
                                 ' Only the first Maintt row whose label matches the form group
                                 ' gets the block text.
                                 Exit For
@@ -319,8 +318,8 @@ Public Class TTblocktabler
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Label6.Text = ""
-        Dim kk As String = TformTT.Label3.Text
-        If Len(kk) > 5 Then TformTT.Label3.Text = kk.Substring(0, 5)
+        Dim blockLabel As String = TformTT.Label3.Text
+        If Len(blockLabel) > 5 Then TformTT.Label3.Text = blockLabel.Substring(0, 5)
         Exit Sub
     End Sub
 
@@ -562,26 +561,26 @@ Public Class TTblocktabler
             End If
         Next
         If nLessons = 0 Then Exit Sub
-        Dim roomCell As New Dictionary(Of String, Integer)
+        Dim formGroupRows As New Dictionary(Of String, Integer)
         For Each line In timetable2
             Dim parts = line.Split(",")
             If parts.Length >= 3 Then
-                Dim subjectRow = CInt(parts(0))
-                Dim roomCol = CInt(parts(1))
-                If subjectRow >= 2 And roomCol = 0 Then
+                Dim cellRow = CInt(parts(0))
+                Dim cellColumn = CInt(parts(1))
+                If cellRow >= 2 And cellColumn = 0 Then
                     ' Form group label to its row. A duplicate label keeps the last row.
-                    roomCell(parts(2).Trim) = subjectRow
+                    formGroupRows(parts(2).Trim) = cellRow
                 End If
             End If
         Next
-        Dim teacherSubjectColumn As New Dictionary(Of String, String)
+        Dim filledCells As New Dictionary(Of String, String)
         For Each line In timetable2
             Dim parts = line.Split(",")
             If parts.Length >= 3 Then
-                Dim subjectRow = CInt(parts(0))
-                Dim roomCol = CInt(parts(1))
-                If subjectRow >= 2 And roomCol > 0 Then
-                    teacherSubjectColumn(subjectRow & "," & roomCol) = parts(2).Trim
+                Dim cellRow = CInt(parts(0))
+                Dim cellColumn = CInt(parts(1))
+                If cellRow >= 2 And cellColumn > 0 Then
+                    filledCells(cellRow & "," & cellColumn) = parts(2).Trim
                 End If
             End If
         Next
@@ -591,7 +590,7 @@ Public Class TTblocktabler
             For jj = 0 To nLessons - 1                         ' for each lesson index
                 ' Maps grid column and lesson to a TimeTable2 column, e.g. nLessons 5, ii 2, jj 3
                 ' gives column 9 in grid row 4.
-                Dim mySubjectRow As Integer = (ii - 1) * nLessons + jj + 1 ' Subject row index in the main slot block
+                Dim mainttColumn As Integer = (ii - 1) * nLessons + jj + 1 ' Slot column in Maintt
                 Dim myCellRow As Integer = jj + 1                           ' Actual DataGridView cell row index
                 ' Rows that are not teaching rows keep their current colour.
                 If TformTT.IsTeachingRow(myCellRow) Then                   ' Only color green if the cell is really for teaching
@@ -599,9 +598,9 @@ Public Class TTblocktabler
                     ' in this subject column for this slot
                     Dim highlight As Boolean = True
                     For Each blockFormGroup As String In blockFormGroups   ' Check for all form groups in the block
-                        If roomCell.ContainsKey(blockFormGroup) Then
-                            Dim myLookupKey As String = roomCell(blockFormGroup) & "," & mySubjectRow ' Key for checking
-                            If teacherSubjectColumn.ContainsKey(myLookupKey) Then           ' Key for checking
+                        If formGroupRows.ContainsKey(blockFormGroup) Then
+                            Dim myLookupKey As String = formGroupRows(blockFormGroup) & "," & mainttColumn ' Key for checking
+                            If filledCells.ContainsKey(myLookupKey) Then           ' Key for checking
                                 ' Found a teacher already teaching this subject in this slot
                                 highlight = False
                                 Exit For
