@@ -18,10 +18,10 @@ Public Class TformTT
 
     Private Sub TformTT_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim Period1 As String
+        Dim firstDayName As String
         Dim j As Integer
         Dim k As Integer
-        Dim formrows As Integer
+        Dim dayCount As Integer
         Dim columnNum As Integer
         If (FileAction.printNum = 0) Then
             Me.Text = Me.Text & " - Timetable: " & FileAction.timetableselected & "  Form: " & FileAction.formselected
@@ -34,39 +34,39 @@ Public Class TformTT
 
 
             columnNum = Maintt.DataGridView1.ColumnCount - 1
-            Period1 = Maintt.DataGridView1(1, 0).Value
+            firstDayName = Maintt.DataGridView1(1, 0).Value
             ' Periods per day is the number of leading Maintt columns, from column 1, whose row 0
             ' matches column 1's day name. Example: 31 columns with six per day gives columnNum
-            ' 30, rownumber 6 and 30 \ 6 = 5 days. Maintt needs at least one slot column, or
-            ' rownumber stays 0 and the division below throws.
-            Dim rownumber As Integer = 0
+            ' 30, periodsPerDay 6 and 30 \ 6 = 5 days. Maintt needs at least one slot column, or
+            ' periodsPerDay stays 0 and the division below throws.
+            Dim periodsPerDay As Integer = 0
             For j = 1 To columnNum
-                If CStr(Maintt.DataGridView1(j, 0).Value) <> Period1 Then
+                If CStr(Maintt.DataGridView1(j, 0).Value) <> firstDayName Then
                     Exit For
                 Else
-                    rownumber = rownumber + 1
+                    periodsPerDay = periodsPerDay + 1
                 End If
             Next
             'This is the number of periods in the day decided by the period name being the same. It works out the number of time slots in the day.
             'Timeslot - form comes from the Maintt. The Maintt must be correctly setup with the periods displayed in a minimum of 3 rows or more and a maximum of 10 rows.
-            FileAction.numbertimeslots = rownumber
+            FileAction.numbertimeslots = periodsPerDay
 
             'Now work out the number of days
-            formrows = columnNum \ rownumber
+            dayCount = columnNum \ periodsPerDay
             ' Integer division drops leftover columns, so a partial final day is not shown. The
             ' grid gets one extra column and row for the period and day headers.
-            DataGridView1.ColumnCount = formrows + 1
+            DataGridView1.ColumnCount = dayCount + 1
             ' Mono's rows share the template's style object, so one row's colour would colour all.
             DataGridView1.RowTemplate.DefaultCellStyle = Nothing
-            DataGridView1.RowCount = rownumber + 1
+            DataGridView1.RowCount = periodsPerDay + 1
 
             'again we only want to know the day names not how many periods they have
-            For k = 0 To formrows - 1
+            For k = 0 To dayCount - 1
                 ' The day name comes from the first slot of each day: with 6 periods, day 0 reads
                 ' column 1 and day 1 reads column 7.
-                DataGridView1(k + 1, 0).Value = CStr(Maintt.DataGridView1(k * rownumber + 1, 0).Value)
+                DataGridView1(k + 1, 0).Value = CStr(Maintt.DataGridView1(k * periodsPerDay + 1, 0).Value)
             Next
-            For k = 0 To rownumber - 1
+            For k = 0 To periodsPerDay - 1
                 ' Period names are read from the first day only, so every day is assumed to use
                 ' the same names in Maintt row 1.
                 Dim temp As String = Maintt.DataGridView1(k + 1, 1).Value
@@ -75,11 +75,11 @@ Public Class TformTT
             'Ok so now the DGV contains all the names.
 
             'Ok lets try and transfer the form to the Ttt form
-            For j = 0 To formrows - 1
-                For k = 0 To rownumber - 1
+            For j = 0 To dayCount - 1
+                For k = 0 To periodsPerDay - 1
                     ' Example: with 6 periods, day j = 2 and period k = 3 read Maintt column
                     ' 2*6+3+1 = 16.
-                    Dim index As Integer = (j * rownumber) + k + 1
+                    Dim index As Integer = (j * periodsPerDay) + k + 1
                     Dim slotValue As String = Maintt.DataGridView1(index, FileAction.selrow).Value
 
                     ' Clear cell if equal to form name
@@ -131,7 +131,6 @@ Public Class TformTT
             Dim cellText As String = cellValue.ToString().Trim().ToUpper() ' Convert to uppercase for consistent comparison
             Dim parts As String() = cellText.Split(New Char() {" "c})
 
-            ' Modify the condition to check for any two-letter acronym
             If cellText.Contains(" T ") Then
                 ' Now check if it matches the pattern of "XX T <number>"
                 If parts.Length = 3 AndAlso parts(1) = "T" AndAlso Integer.TryParse(parts(2), Nothing) Then
@@ -172,13 +171,13 @@ Public Class TformTT
         Dim j As Integer
         Dim k As Integer
         Dim tempString As String = ""
-        Dim thefound As Integer = -1
+        Dim formRow As Integer = -1
 
         Dim l As Integer = 0
-        thefound = -1
+        formRow = -1
         For l = 0 To Maintt.DataGridView1.Rows.Count - 1
             If CStr(Maintt.DataGridView1.Item(0, l).Value) = Trim(FileAction.formselected) Then
-                thefound = l
+                formRow = l
                 Exit For
             End If
         Next l
@@ -187,14 +186,14 @@ Public Class TformTT
         'like this.
         'But we can change it later
         ' =============================================================================================================================
-        If thefound <> -1 Then
+        If formRow <> -1 Then
             ' Walks the slot columns in the same day-by-day order as the load. With 6 periods,
             ' Maintt column 8 lands in day 2, period 2.
             k = 1
             j = 1
             For i = 1 To Maintt.DataGridView1.ColumnCount - 1
-                If Maintt.DataGridView1.Item(i, thefound).Value IsNot Nothing Then
-                    tempString = Maintt.DataGridView1.Item(i, thefound).Value
+                If Maintt.DataGridView1.Item(i, formRow).Value IsNot Nothing Then
+                    tempString = Maintt.DataGridView1.Item(i, formRow).Value
                 Else
                     tempString = ""
                 End If
@@ -231,22 +230,16 @@ Public Class TformTT
         Dim k As Integer
         Dim i As Integer
         Dim formcell As String
-        Dim wanted0 As String
-        Dim lookford As String = "Unavailable"
+        Dim unavailableText As String = "Unavailable"
         Dim a As Integer
         Dim findneedle As String
-        Dim findneedleA As String
-        Dim aftersplit2() As String
+        Dim allotmentParts() As String
         Dim result As DialogResult
         Dim mymsgbox As MsgBoxStyle
         mymsgbox = MsgBoxStyle.YesNo
-        Dim wantedday As String
-        Dim wantedperiod As String
         Dim todel As String = ""
-        Dim deletebackrow As String = "You are to delete this allottment"
-        Dim i2 As Integer
-        Dim k2 As Integer
-        Dim a2 As String
+        Dim deletePrompt As String = "You are to delete this allottment"
+        Dim allotmentLine As String
         Dim cellSpot1 As Integer
         Dim thisrow As Integer
         Dim topBlockCells As Integer
@@ -286,7 +279,7 @@ Public Class TformTT
             ' "STU". Answering No does not return; the cell goes on to the general removal below.
             formcell = "STU"
 
-            result = MsgBox(deletebackrow, mymsgbox)
+            result = MsgBox(deletePrompt, mymsgbox)
             If result = MsgBoxResult.Yes Then
                 DataGridView1.CurrentCell.Value = ""
                 Label3.Text = ""
@@ -313,21 +306,20 @@ Public Class TformTT
         ' Skip main cell deletion if "Yard Duty"
         If Me.Text <> "Yard Duty" AndAlso Not TTblocktabler.Visible Then
 
-            ' Entries of four characters or fewer, and the exact texts in lookford and "Study",
-            ' are not removed here.
-            Dim flag As Integer = 0
+            ' Entries of four characters or fewer, and the exact texts in unavailableText and
+            ' "Study", are not removed here.
             'Because dgv is not showing any backcolor property 
-            If Len(formcell) > 4 And formcell <> lookford And formcell <> "Study" Then
+            If Len(formcell) > 4 And formcell <> unavailableText And formcell <> "Study" Then
 
-                result = MsgBox(deletebackrow, mymsgbox)
+                result = MsgBox(deletePrompt, mymsgbox)
                 If result = MsgBoxResult.No Then Exit Sub
                 ' Allotment lines have the form "<key> <count>", and lines starting with "*" are
                 ' blocks. Label4 takes each examined line's count, so after an unmatched pass it
                 ' holds the last line's count.
                 For a = 0 To Tformttools.ListBox1.Items.Count - 1
-                    a2 = Tformttools.ListBox1.Items(a)
-                    aftersplit2 = a2.Split(CChar(" "))
-                    If a2.StartsWith("*") Then
+                    allotmentLine = Tformttools.ListBox1.Items(a)
+                    allotmentParts = allotmentLine.Split(CChar(" "))
+                    If allotmentLine.StartsWith("*") Then
 
                         ' A block cell's key is the text before its first "|", kept with its "*".
                         ' It must equal the line's first word.
@@ -337,9 +329,9 @@ Public Class TformTT
                         Label3.Text = Trim(findRemove1)
                         TTblocktabler.Label6.Text = Trim(formcell)
                         todel = findRemove(0)
-                        Label4.Text = aftersplit2(1)
+                        Label4.Text = allotmentParts(1)
 
-                        If findRemove1 = aftersplit2(0) Then     ' find the day
+                        If findRemove1 = allotmentParts(0) Then     ' find the day
                             ' i is still 0 here and MultiSelect is off, so this is the clicked
                             ' cell.
                             DataGridView1.SelectedCells.Item(i).Value = ""
@@ -377,14 +369,14 @@ Public Class TformTT
                         End If
 
                     End If
-                    If Not a2.StartsWith("*") Then
-                        Label4.Text = aftersplit2(1)
+                    If Not allotmentLine.StartsWith("*") Then
+                        Label4.Text = allotmentParts(1)
                         ' A single lesson's key is the cell's first word, e.g. "MAT" from "MAT R12
                         ' ABC".
                         Dim foundneedle As String = formcell.Split(CChar(" "))(0)
                         Label3.Text = Trim(foundneedle)
 
-                        If foundneedle = aftersplit2(0) Then
+                        If foundneedle = allotmentParts(0) Then
                             findneedle = DataGridView1.SelectedCells.Item(i).Value.ToString
                             DataGridView1.SelectedCells.Item(i).Value = ""
 
@@ -424,8 +416,6 @@ Public Class TformTT
         Dim k As Integer
         Dim i As Integer
         Dim j As Integer
-        Dim formcell As String
-        Dim wanted0 As String
         Dim newValue As Integer
         Dim thisRow As Integer
         Dim thisCell As Integer
@@ -472,8 +462,8 @@ Public Class TformTT
                         ShowFreeResourcesForGreenSlots()
                         Exit Sub
                     Else
-                        Dim roomValue As String = TTblocktabler.Label6.Text
-                        cell.Value = roomValue
+                        Dim blockText As String = TTblocktabler.Label6.Text
+                        cell.Value = blockText
 
                         cell.Style.BackColor = Color.White
 
@@ -481,7 +471,7 @@ Public Class TformTT
                         Dim rowIndex As Integer = e.RowIndex
                         Dim colIndex As Integer = e.ColumnIndex
                         Dim dayName As String = DataGridView1.Rows(0).Cells(colIndex).Value.ToString().Trim()
-                        Dim teacherName As String = DataGridView1.Rows(rowIndex).Cells(0).Value.ToString().Trim()
+                        Dim periodName As String = DataGridView1.Rows(rowIndex).Cells(0).Value.ToString().Trim()
 
                         'Now we need to find the corresponding column in Maintt
                         Dim cellSpot As Integer = -1
@@ -491,12 +481,10 @@ Public Class TformTT
                         ' written.
                         For mainColumn As Integer = 1 To Maintt.DataGridView1.ColumnCount - 1
                             Dim dayValue As Boolean = If(Maintt.DataGridView1.Rows(0).Cells(mainColumn).Value IsNot Nothing, Maintt.DataGridView1.Rows(0).Cells(mainColumn).Value.ToString().Trim() = dayName, False)
-                            Dim teacherValueMain As Boolean = If(Maintt.DataGridView1.Rows(1).Cells(mainColumn).Value IsNot Nothing, Maintt.DataGridView1.Rows(1).Cells(mainColumn).Value.ToString().Trim() = teacherName, False)
-                            Dim dayMatch = If(dayValue = True, True, False)
-                            Dim teacherMatch = If(teacherValueMain = True, True, False)
+                            Dim periodValue As Boolean = If(Maintt.DataGridView1.Rows(1).Cells(mainColumn).Value IsNot Nothing, Maintt.DataGridView1.Rows(1).Cells(mainColumn).Value.ToString().Trim() = periodName, False)
 
-                            If dayMatch = True Then
-                                If teacherMatch = True Then
+                            If dayValue = True Then
+                                If periodValue = True Then
                                     cellSpot = mainColumn
                                     Exit For
                                 End If
@@ -516,7 +504,7 @@ Public Class TformTT
                                     ' start at 2. Only the first row whose column 0 equals the
                                     ' member name is written.
                                     If rows.Index > 1 AndAlso rows.Cells(0).Value IsNot Nothing AndAlso rows.Cells(0).Value.ToString.Trim = blocklistitemString Then
-                                        Maintt.DataGridView1.Rows.Item(rows.Index).Cells(cellSpot).Value = roomValue
+                                        Maintt.DataGridView1.Rows.Item(rows.Index).Cells(cellSpot).Value = blockText
 
                                         Exit For
                                     End If
@@ -535,7 +523,7 @@ Public Class TformTT
 
                         ' The allotment key is the text before the first "|" without its "*".
                         ' Every listbox line containing it is replaced by "*<key> <count>".
-                        Dim findRemove As String() = roomValue.Split(CChar("|"))
+                        Dim findRemove As String() = blockText.Split(CChar("|"))
                         Dim findRemove1 As String = findRemove(0).TrimStart("*"c).Trim() ' Remove the asterisk
 
 
@@ -553,8 +541,6 @@ Public Class TformTT
 
                     End If
                 End If
-
-                ' Step 5: Proceed with existing logic
 
             End If
 
@@ -724,7 +710,7 @@ Public Class TformTT
     ''' fields of the same names.
     ''' </summary>
     Private Sub ShowFreeResourcesForGreenSlots()
-        ' 1. Build List of All Green Cell Slots
+        ' Build List of All Green Cell Slots
         Dim greenRows As New List(Of Integer)
         Dim greenCols As New List(Of Integer)
 
@@ -746,7 +732,7 @@ Public Class TformTT
             MsgBox("No green slots found on the timetable.")
             Exit Sub
         End If
-        ' 2. Initialize Free Resource Lists
+        ' Initialize Free Resource Lists
         Dim freeTeachersSet As New HashSet(Of String)
         Dim freeRoomsSet As New HashSet(Of String)
 
@@ -776,15 +762,15 @@ Public Class TformTT
             Dim dayName As String = DataGridView1.Rows(0).Cells(c).Value.ToString().Trim()
 
             ' Get the period name from DataGridView1 column 0 (e.g., "XX T 1")
-            Dim teacherName As String = DataGridView1.Rows(r).Cells(0).Value.ToString().Trim()
+            Dim periodName As String = DataGridView1.Rows(r).Cells(0).Value.ToString().Trim()
 
             ' Find matching column index in Maintt row 0 and row 1
             Dim matchedColIndex As Integer = -1
             For p As Integer = 1 To Maintt.DataGridView1.ColumnCount - 1
                 Dim dayValue As Boolean = If(Maintt.DataGridView1.Rows(0).Cells(p).Value IsNot Nothing, Maintt.DataGridView1.Rows(0).Cells(p).Value.ToString().Trim() = dayName, False)
-                Dim teacherValue As Boolean = If(Maintt.DataGridView1.Rows(1).Cells(p).Value IsNot Nothing, Maintt.DataGridView1.Rows(1).Cells(p).Value.ToString().Trim() = teacherName, False)
+                Dim periodValue As Boolean = If(Maintt.DataGridView1.Rows(1).Cells(p).Value IsNot Nothing, Maintt.DataGridView1.Rows(1).Cells(p).Value.ToString().Trim() = periodName, False)
 
-                If dayValue AndAlso teacherValue Then
+                If dayValue AndAlso periodValue Then
                     matchedColIndex = p
                     Exit For
                 End If
@@ -825,10 +811,9 @@ Public Class TformTT
 
         Next
 
-        ' 5. Scan All Timetable Cells for occupied teachers and rooms on the timetable
+        ' Scan All Timetable Cells for occupied teachers and rooms on the timetable
         ' The Maintt slot columns of the green cells, not the editor's day columns.
-        Dim greenColumns As HashSet(Of Integer) = matchedCols
-        For Each columnIndex As Integer In greenColumns
+        For Each columnIndex As Integer In matchedCols
             For Each row As DataGridViewRow In Maintt.DataGridView1.Rows
 
                 ' Rows whose column 0 contains " N " are not scanned for used teachers and rooms.
@@ -863,7 +848,7 @@ Public Class TformTT
         allTeachersSet.ExceptWith(blockedTeachers)
         allRoomsSet.ExceptWith(blockedRooms)
 
-        ' 6. Display Results
+        ' Display Results
         Dim displayedTeachers As New List(Of String)
         Dim displayedRooms As New List(Of String)
 
@@ -919,13 +904,10 @@ Public Class TformTT
     Private Sub Placeblocks(ByVal cellCount As Integer)
 
         Dim m As Integer
-        Dim msgreturn As Integer
         Dim j As Integer
-        Dim jo As String = ""
-        Dim k As Integer
-        Dim findneedle As String = ""
+        Dim memberName As String = ""
         Dim findRemove1 As String = ""
-        Dim ko As Integer
+        Dim lessonsLeft As Integer
 
         ' First we need to check if the correct blockdata areas are on the cell clicked
         '==============================================================================
@@ -942,8 +924,7 @@ Public Class TformTT
         ' Block replacement .......12 April 2020
 
 
-        Dim formerString = Label4.Text
-        If formerString = "0" Then
+        If Label4.Text = "0" Then
             Exit Sub
         Else
             Dim result As Integer
@@ -1013,12 +994,12 @@ Public Class TformTT
                 'First check if all teachers are free in the required timeslot
 
                 For j = 0 To TTblocktabler.ListBox1.Items.Count - 1
-                    jo = Trim(TTblocktabler.ListBox1.Items.Item(j).ToString)        ' take the contents of each listbox line
+                    memberName = Trim(TTblocktabler.ListBox1.Items.Item(j).ToString)        ' take the contents of each listbox line
                     For i = 0 To Maintt.DataGridView1.RowCount - 1      ' and check each row of the first column 
                         ' Empty cells are skipped. Listbox lines are trimmed but Maintt names are
                         ' not, so they must match exactly.
                         If Len(Maintt.DataGridView1(0, i).Value) > 0 Then
-                            If Maintt.DataGridView1(0, i).Value.ToString = jo Then               ' we have a match so lets add to the timetable
+                            If Maintt.DataGridView1(0, i).Value.ToString = memberName Then               ' we have a match so lets add to the timetable
                                 'Okay we have a match but do we have a conflict?
 
                                 ' If Not we add it
@@ -1039,10 +1020,10 @@ Public Class TformTT
                 'If we get here we can put it in the timetable
 
                 For j = 0 To TTblocktabler.ListBox1.Items.Count - 1
-                    jo = Trim(TTblocktabler.ListBox1.Items.Item(j).ToString)        ' take the contents of each listbox line
+                    memberName = Trim(TTblocktabler.ListBox1.Items.Item(j).ToString)        ' take the contents of each listbox line
                     For i = 0 To Maintt.DataGridView1.RowCount - 1      ' and check each row of the first column 
 
-                        If CStr(Maintt.DataGridView1(0, i).Value) = jo Then               ' we have a match so lets add to the main table
+                        If CStr(Maintt.DataGridView1(0, i).Value) = memberName Then               ' we have a match so lets add to the main table
                             Maintt.DataGridView1(cellCount, i).Value = Trim(Label3.Text)   ' we have matched the coulmn and line so put this lesson here in the block
                         End If
                     Next
@@ -1050,10 +1031,10 @@ Public Class TformTT
                 Next
 
                 'Finally change the listbox2 value by one
-                If Integer.TryParse(Label4.Text, ko) Then
+                If Integer.TryParse(Label4.Text, lessonsLeft) Then
 
-                    ko = ko - 1
-                    Label4.Text = ko.ToString
+                    lessonsLeft = lessonsLeft - 1
+                    Label4.Text = lessonsLeft.ToString
 
                 End If
                 'Also ensure that the label3text is also shown in the listbox3.
@@ -1065,7 +1046,7 @@ Public Class TformTT
             findRemove1 = Label3.Text.Trim().Split("|"c)(0)
             For i As Integer = 0 To Tformttools.ListBox1.Items.Count - 1
                 If Tformttools.ListBox1.Items(i).ToString.Contains(findRemove1) Then       ' split the listbox1 line into three sections
-                    Tformttools.ListBox1.Items(i) = Tformttools.ListBox1.Items(i).ToString.Replace(Tformttools.ListBox1.Items(i).ToString, findRemove1 & " " & ko)
+                    Tformttools.ListBox1.Items(i) = Tformttools.ListBox1.Items(i).ToString.Replace(Tformttools.ListBox1.Items(i).ToString, findRemove1 & " " & lessonsLeft)
                 End If
             Next
 
@@ -1106,7 +1087,7 @@ Public Class TformTT
         Dim i As Integer
         Dim j As Integer
         Dim k As Integer
-        Dim lookford As String = "Unavailable"
+        Dim unavailableText As String = "Unavailable"
 
         k = 0
         ' Display-only entries starting with "R(" or "T(", and the text "Unavailable", are blanked
@@ -1116,7 +1097,7 @@ Public Class TformTT
                 'So we need not to commit any entry of T(2) or R(13) or Unavailable
                 If Len(DataGridView1(i, j).Value) > 0 AndAlso _
                     (DataGridView1(i, j).Value.ToString.StartsWith("R(") = True Or DataGridView1(i, j).Value.ToString.StartsWith("T(") = True Or _
-                    DataGridView1(i, j).Value.ToString = lookford) Then
+                    DataGridView1(i, j).Value.ToString = unavailableText) Then
                     DataGridView1(i, j).Value = ""
                 End If
             Next
@@ -1165,7 +1146,7 @@ Public Class TformTT
     End Sub
 
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles ButtonExit.Click
+    Private Sub ButtonExit_Click(sender As Object, e As EventArgs) Handles ButtonExit.Click
 
         currentteacher = ""
         Maittools.Show()
