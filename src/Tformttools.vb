@@ -68,8 +68,7 @@ Public Class Tformttools
         TformTT.Label7.Text = ""
         TformTT.Label11.Text = ""
 
-        Dim tempTag = ""
-        Dim mytxt As String()
+        Dim entryParts As String()
 
         ' Clicking empty space leaves SelectedItem as Nothing, which Trim turns into "", so
         ' nothing below runs.
@@ -78,30 +77,29 @@ Public Class Tformttools
             currentallotIndex = ListBox1.SelectedIndex
             ' An entry is a name and a count separated by a space. Names starting with "*" are
             ' blocks.
-            mytxt = currentallot.Split(" ")
+            entryParts = currentallot.Split(" ")
 
-            If currentallot <> "" And Trim(Mid(mytxt(0), 1, 1)) <> "*" Then
-                TformTT.Label3.Text = Trim(mytxt(0))
-                fileaction.mytxt = Trim(mytxt(0))
-                TformTT.Label4.Text = Trim(mytxt(1))
+            If currentallot <> "" And Trim(Mid(entryParts(0), 1, 1)) <> "*" Then
+                TformTT.Label3.Text = Trim(entryParts(0))
+                fileaction.mytxt = Trim(entryParts(0))
+                TformTT.Label4.Text = Trim(entryParts(1))
 
                 If Trim(fileaction.mytxt) <> "" Then
-                    tempTag = Trim(fileaction.mytxt)
 
                     For Each item In Flexible.subTags
                         ' Each subTags entry must be at least six characters or Substring throws.
                         Dim str = item.Substring(4, 2)
                         Dim stt = item.Substring(0, 3)
                         Dim tpp = 0
-                        Dim stp = ""
+                        Dim teacherEntry = ""
                         Flexible.ListBox3.Items.Clear()
                         For tpp = 0 To Flexible.ListBox1.Items.Count - 1
-                            stp = Flexible.ListBox1.Items(tpp).ToString
+                            teacherEntry = Flexible.ListBox1.Items(tpp).ToString
                             ' Teachers whose entry contains the subject code are listed by the
                             ' first three characters of that entry.
-                            If stp.Contains(fileaction.mytxt) Then
-                                stp = Mid(stp, 1, 3)
-                                Flexible.ListBox3.Items.Add(Trim(stp))
+                            If teacherEntry.Contains(fileaction.mytxt) Then
+                                teacherEntry = Mid(teacherEntry, 1, 3)
+                                Flexible.ListBox3.Items.Add(Trim(teacherEntry))
                                 Flexible.Text = "Teachers with:  " & Trim(fileaction.mytxt)
                                 Flexible.ListBox3.Visible = True
                                 Flexible.ListBox2.Visible = False
@@ -120,13 +118,13 @@ Public Class Tformttools
 
             End If
 
-            If mytxt(0).StartsWith("*") Then
-                TformTT.Label3.Text = Trim(mytxt(0))
-                TformTT.Label4.Text = mytxt(1)
-                blselct = mytxt(0).Replace("*", "")
+            If entryParts(0).StartsWith("*") Then
+                TformTT.Label3.Text = Trim(entryParts(0))
+                TformTT.Label4.Text = entryParts(1)
+                blselct = entryParts(0).Replace("*", "")
                 ' A block count of "0" stops here, before the block lists are cleared and
                 ' reloaded.
-                If mytxt(1) <> "0" Then
+                If entryParts(1) <> "0" Then
                     TTblocktabler.Show()
                 Else
                     MsgBox("Nothing to place")
@@ -158,9 +156,9 @@ Public Class Tformttools
 
     Private Sub WipeAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim i, j, k, m As Integer
-        Dim n = Maintt.DataGridView1.RowCount - 1
-        Dim r = Maintt.DataGridView1.ColumnCount - 1
-        Dim tempstr As String = ""
+        Dim lastRow = Maintt.DataGridView1.RowCount - 1
+        Dim lastColumn = Maintt.DataGridView1.ColumnCount - 1
+        Dim cellText As String = ""
 
         If MsgBox("Are you sure?", MsgBoxStyle.OkCancel) = vbOK Then
             Cursor = Cursors.WaitCursor
@@ -170,9 +168,9 @@ Public Class Tformttools
             For j = 1 To TformTT.DataGridView1.ColumnCount - 1
                 For i = 1 To TformTT.DataGridView1.RowCount - 1
                     If Len(TformTT.DataGridView1(j, i).Value) > 0 Then
-                        tempstr = TformTT.DataGridView1(j, i).Value.ToString()
+                        cellText = TformTT.DataGridView1(j, i).Value.ToString()
                         ' The non-star branch blanks the cell before the star test re-reads it, so
-                        ' the star test only fires for block cells. tempstr keeps the text for the
+                        ' the star test only fires for block cells. cellText keeps the text for the
                         ' master search.
                         If Mid(TformTT.DataGridView1(j, i).Value, 1, 1) <> "*" Then
                             TformTT.DataGridView1(j, i).Value = ""
@@ -181,10 +179,10 @@ Public Class Tformttools
                             TformTT.DataGridView1(j, i).Value = ""
                             ' A block is also removed from every master cell holding exactly the
                             ' same text, header row and column excepted.
-                            For k = 1 To r
-                                For m = 1 To n
+                            For k = 1 To lastColumn
+                                For m = 1 To lastRow
                                     If Len(Maintt.DataGridView1(k, m).Value) > 0 Then
-                                        If tempstr = Maintt.DataGridView1(k, m).Value.ToString Then
+                                        If cellText = Maintt.DataGridView1(k, m).Value.ToString Then
                                             Maintt.DataGridView1(k, m).Value = ""
                                         End If
                                     End If
@@ -207,29 +205,29 @@ Public Class Tformttools
     End Sub
 
     Private Sub WipeSubject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim n = Maintt.DataGridView1.RowCount - 1
-        Dim r = Maintt.DataGridView1.ColumnCount - 1
-        Dim bub = Trim(TformTT.Label3.Text)
+        Dim lastRow = Maintt.DataGridView1.RowCount - 1
+        Dim lastColumn = Maintt.DataGridView1.ColumnCount - 1
+        Dim subjectKey = Trim(TformTT.Label3.Text)
         Dim str As String
-        Dim bubb() As String
+        Dim parts() As String
 
-        If bub = "" Then
+        If subjectKey = "" Then
             MsgBox("Please select a subject from the list")
             Exit Sub
         End If
-        If bub <> "" Then
-            If bub.StartsWith("*") Then
+        If subjectKey <> "" Then
+            If subjectKey.StartsWith("*") Then
                 ' Block entries separate the name with "|" and subjects with a space. Only the
                 ' first token is compared.
-                bubb = bub.Split("|")
-                bub = bubb(0)
+                parts = subjectKey.Split("|")
+                subjectKey = parts(0)
             Else
-                bubb = bub.Split(" ")
-                bub = bubb(0)
+                parts = subjectKey.Split(" ")
+                subjectKey = parts(0)
             End If
 
             ' Study periods are listed as STU but written into the grid as "Study".
-            If bub = "STU" Then bub = "Study"
+            If subjectKey = "STU" Then subjectKey = "Study"
             If TTblocktabler.Visible Then TTblocktabler.Visible = False
 
             If MsgBox("Are you sure?", MsgBoxStyle.OkCancel) = vbOK Then
@@ -238,18 +236,18 @@ Public Class Tformttools
                         str = TformTT.DataGridView1(k, j).Value
                         If str Is Nothing Then str = ""
                         If str.StartsWith("*") Then
-                            bubb = str.Split("|")
+                            parts = str.Split("|")
                         Else
-                            bubb = str.Split(" ")
+                            parts = str.Split(" ")
                         End If
-                        If Trim(bub) = bubb(0) Then 'They want to clear all subject *DON 08b on timetable
+                        If Trim(subjectKey) = parts(0) Then 'They want to clear all subject *DON 08b on timetable
 
                             TformTT.DataGridView1(k, j).Value = ""
-                            For m = 1 To r
-                                For l = 1 To n
+                            For m = 1 To lastColumn
+                                For l = 1 To lastRow
                                     ' A block ("*NAME", five characters) is also cleared from the
                                     ' other member forms' rows; a lesson stays in its own row.
-                                    If str.StartsWith("*") AndAlso bubb(0) = Mid(Maintt.DataGridView1(m, l).Value, 1, 5) Then
+                                    If str.StartsWith("*") AndAlso parts(0) = Mid(Maintt.DataGridView1(m, l).Value, 1, 5) Then
                                         Maintt.DataGridView1(m, l).Value = ""
                                     End If
                                 Next
