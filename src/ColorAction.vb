@@ -92,8 +92,9 @@ Module ColorAction
         If str.Contains(",") Then str = str.Split(","c)(0)
         str = " " & str
 
-        ' This local iC hides the module field, so only column Maintt.intc1 is searched.
-        Dim iC As Integer = Maintt.intc1
+        ' This local iC hides the module field, so only column Maintt.contentClickColumn is
+        ' searched.
+        Dim iC As Integer = Maintt.contentClickColumn
         For jR = 2 To lastRowIndex
             If Trim(Maintt.DataGridView1(iC, jR).Value) <> "" Then
                 If CStr(Maintt.DataGridView1(iC, jR).Value).Contains(str) Then

@@ -10,14 +10,14 @@ Public Class Maintt
     Friend cellcon As String = ""
     Friend colind As Integer = 0
     Private diff As Integer = 0
-    Friend intc As Integer = 0, intc1 As Integer = 0
-    Dim intcc As Integer = 0, ij As Integer = 0
+    Friend sourceDayColumn As Integer = 0, contentClickColumn As Integer = 0
+    Dim targetDayColumn As Integer = 0, ij As Integer = 0
     ''' <summary>
     ''' Button9_Click compares Button9.Text against these two strings to decide which state it is
     ''' in, so the button text is the toggle state.
     ''' </summary>
-    Private st1 As String = "<-->"
-    Private st2 As String = ">--<"
+    Private expandText As String = "<-->"
+    Private collapseText As String = ">--<"
 
     Private Sub Maintt_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DataGridView1.ColumnHeadersVisible = False
@@ -28,7 +28,6 @@ Public Class Maintt
         Dim timesPath = IO.Path.Combine(mypath, constfoldername, timetableselected, "Times.txt")
         Dim formsPath = IO.Path.Combine(mypath, constfoldername, "Globals", "Forms.txt")
         Dim timetablePath = IO.Path.Combine(mypath, constfoldername, timetableselected, "TimeTable2.txt")
-        Dim initPath = IO.Path.Combine(mypath, constfoldername, "Globals", "Init.txt")
 
         ' Check and load Init.txt if empty
         If arrinit Is Nothing OrElse arrinit.Length = 0 Then
@@ -149,7 +148,7 @@ Public Class Maintt
         Next
 
         '' Set initial button text
-        Button9.Text = st1
+        Button9.Text = expandText
         DataGridView1.ClearSelection()
         Label1.Text = "" : Label2.Text = ""
         For q = 0 To DataGridView1.ColumnCount - 1
@@ -192,7 +191,6 @@ Public Class Maintt
             int3 = DataGridView1.CurrentCellAddress.Y
             Dim cellValue = DataGridView1.CurrentCell?.Value
             cellcon = If(cellValue Is Nothing, "", cellValue.ToString())
-            Dim strCell As String = CStr(DataGridView1.Item(0, row).Value)
 
             ' Show teachers to replace
             If row > 1 Then
@@ -272,26 +270,26 @@ Public Class Maintt
                 ' An empty Label5 means this is the first click, which picks the source day. The
                 ' next click picks the target day. Both are snapped to their day's first column.
                 If Swapdays.Label5.Text = "" Then
-                    intc = DataGridView1.CurrentCellAddress.X
-                    Dim day As String = CStr(DataGridView1.Item(intc, 0).Value)
+                    sourceDayColumn = DataGridView1.CurrentCellAddress.X
+                    Dim day As String = CStr(DataGridView1.Item(sourceDayColumn, 0).Value)
                     Swapdays.Label5.Text = day
 
 
                     For ij = 0 To DataGridView1.ColumnCount - 1
                         If CStr(DataGridView1.Item(ij, 0).Value) = day Then
                             Swapdays.startcol = ij ' start of selected day column
-                            intc = ij
+                            sourceDayColumn = ij
                             Exit For
                         End If
                     Next
 
                 Else
-                    intcc = DataGridView1.CurrentCellAddress.X
-                    Dim dayd As String = CStr(DataGridView1.Item(intcc, 0).Value)
-                    Swapdays.Label6.Text = dayd
+                    targetDayColumn = DataGridView1.CurrentCellAddress.X
+                    Dim targetDay As String = CStr(DataGridView1.Item(targetDayColumn, 0).Value)
+                    Swapdays.Label6.Text = targetDay
                     For ij = 0 To DataGridView1.ColumnCount - 1
-                        If CStr(DataGridView1.Item(ij, 0).Value) = dayd Then
-                            intcc = ij
+                        If CStr(DataGridView1.Item(ij, 0).Value) = targetDay Then
+                            targetDayColumn = ij
                             Exit For
                         End If
                     Next
@@ -299,14 +297,14 @@ Public Class Maintt
 
                     ' This is the column offset between the two days. With 6 slots, Monday
                     ' starting at column 1 and Wednesday at column 13 gives 12.
-                    diff = intcc - intc
+                    diff = targetDayColumn - sourceDayColumn
                     Swapdays.mydiff = diff
 
                 End If
             End If
             '' Display yard duty sl for cover
             If YardDutyCover.Visible Then
-                Dim ColTp As New DataGridViewColumn
+                Dim newColumn As New DataGridViewColumn
                 Dim row1 As Integer = DataGridView1.CurrentRow.Index
                 Dim col1 As Integer = DataGridView1.CurrentCell.ColumnIndex
 
@@ -314,8 +312,8 @@ Public Class Maintt
                 ' slot. Each click adds another column, even for the same slot. The target grid
                 ' must already have at least two rows.
                 If row1 < 2 Then
-                    ColTp.Name = DataGridView1.Item(col1, 0).Value.ToString
-                    YardDutyCover.DataGridView1.Columns.Add(ColTp.Name, " ")
+                    newColumn.Name = DataGridView1.Item(col1, 0).Value.ToString
+                    YardDutyCover.DataGridView1.Columns.Add(newColumn.Name, " ")
                     Dim newColIndex As Integer = YardDutyCover.DataGridView1.Columns.Count - 1
                     YardDutyCover.DataGridView1.Item(newColIndex, 0).Value = DataGridView1.Item(col1, 0).Value.ToString
                     YardDutyCover.DataGridView1.Item(newColIndex, 1).Value = DataGridView1.Item(col1, 1).Value.ToString
@@ -364,7 +362,7 @@ SkipReplaceTeacherBlock:
         If Len(Trim(DataGridView1.CurrentCell.Value.ToString)) = 0 Then
             Exit Sub
         Else
-            intc1 = DataGridView1.CurrentCellAddress.X
+            contentClickColumn = DataGridView1.CurrentCellAddress.X
         End If
 
     End Sub
@@ -428,20 +426,20 @@ SkipReplaceTeacherBlock:
         Myfileaction(1261)
         Myfileaction(1282)
 
-        ' === Track detected issues ===
+        ' Track detected issues
         Dim ClashesFound As Boolean = False
         Dim NoTeacherFound As Boolean = False
         Dim OrphanedTeachersRoomsFound As Boolean = False
 
 
-        ' === Reset background colors ===
+        ' Reset background colors
         For a As Integer = 1 To DataGridView1.ColumnCount - 1
             For b As Integer = 2 To DataGridView1.Rows.Count - 1
                 DataGridView1.Item(a, b).Style.BackColor = Color.White
             Next
         Next
 
-        ' === 1. Detect Clashes and highlight ===
+        ' Detect Clashes and highlight
         For col As Integer = 1 To DataGridView1.ColumnCount - 1
             ' Tracking is per column, which means per day and slot. The first row seen for each
             ' name is remembered, and a later hit paints both cells red.
@@ -500,7 +498,7 @@ SkipReplaceTeacherBlock:
             Next
         Next
 
-        ' === 2. Detect Missing Teachers and Orphaned Entries ===
+        ' Detect Missing Teachers and Orphaned Entries
         For col As Integer = 1 To DataGridView1.ColumnCount - 1
             Dim headerText = DataGridView1.Item(col, 1).Value?.ToString()
             ' Unlike pass 1, columns whose slot contains " N " are skipped here.
@@ -569,7 +567,7 @@ SkipReplaceTeacherBlock:
             Next
         Next
 
-        ' === Finalize and show results ===
+        ' Finalize and show results
         waitForm.Close()
         Me.Cursor = Cursors.Default
         Maittools.Hide()
@@ -633,7 +631,7 @@ SkipReplaceTeacherBlock:
 
     End Sub
 
-    Private Sub GlobaRoomReplce(sender As Object, e As EventArgs) Handles GlobaRoomReplceToolStripMenuItem.Click
+    Private Sub GlobalRoomReplace(sender As Object, e As EventArgs) Handles GlobaRoomReplceToolStripMenuItem.Click
         numIndex = 2  ' Room replace
         DataGridView1.ClearSelection()
 
@@ -684,7 +682,7 @@ SkipReplaceTeacherBlock:
 
     End Sub
 
-    Private Sub SingleTeaherReplace(sender As Object, e As EventArgs) Handles ChangeTeacherToolStripMenuItem.Click
+    Private Sub SingleTeacherReplace(sender As Object, e As EventArgs) Handles ChangeTeacherToolStripMenuItem.Click
         numIndex = 5    ' Single teacher replacement
 
         Myclear()
@@ -728,7 +726,7 @@ SkipReplaceTeacherBlock:
     ''' between 90 and their minimum width, and all others take My.Settings.colwid.
     ''' </summary>
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
-        If Button9.Text = st1 Then
+        If Button9.Text = expandText Then
             For Each column As DataGridViewColumn In Me.DataGridView1.Columns
                 If column.Index > 1 Then
                     If DataGridView1.Item(column.Index, 1).Value IsNot Nothing Then
@@ -740,8 +738,8 @@ SkipReplaceTeacherBlock:
                     End If
                 End If
             Next
-            Button9.Text = st2
-        ElseIf Button9.Text = st2 Then
+            Button9.Text = collapseText
+        ElseIf Button9.Text = collapseText Then
             For Each column As DataGridViewColumn In Me.DataGridView1.Columns
                 If column.Index > 1 Then
                     If DataGridView1.Item(column.Index, 1).Value IsNot Nothing Then
@@ -753,7 +751,7 @@ SkipReplaceTeacherBlock:
                     End If
                 End If
             Next
-            Button9.Text = st1
+            Button9.Text = expandText
         End If
     End Sub
 End Class
