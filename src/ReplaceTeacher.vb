@@ -8,35 +8,32 @@ Public Class ReplaceTeacher
     Private Sub ReplaceTeacher_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 
-        Dim concontent = Maintt.cellcon
-
-
         ' A null, DBNull or blank cell leaves Label4 at "_", which later blocks the replacement.
-        If concontent IsNot Nothing AndAlso Not TypeOf CObj(concontent) Is DBNull AndAlso concontent.ToString().Trim().Length <> 0 Then
-            Dim strconcont As String = Convert.ToString(concontent)
+        If Maintt.cellcon IsNot Nothing AndAlso Not TypeOf CObj(Maintt.cellcon) Is DBNull AndAlso Maintt.cellcon.ToString().Trim().Length <> 0 Then
+            Dim cellText As String = Maintt.cellcon
             ' Contents starting with "*" are skipped, so Label4 also stays "_".
-            If Not strconcont.StartsWith("*") Then
+            If Not cellText.StartsWith("*") Then
                 If FileAction.numIndex = 5 Then
                     If Maintt.DataGridView1.SelectedCells.Count > 0 Then
                         ' Modes 5 and 4 take the third space-separated token and modes 3 and 2 the
                         ' second; "A B C" gives "C" here. Fewer tokens throws, and double spaces
                         ' produce empty tokens.
-                        strconcont = strconcont.Split(" "c)(2)
-                        Label4.Text = strconcont.Trim
+                        cellText = cellText.Split(" "c)(2)
+                        Label4.Text = cellText.Trim
                     End If
                 End If
 
                 If FileAction.numIndex = 3 Then
                     If Maintt.DataGridView1.SelectedCells.Count > 0 Then
-                        strconcont = strconcont.Split(" "c)(1)
-                        Label4.Text = strconcont.Trim
+                        cellText = cellText.Split(" "c)(1)
+                        Label4.Text = cellText.Trim
                     End If
                 End If
 
                 If FileAction.numIndex = 4 Then
                     If Maintt.DataGridView1.SelectedCells.Count > 0 Then
-                        strconcont = strconcont.Split(" "c)(2)
-                        Label4.Text = strconcont.Trim
+                        cellText = cellText.Split(" "c)(2)
+                        Label4.Text = cellText.Trim
                         Dim colindex As Integer = Maintt.DataGridView1.SelectedCells(0).ColumnIndex
                         Dim rowindex As Integer = Maintt.DataGridView1.SelectedCells(0).RowIndex
                         ' The LightGreen mark is what Check and the mode 2 and 4 replacement look
@@ -48,9 +45,9 @@ Public Class ReplaceTeacher
                 If FileAction.numIndex = 2 Then
                     If Maintt.DataGridView1.SelectedCells.Count > 0 Then
 
-                        strconcont = strconcont.Split(" "c)(1)
+                        cellText = cellText.Split(" "c)(1)
 
-                        Label4.Text = strconcont.Trim
+                        Label4.Text = cellText.Trim
 
                         Dim colindex As Integer = Maintt.DataGridView1.SelectedCells(0).ColumnIndex
                         Dim rowindex As Integer = Maintt.DataGridView1.SelectedCells(0).RowIndex
@@ -70,8 +67,8 @@ Public Class ReplaceTeacher
 
         for_teaxcherReplace.specCounter = 0
 
-        Dim toleft As String = ""
-        Dim toright As String = ""
+        Dim greenMark As String = ""
+        Dim blueMark As String = ""
 
         Dim lastRow As Integer = Maintt.DataGridView1.RowCount - 1
         Dim lastCol As Integer = Maintt.DataGridView1.ColumnCount() - 1
@@ -82,17 +79,17 @@ Public Class ReplaceTeacher
         If FileAction.numIndex = 4 Or FileAction.numIndex = 5 Or FileAction.numIndex = 2 Or FileAction.numIndex = 3 Then
             ' Column 0 and rows 0 and 1 are never scanned, here or in the replacement loops.
             For j = 1 To lastCol
-                toleft = ""
-                toright = ""
+                greenMark = ""
+                blueMark = ""
                 For i = 2 To lastRow
-                    If Maintt.DataGridView1.Rows(i).Cells(j).Style.BackColor = Color.LightGreen Then toleft = "1"
-                    If Maintt.DataGridView1.Rows(i).Cells(j).Style.BackColor = Color.CornflowerBlue Then toright = "2"
+                    If Maintt.DataGridView1.Rows(i).Cells(j).Style.BackColor = Color.LightGreen Then greenMark = "1"
+                    If Maintt.DataGridView1.Rows(i).Cells(j).Style.BackColor = Color.CornflowerBlue Then blueMark = "2"
                 Next
                 ' A column clashes only when it holds both a LightGreen and a CornflowerBlue cell,
                 ' giving "1" & "2".
-                If toleft & toright = "12" Then
+                If greenMark & blueMark = "12" Then
                     MsgBox("Can't replace because clash detected!", MsgBoxStyle.Critical)
-                    toleft = "" : toright = ""
+                    greenMark = "" : blueMark = ""
                     Label5.Text = "_"
                     controlstring = "0"
                     for_teaxcherReplace.specCounter = 2
@@ -111,16 +108,16 @@ Public Class ReplaceTeacher
     Private Sub ReplaceMent_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim lastRow As Integer = Maintt.DataGridView1.RowCount - 1
         Dim lastCol As Integer = Maintt.DataGridView1.ColumnCount() - 1
-        Dim what As String = Label4.Text
-        Dim therewith As String = Label5.Text
+        Dim oldCode As String = Label4.Text
+        Dim newCode As String = Label5.Text
         ' The code as a whole word: after a space, before a space, "|" or the end (LA, not LA in LAB).
-        Dim wholeCode As String = " " & System.Text.RegularExpressions.Regex.Escape(what) & "(?=[ |]|$)"
+        Dim wholeCode As String = " " & System.Text.RegularExpressions.Regex.Escape(oldCode) & "(?=[ |]|$)"
         Dim i As Integer = 0
         Dim j As Integer = 0
 
         ' Either label still at "_" or no passed check cancels the replacement and resets the grid
         ' colours.
-        If what = "_" Or therewith = "_" Or controlstring = "0" Then
+        If oldCode = "_" Or newCode = "_" Or controlstring = "0" Then
             MsgBox("Replacement could not be made" & vbCrLf & "because of clash or missing information", MsgBoxStyle.Critical)
             Label4.Text = "_" : Label5.Text = "_"
             ColorAction.ChangeMainttSafe("all")
@@ -130,7 +127,7 @@ Public Class ReplaceTeacher
         If FileAction.numIndex = 3 Or FileAction.numIndex = 5 Then
             ' Only the whole code is replaced, and every such occurrence in the cell changes: room LAB
             ' stays for teacher LA.
-            Maintt.DataGridView1.Rows(fileaction2.int3).Cells(fileaction2.int1).Value = System.Text.RegularExpressions.Regex.Replace(Maintt.DataGridView1.Rows(fileaction2.int3).Cells(fileaction2.int1).Value.ToString, wholeCode, " " & therewith)
+            Maintt.DataGridView1.Rows(fileaction2.int3).Cells(fileaction2.int1).Value = System.Text.RegularExpressions.Regex.Replace(Maintt.DataGridView1.Rows(fileaction2.int3).Cells(fileaction2.int1).Value.ToString, wholeCode, " " & newCode)
         End If
 
         If FileAction.numIndex = 2 Or FileAction.numIndex = 4 Then
@@ -138,7 +135,7 @@ Public Class ReplaceTeacher
             For j = 1 To lastCol
                 For i = 2 To lastRow
                     If Maintt.DataGridView1.Rows(i).Cells(j).Style.BackColor = Color.LightGreen Then
-                        Maintt.DataGridView1.Rows(i).Cells(j).Value = System.Text.RegularExpressions.Regex.Replace(Maintt.DataGridView1.Rows(i).Cells(j).Value.ToString, wholeCode, " " & therewith)
+                        Maintt.DataGridView1.Rows(i).Cells(j).Value = System.Text.RegularExpressions.Regex.Replace(Maintt.DataGridView1.Rows(i).Cells(j).Value.ToString, wholeCode, " " & newCode)
                     End If
                 Next
             Next
@@ -153,8 +150,8 @@ Public Class ReplaceTeacher
                 ' An empty cell converts to Nothing and is skipped by the next test.
                 Dim cellValue As String = Maintt.DataGridView1.Item(currentCol, i).Value
                 If Not String.IsNullOrWhiteSpace(cellValue) Then
-                    If cellValue.Contains(" " & what) Then
-                        Maintt.DataGridView1.Item(currentCol, i).Value = System.Text.RegularExpressions.Regex.Replace(cellValue, wholeCode, " " & therewith)
+                    If cellValue.Contains(" " & oldCode) Then
+                        Maintt.DataGridView1.Item(currentCol, i).Value = System.Text.RegularExpressions.Regex.Replace(cellValue, wholeCode, " " & newCode)
                     End If
                 End If
             Next
