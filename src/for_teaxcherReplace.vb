@@ -4,12 +4,12 @@ Public Class for_teaxcherReplace
     Private teachertoReplace As String = ""
     Private roomtoreplace As String = ""
     Private replacer As String = ""
-    Private selstring As String = ""
-    Private selstr() As String = Nothing
-    Private sel As String = ""
+    Private selectedLine As String = ""
+    Private lineParts() As String = Nothing
+    Private roomCode As String = ""
 #Region " Form "
     Private Sub For_teaxcherReplace_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim btn As Integer = FileAction.numIndex
+        Dim mode As Integer = FileAction.numIndex
         ' Sits 20 pixels left of Maittools, with the same top and height.
         Me.Left = Maittools.Left - Me.Width - 20
         Me.Top = Maittools.Top
@@ -17,7 +17,7 @@ Public Class for_teaxcherReplace
         ListBox1.Width = 50
         Me.Width = ListBox1.Width + 10
         ' The list is filled only when empty. Modes 1 to 3 use a different fill and a wider list.
-        Select Case btn
+        Select Case mode
             Case 0, 4, 5
                 If ListBox1.Items.Count = 0 Then
                     Myfileaction(118)
@@ -41,9 +41,9 @@ Public Class for_teaxcherReplace
         Else
             specCounter = 2
         End If
-        Dim btn As Integer = FileAction.numIndex
-        If ReplaceTeacher.Visible And (btn = 4 Or btn = 5) Then
-            If specCounter = 0 And btn = 4 Then
+        Dim mode As Integer = FileAction.numIndex
+        If ReplaceTeacher.Visible And (mode = 4 Or mode = 5) Then
+            If specCounter = 0 And mode = 4 Then
                 ChangeMainttSafe("all")
             End If
             ' From here 1 means the item to replace (Label4) and above 1 means the replacement
@@ -54,57 +54,57 @@ Public Class for_teaxcherReplace
                 If specCounter = 1 Then
                     teachertoReplace = Trim(ListBox1.SelectedItem)
                     ReplaceTeacher.Label4.Text = teachertoReplace
-                    Dim nostring = Trim(ListBox1.SelectedItem)
-                    If btn = 4 Then
-                        HighlTeacherorRoom(nostring)
-                    ElseIf btn = 5 Then
-                        HighlSingleTeacherorRoom(nostring)
+                    Dim selectedCode = Trim(ListBox1.SelectedItem)
+                    If mode = 4 Then
+                        HighlTeacherorRoom(selectedCode)
+                    ElseIf mode = 5 Then
+                        HighlSingleTeacherorRoom(selectedCode)
                     End If
                 ElseIf specCounter > 1 Then
                     teachertoReplace = Trim(ListBox1.SelectedItem)
                     ReplaceTeacher.Label5.Text = teachertoReplace
                     specCounter = 1
-                    Dim nostring = Trim(ListBox1.SelectedItem)
-                    If btn = 4 Then
-                        HighlTeacherorRoom1(nostring)
-                    ElseIf btn = 5 Then
-                        HighlsingleTeacherorRoom1(nostring)
+                    Dim selectedCode = Trim(ListBox1.SelectedItem)
+                    If mode = 4 Then
+                        HighlTeacherorRoom1(selectedCode)
+                    ElseIf mode = 5 Then
+                        HighlsingleTeacherorRoom1(selectedCode)
                     End If
                 End If
             End If
         End If
-        If ReplaceTeacher.Visible And (btn = 2 Or btn = 3) Then
+        If ReplaceTeacher.Visible And (mode = 2 Or mode = 3) Then
             If specCounter = 0 Then
                 ChangeMainttSafe("all")
             End If
             specCounter += 1
             If Len(Trim(ListBox1.SelectedItem)) > 0 Then
                 If specCounter = 1 Then
-                    selstring = Trim(ListBox1.SelectedItem)
+                    selectedLine = Trim(ListBox1.SelectedItem)
                     ' Only the text before the first comma is used, and an entry with no comma is
                     ' taken whole.
-                    selstr = selstring.Split(",")
-                    sel = selstr(0)
+                    lineParts = selectedLine.Split(",")
+                    roomCode = lineParts(0)
                 End If
                 If specCounter = 1 Then
-                    roomtoreplace = Trim(sel)
+                    roomtoreplace = Trim(roomCode)
                     ReplaceTeacher.Label4.Text = roomtoreplace
-                    If btn = 2 Then
+                    If mode = 2 Then
                         HighlTeacherorRoom(roomtoreplace)
-                    ElseIf btn = 3 Then
+                    ElseIf mode = 3 Then
                         HighlSingleTeacherorRoom(roomtoreplace)
                     End If
                 ElseIf specCounter > 1 Then
                     ChangeMainttSafe("onlyblue")
                     replacer = Trim(ListBox1.SelectedItem)
-                    selstr = replacer.Split(",")
-                    sel = selstr(0)
-                    ReplaceTeacher.Label5.Text = sel
+                    lineParts = replacer.Split(",")
+                    roomCode = lineParts(0)
+                    ReplaceTeacher.Label5.Text = roomCode
                     specCounter = 1
-                    If btn = 2 Then
-                        HighlTeacherorRoom1(sel)
-                    ElseIf btn = 3 Then
-                        HighlsingleTeacherorRoom1(sel)
+                    If mode = 2 Then
+                        HighlTeacherorRoom1(roomCode)
+                    ElseIf mode = 3 Then
+                        HighlsingleTeacherorRoom1(roomCode)
                     End If
                 End If
             End If
@@ -127,9 +127,9 @@ Public Class for_teaxcherReplace
         If Len(Trim(ListBox1.SelectedItem)) > 0 Then
             If FileAction.numIndex = 0 Or FileAction.numIndex = 1 Then
                 teachertoReplace = Trim(ListBox1.SelectedItem)
-                Dim nostring = Trim(ListBox1.SelectedItem)
+                Dim selectedCode = Trim(ListBox1.SelectedItem)
                 ChangeMainttSafe("nogreen")
-                HighlTeacherorRoom(nostring)
+                HighlTeacherorRoom(selectedCode)
             End If
         End If
     End Sub
