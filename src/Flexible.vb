@@ -34,8 +34,6 @@ Public Class Flexible
         Myfileaction(115)
         'List of rooms
         Myfileaction(114)
-        Dim SPT As Int64, spr As Int64
-        SPT = Button1.Height
         ' The list boxes fill the form and leave Button1.Height + 45 at the bottom for the
         ' buttons. For example a form Height of 500 with 27-pixel buttons gives lists 428 high.
         ListBox1.Width = Me.Width - 15
@@ -94,8 +92,6 @@ Public Class Flexible
     End Sub
 
     Private Sub TeacherTimeslotsAllotted()
-        Dim rowCount = 0
-        rowCount = Maintt.DataGridView1.RowCount
         counter = 0
         For i = 1 To Maintt.DataGridView1.ColumnCount - 1
             For j = 2 To Maintt.DataGridView1.RowCount - 1
@@ -220,10 +216,9 @@ Public Class Flexible
                 For j = 1 To TformTT.DataGridView1.RowCount - 1
                     Dim cellValue As String = TformTT.DataGridView1(i, j).Value
                     If cellValue IsNot Nothing Then
-                        Dim cellValueString As String = cellValue.ToString()
                         ' Only whole cells that start with "T(" and contain no "R(" are blanked.
                         ' Mixed cells are left for the word filter in ListBox1_Click.
-                        If cellValueString.StartsWith("T(") AndAlso Not cellValueString.Contains("R(") Then
+                        If cellValue.StartsWith("T(") AndAlso Not cellValue.Contains("R(") Then
                             TformTT.DataGridView1(i, j).Value = ""
                         End If
                     End If
