@@ -15,7 +15,7 @@ Public Class Swapdays
         Dim day1 As String = Label5.Text.Trim()
         Dim day2 As String = Label6.Text.Trim()
 
-        If Trim(day1) = "" OrElse Trim(day2) = "" Then
+        If day1 = "" OrElse day2 = "" Then
             MessageBox.Show("Input incomplete!")
             Maittools.Show()
             Me.Close()
@@ -55,7 +55,7 @@ Public Class Swapdays
         End If
 
         ' Calculate the difference (positive = move right, negative = move left)
-        Dim L As Integer = targetColIndex - sourceColIndex
+        Dim offset As Integer = targetColIndex - sourceColIndex
 
         ' Swap every column of the source day with the column at the same offset
         For col As Integer = 0 To Maintt.DataGridView1.ColumnCount - 1
@@ -67,7 +67,7 @@ Public Class Swapdays
             ' Check if this is a source day column
             If cellValue = day1 Then
                 ' Calculate target column index
-                Dim targetCol As Integer = col + L
+                Dim targetCol As Integer = col + offset
 
                 ' Make sure target column is within bounds
                 If targetCol >= Maintt.DataGridView1.ColumnCount Then
@@ -77,22 +77,22 @@ Public Class Swapdays
 
                 ' Move all data in this column
                 For r As Integer = 2 To Maintt.DataGridView1.RowCount - 1
-                    Dim temp1 As String = ""
-                    Dim temp2 As String = ""
+                    Dim sourceValue As String = ""
+                    Dim targetValue As String = ""
 
                     ' Read source cell value
                     If Maintt.DataGridView1.Rows(r).Cells(col).Value IsNot Nothing Then
-                        temp1 = Maintt.DataGridView1.Rows(r).Cells(col).Value.ToString()
+                        sourceValue = Maintt.DataGridView1.Rows(r).Cells(col).Value.ToString()
                     End If
 
                     ' Read target cell value
                     If Maintt.DataGridView1.Rows(r).Cells(targetCol).Value IsNot Nothing Then
-                        temp2 = Maintt.DataGridView1.Rows(r).Cells(targetCol).Value.ToString()
+                        targetValue = Maintt.DataGridView1.Rows(r).Cells(targetCol).Value.ToString()
                     End If
 
                     ' Swap the values at the same row
-                    Maintt.DataGridView1.Rows(r).Cells(col).Value = temp2
-                    Maintt.DataGridView1.Rows(r).Cells(targetCol).Value = temp1
+                    Maintt.DataGridView1.Rows(r).Cells(col).Value = targetValue
+                    Maintt.DataGridView1.Rows(r).Cells(targetCol).Value = sourceValue
                 Next
             End If
         Next
