@@ -123,7 +123,7 @@ Public Class TTblocktabler
             TformTT.Label3.Text = Label6.Text
             Dim assembledText As String = Trim(Label6.Text) : TformTT.Label3.Text = Label6.Text
             Dim wholeline() As String = assembledText.Split("|")
-            Dim m, n As Integer
+            Dim m As Integer
             For m = 1 To wholeline.Length - 2
                 wholeline(m) = Trim(wholeline(m))
                 Dim temp() As String = wholeline(m).Split(" ")
