@@ -215,7 +215,7 @@ Module ColorAction
     End Sub
 
 
-    Friend Sub ChowMaintt()
+    Friend Sub ShowMaintt()
         Maintt.Show()
         Maintt.Button1.Hide()
         Maintt.Button2.Hide()

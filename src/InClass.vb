@@ -37,7 +37,7 @@ Public Class InClass
         If Not RoleAllowed(2) Then Exit Sub
         TextBox2.Text = ""
         timetableselected = "Current"
-        ChowMaintt()
+        ShowMaintt()
         Me.Hide()
     End Sub
 

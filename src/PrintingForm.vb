@@ -44,7 +44,7 @@ Public Class PrintingForm
         Else
             If generalflag = 21 Then
                 dailyorgCoice.Show()
-                ChowMaintt()
+                ShowMaintt()
             End If
         End If
         ' Cleared after the branch above so the next opening of this menu starts with no caller

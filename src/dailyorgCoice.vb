@@ -35,7 +35,7 @@ Public Class dailyorgCoice
 
     Private Sub Print_Click(sender As Object, e As EventArgs) Handles Button4.Click
         timetableselected = "Current"
-        ChowMaintt()
+        ShowMaintt()
         ' generalflag is set to 21 before PrintingForm is shown, and this menu is only hidden, not
         ' closed.
         generalflag = 21
