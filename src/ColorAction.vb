@@ -229,7 +229,7 @@ Module ColorAction
 
     Friend Sub Myclear()
         ChangeMainttSafe("all")
-        for_teaxcherReplace.Close()
+        for_teacherReplace.Close()
         ReplaceTeacher.Close()
 
     End Sub

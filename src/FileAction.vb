@@ -997,9 +997,9 @@ Module FileAction
                 If Not My.Computer.FileSystem.FileExists(mypath & "\" & constfoldername & "\" & "Globals\" & "Rooms.txt") Then Exit Sub
                 Dim roomsLines As String() = File.ReadAllLines(mypath & "\" & constfoldername & "\" & "Globals\" & "Rooms.txt")
                 ' Each target list is filled only while its form is visible.
-                If for_teaxcherReplace.Visible Then
+                If for_teacherReplace.Visible Then
                     For Each room As String In roomsLines
-                        for_teaxcherReplace.ListBox1.Items.Add(room)
+                        for_teacherReplace.ListBox1.Items.Add(room)
                     Next
                 End If
                 If Flexible.Visible Then
@@ -1066,7 +1066,7 @@ Module FileAction
                     ' wanted.
                     TStaff.ListBox4.Items.Clear()
                     Flexible.ListBox1.Items.Clear()
-                    for_teaxcherReplace.ListBox1.Items.Clear()
+                    for_teacherReplace.ListBox1.Items.Clear()
                     PrintingOptions.ListBox1.Items.Clear()
                     For Each line As String In lines
                         Dim parts As String() = line.Split(","c)
@@ -1086,7 +1086,7 @@ Module FileAction
 
                             End If
 
-                            If for_teaxcherReplace.Visible Then for_teaxcherReplace.ListBox1.Items.Add(parts(2))
+                            If for_teacherReplace.Visible Then for_teacherReplace.ListBox1.Items.Add(parts(2))
                             If PrintingOptions.Visible Then
                                 ' Teacher entries carry a leading space, so a teacher code equal
                                 ' to a form name still gets its own entry.

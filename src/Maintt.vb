@@ -389,10 +389,10 @@ SkipReplaceTeacherBlock:
         ' Set here as the replace items do: Mono raises the menu's ItemClicked after this Click.
         numIndex = 0
         ChangeMainttSafe("all")
-        If for_teaxcherReplace.Visible Then
-            for_teaxcherReplace.Close()
+        If for_teacherReplace.Visible Then
+            for_teacherReplace.Close()
         End If
-        for_teaxcherReplace.Show()
+        for_teacherReplace.Show()
         DataGridView1.ClearSelection()
 
     End Sub
@@ -400,10 +400,10 @@ SkipReplaceTeacherBlock:
     Private Sub LoadRoomsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LoadRoomsToolStripMenuItem.Click
         numIndex = 1
         ChangeMainttSafe("all")
-        If for_teaxcherReplace.Visible Then
-            for_teaxcherReplace.Close()
+        If for_teacherReplace.Visible Then
+            for_teacherReplace.Close()
         End If
-        for_teaxcherReplace.Show()
+        for_teacherReplace.Show()
         DataGridView1.ClearSelection()
     End Sub
 
@@ -638,8 +638,8 @@ SkipReplaceTeacherBlock:
         ReplaceTeacher.Show()
         ' Closing the default instance makes the next access create a fresh one, so the list is
         ' rebuilt for the current mode.
-        for_teaxcherReplace.Close()
-        for_teaxcherReplace.Show()
+        for_teacherReplace.Close()
+        for_teacherReplace.Show()
         ' This must follow Show, so positions are applied to the shown instance.
         Techmove()
 
@@ -659,7 +659,7 @@ SkipReplaceTeacherBlock:
         ' This reads the current cell at the time the menu is used, while cellcon holds the value
         ' from the last left click.
         If Len(Trim(DataGridView1.CurrentCell.Value)) > 0 Then
-            for_teaxcherReplace.Show()
+            for_teacherReplace.Show()
             ReplaceTeacher.Show()
 
         Else
@@ -676,8 +676,8 @@ SkipReplaceTeacherBlock:
         ' Global teacher replacement
         DataGridView1.ClearSelection()
         ReplaceTeacher.Show()
-        for_teaxcherReplace.Close()
-        for_teaxcherReplace.Show()
+        for_teacherReplace.Close()
+        for_teacherReplace.Show()
         Techmove()
 
     End Sub
@@ -693,7 +693,7 @@ SkipReplaceTeacherBlock:
             Exit Sub
         End If
         If Len(Trim(DataGridView1.CurrentCell.Value)) > 0 Then 'teachercode
-            for_teaxcherReplace.Show()
+            for_teacherReplace.Show()
             ReplaceTeacher.Show()
         Else
             MsgBox("Selected cell is empty, please select a cell with a teacher to replace")
@@ -705,9 +705,9 @@ SkipReplaceTeacherBlock:
     Private Sub Techmove()
         ' Places the list beside ReplaceTeacher on its left, overlapping it by 20 px, with the
         ' same top and height.
-        for_teaxcherReplace.Left = ReplaceTeacher.Left - for_teaxcherReplace.Width + 20
-        for_teaxcherReplace.Top = ReplaceTeacher.Top
-        for_teaxcherReplace.Height = ReplaceTeacher.Height
+        for_teacherReplace.Left = ReplaceTeacher.Left - for_teacherReplace.Width + 20
+        for_teacherReplace.Top = ReplaceTeacher.Top
+        for_teacherReplace.Height = ReplaceTeacher.Height
     End Sub
 
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click

@@ -5,7 +5,7 @@
 Public Class Maittools
 
     Private Sub Maittools_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Near the right edge and below the top, so for_teaxcherReplace (left of it) and
+        ' Near the right edge and below the top, so for_teacherReplace (left of it) and
         ' pleaseWait (above it) have room.
         Left = Screen.PrimaryScreen.WorkingArea.Right - Width - 10
         Top = 150

@@ -65,7 +65,7 @@ Public Class ReplaceTeacher
 
     Private Sub Check_Click(sender As Object, e As EventArgs) Handles Button2.Click
 
-        for_teaxcherReplace.specCounter = 0
+        for_teacherReplace.specCounter = 0
 
         Dim greenMark As String = ""
         Dim blueMark As String = ""
@@ -92,7 +92,7 @@ Public Class ReplaceTeacher
                     greenMark = "" : blueMark = ""
                     Label5.Text = "_"
                     controlstring = "0"
-                    for_teaxcherReplace.specCounter = 2
+                    for_teacherReplace.specCounter = 2
                     ColorAction.ChangeMainttSafe("exceptblue")
                     Exit Sub
                 End If
@@ -160,8 +160,8 @@ Public Class ReplaceTeacher
         Label4.Text = "_"
         Label5.Text = "_"
         ColorAction.ChangeMainttSafe("all")
-        for_teaxcherReplace.ListBox1.ClearSelected()
-        for_teaxcherReplace.Close()
+        for_teacherReplace.ListBox1.ClearSelected()
+        for_teacherReplace.Close()
         fileaction2.Myfileaction2(5)
         Close()
         Maintt.DataGridView1.ClearSelection()
@@ -175,7 +175,7 @@ Public Class ReplaceTeacher
         ' nothing.
         FileAction.numIndex = 100
         ColorAction.ChangeMainttSafe("all")
-        for_teaxcherReplace.ListBox1.ClearSelected()
+        for_teacherReplace.ListBox1.ClearSelected()
     End Sub
 
 #Region "Moving the window on the form"
@@ -204,7 +204,7 @@ Public Class ReplaceTeacher
 #End Region
 
     Private Sub Exit_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        for_teaxcherReplace.Close()
+        for_teacherReplace.Close()
         Starselect.Close()
         ColorAction.ChangeMainttSafe("all")
         ' Blanking cellcon makes the next Load leave Label4 at "_".

@@ -1,4 +1,4 @@
-Public Class for_teaxcherReplace
+Public Class for_teacherReplace
     Friend controlstring As String = "0"
     Friend specCounter As Integer = 0
     Private teachertoReplace As String = ""
@@ -8,7 +8,7 @@ Public Class for_teaxcherReplace
     Private lineParts() As String = Nothing
     Private roomCode As String = ""
 #Region " Form "
-    Private Sub For_teaxcherReplace_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub For_teacherReplace_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim mode As Integer = FileAction.numIndex
         ' Sits 20 pixels left of Maittools, with the same top and height.
         Me.Left = Maittools.Left - Me.Width - 20
@@ -142,18 +142,18 @@ Public Class for_teaxcherReplace
     ''' The form has no border, so it is moved by hand. The cursor offset keeps the grab point under
     ''' the pointer.
     ''' </summary>
-    Private Sub For_teaxcherReplace_MouseDown(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub For_teacherReplace_MouseDown(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown
         drag = True
         mousex = Windows.Forms.Cursor.Position.X - Me.Left
         mousey = Windows.Forms.Cursor.Position.Y - Me.Top
     End Sub
-    Private Sub For_teaxcherReplace_MouseMove(sender As Object, e As MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub For_teacherReplace_MouseMove(sender As Object, e As MouseEventArgs) Handles MyBase.MouseMove
         If drag Then
             Me.Top = Windows.Forms.Cursor.Position.Y - mousey
             Me.Left = Windows.Forms.Cursor.Position.X - mousex
         End If
     End Sub
-    Private Sub For_teaxcherReplace_MouseUp(sender As Object, e As MouseEventArgs) Handles MyBase.MouseUp
+    Private Sub For_teacherReplace_MouseUp(sender As Object, e As MouseEventArgs) Handles MyBase.MouseUp
         drag = False
     End Sub
 #End Region

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class for_teaxcherReplace
+Partial Class for_teacherReplace
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -39,7 +39,7 @@ Partial Class for_teaxcherReplace
         Me.ListBox1.Sorted = True
         Me.ListBox1.TabIndex = 0
         '
-        'for_teaxcherReplace
+        'for_teacherReplace
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
@@ -49,7 +49,7 @@ Partial Class for_teaxcherReplace
         Me.ControlBox = False
         Me.Controls.Add(Me.ListBox1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.Name = "for_teaxcherReplace"
+        Me.Name = "for_teacherReplace"
         Me.Text = "for_teaxcherReplace"
         Me.TopMost = True
         Me.ResumeLayout(False)
