@@ -27,9 +27,8 @@ Public Class PrintingForm
         ' Built once when the form loads, so it keeps the timetableselected value and short date
         ' from that moment for every job printed from this form.
         stHeaderprint = My.Settings.SchoolName & " : " & timetableselected & " : TimeTabler :  " & Now.ToString("d")
-        Dim Wording As String = "Teacher Allotment"
         ' Replaces the designer caption, which ends in a carriage return and line feed.
-        Button18.Text = Wording
+        Button18.Text = "Teacher Allotment"
         ' Mono's print preview leaves its Print button without an action: PrintFromPreview sends the
         ' document to the printer, and EndPrint then closes the preview.
         PrintFromPreview(PrintPreviewDialog1, PrintDocument1)
@@ -381,28 +380,24 @@ Public Class PrintingForm
             i = 0
         End If
         If printNum = 2 Then
-            printNum = 2
             PageNumber = 1
             lineNum = 0
             yPos = 0
             i = 0
         End If
         If printNum = 3 Then
-            printNum = 3
             PageNumber = 1
             lineNum = 0
             yPos = 0
             i = 0
         End If
         If printNum = 4 Then
-            printNum = 4
             PageNumber = 1
             lineNum = 0
             yPos = 0
             i = 0
         End If
         If printNum = 9 Then
-            printNum = 9
             PageNumber = 1
             lineNum = 0
             listcounter2 = 0
@@ -441,7 +436,6 @@ Public Class PrintingForm
         Dim marginRight As Single = area.Right - 20
         Dim marginTop As Single = area.Top + 60
         Dim marginBottom As Single = area.Bottom - 30
-        Dim printableWidth As Single = marginRight - marginLeft
         Dim printableHeight As Single = marginBottom - marginTop
 
         ' Drawn before the page content, so the content is printed on top of the light gray text.
@@ -846,7 +840,6 @@ Public Class PrintingForm
             Dim position As Int32 = 0
             Dim text2 As String = ""
             Dim CurrentFont As Font = New System.Drawing.Font("Courier New", 12, GraphicsUnit.Point)
-            Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
             lPP = e.MarginBounds.Height / CurrentFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, CurrentFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, CurrentFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
@@ -856,8 +849,6 @@ Public Class PrintingForm
                 ' listcounter2 is shared with the room list and the wrapped list. Finishing the
                 ' list resets it to 0 so the next job starts at the first entry.
                 text2 = printListstaff.Item(listcounter2).ToString
-                Dim size As SizeF
-                size = e.Graphics.MeasureString(text2, printFont)
                 position = marginTop + 20 + (staffLine * CurrentFont.GetHeight(100))
                 e.Graphics.DrawString(text2, CurrentFont, Brushes.Black, marginLeft, position, New StringFormat)
                 staffLine += 1
@@ -930,7 +921,6 @@ Public Class PrintingForm
             Dim y As Int32 = 0
             Static roomLine As Integer = 0
             Dim CurrentFont As Font = New System.Drawing.Font("Courier New", 12, GraphicsUnit.Point)
-            Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
             ' Strictly less than lPP - 10, so each page holds one entry fewer than the staff list
             ' at the same line height.
             lPP = e.MarginBounds.Height / CurrentFont.GetHeight(100)
@@ -963,7 +953,6 @@ Public Class PrintingForm
         If printNum = 11 Then
             Dim x As Int32 = 0
             Static subjectLine As Integer = 0
-            Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
             lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
@@ -994,7 +983,6 @@ Public Class PrintingForm
         If (printNum = 12) Then
             Static blockLine As Integer = 0
             Dim Lineposition As Int32 = 0
-            Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
             lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
@@ -1025,7 +1013,6 @@ Public Class PrintingForm
         If (printNum = 14) Then
             Static defaultBlockLine As Integer = 0
             Dim Lineposition As Int32 = 0
-            Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
             lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
@@ -1065,7 +1052,6 @@ Public Class PrintingForm
             linesOnPage = Int((marginBottom - 80) / LineHeight) - 1
             Static changeCounter As Integer = 0
             Dim text As String = ""
-            Dim myCount As Integer = TempListC.Count
             ' A local that hides the field of the same name. It counts lines on this page only and
             ' starts at 0 on every page.
             Dim listcounter2 As Integer = 0
@@ -1106,7 +1092,6 @@ Public Class PrintingForm
         If printNum = 16 Then
             Dim y As Int32 = 0
             Static classLine As Integer = 0
-            Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
             lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
@@ -1140,8 +1125,6 @@ Public Class PrintingForm
             Dim CurrentFont As Font = New System.Drawing.Font("Courier New", 12, GraphicsUnit.Point)
             ' Own Static counter, separate from listcounter2, reset to 0 after the last page.
             Static allotCounter As Integer = 0
-            Dim size As SizeF
-            Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
             lPP = e.MarginBounds.Height / CurrentFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, CurrentFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString("Teachers allotted lesson numbers:  Page: " & PageNumber, CurrentFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
@@ -1153,7 +1136,6 @@ Public Class PrintingForm
             If (printListstaff.Count = 0) Then Exit Sub
             While allotLine <= lPP - 10
                 text = printListstaff.Item(allotCounter).ToString
-                size = e.Graphics.MeasureString(text, CurrentFont)
                 x = marginTop + 25 + (allotLine * CurrentFont.GetHeight(100))
                 e.Graphics.DrawString(text, CurrentFont, Brushes.Black, e.MarginBounds.Left + 30, x)
                 allotLine += 1
@@ -1261,8 +1243,7 @@ Public Class PrintingForm
         Catch ex As Exception
 
 
-            Dim st As New StackTrace(True)
-            st = New StackTrace(ex, True)
+            Dim st As New StackTrace(ex, True)
             MessageBox.Show("Line: " & st.ToString, "Error")
         End Try
     End Sub
