@@ -5,12 +5,12 @@ Imports System.Drawing.Printing
 ''' reset when a job ends.
 ''' </summary>
 Public Class PrintingForm
-    Dim listcounter As Integer = 0
-    Dim listcounter2 As Integer = 0
+    Dim printListIndex As Integer = 0
+    Dim staffOrRoomIndex As Integer = 0
     ''' <summary>
-    ''' Starts at 1 because the forms list (printNum 20) reads allprintforms at listcounter3 - 1.
+    ''' Starts at 1 because the forms list (printNum 20) reads allprintforms at formNoteNumber - 1.
     ''' </summary>
-    Dim listcounter3 As Integer = 1
+    Dim formNoteNumber As Integer = 1
     Dim lPP As Integer = 0
     Dim PageNumber As Integer = 1
     Dim stHeaderprint As String = ""
@@ -18,7 +18,7 @@ Public Class PrintingForm
     Dim lineNum As Integer = 0
     Dim PrintText As String = ""
     Dim line As String = ""
-    Dim i As Integer = 0
+    Dim nextColumn As Integer = 0
     Dim yPos As Single = 0
     Private Sub PrintingForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Restores the saved "Use Print Preview" choice, which MyprinPre reads to choose between
@@ -347,7 +347,7 @@ Public Class PrintingForm
             ' preview start again at the first page.
             PageNumber = 1
             lineNum = 0
-            i = 0
+            nextColumn = 0
         End If
         If printNum = 8 Then
             yPos = 50
@@ -358,7 +358,7 @@ Public Class PrintingForm
         If printNum = 9 Then
             PageNumber = 1
             lineNum = 0
-            i = 0
+            nextColumn = 0
         End If
         If printNum = 15 Then
             ' Loads TempListC for the daily changes layout at the start of every job.
@@ -366,7 +366,7 @@ Public Class PrintingForm
         End If
         If printNum = 20 Then
             ' The forms list position starts at 1 again for every job.
-            listcounter3 = 1
+            formNoteNumber = 1
         End If
     End Sub
     Private Sub PrintDocument1_EndPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.EndPrint
@@ -377,32 +377,32 @@ Public Class PrintingForm
             PageNumber = 1
             lineNum = 0
             yPos = 0
-            i = 0
+            nextColumn = 0
         End If
         If printNum = 2 Then
             PageNumber = 1
             lineNum = 0
             yPos = 0
-            i = 0
+            nextColumn = 0
         End If
         If printNum = 3 Then
             PageNumber = 1
             lineNum = 0
             yPos = 0
-            i = 0
+            nextColumn = 0
         End If
         If printNum = 4 Then
             PageNumber = 1
             lineNum = 0
             yPos = 0
-            i = 0
+            nextColumn = 0
         End If
         If printNum = 9 Then
             PageNumber = 1
             lineNum = 0
-            listcounter2 = 0
+            staffOrRoomIndex = 0
             yPos = 0
-            i = 0
+            nextColumn = 0
         End If
         If printNum = 20 Then
             PageNumber = 1
@@ -456,7 +456,7 @@ Public Class PrintingForm
         '_________________________________________________________________________
         Static nextChar As Single = 0
         Static words() As String
-        Static NumChars As Single = -1
+        Static nextWord As Single = -1
         '============================================================================================  
         If printNum = 1 Then
             'Print the daily timetable
@@ -498,7 +498,7 @@ Public Class PrintingForm
             ' Static, so each PrintPage call continues from the page after the one drawn last. It
             ' returns to 0 only after the final page.
             Static currentPage As Integer = 0
-            For imaxPagesTall As Integer = currentPage To pages.Count - 1
+            For pageIndex As Integer = currentPage To pages.Count - 1
                 cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.RowHeadersWidth, PrintingOptions.DataGridView1.ColumnHeadersHeight)
                 ' Create New Row
                 x = x + PrintingOptions.DataGridView1.ColumnHeadersHeight
@@ -515,7 +515,7 @@ Public Class PrintingForm
                     ' stop the page.
                     Try
                         'Print header
-                        For colHeader As Integer = pages(imaxPagesTall).startCol To pages(imaxPagesTall).startCol + pages(imaxPagesTall).columns - 1
+                        For colHeader As Integer = pages(pageIndex).startCol To pages(pageIndex).startCol + pages(pageIndex).columns - 1
                             cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.Columns(colHeader).Width, PrintingOptions.DataGridView1.Rows(row).Height)
                             e.Graphics.DrawRectangle(Pens.Black, cellBox)
                             e.Graphics.DrawString(PrintingOptions.DataGridView1(colHeader, row).Value, PrintingOptions.DataGridView1.Font, Brushes.Black, cellBox, sf)
@@ -528,12 +528,12 @@ Public Class PrintingForm
                     row += 1
                 Loop
                 ' Print all subsequent columns
-                For myRow As Integer = pages(imaxPagesTall).startRow To pages(imaxPagesTall).startRow + pages(imaxPagesTall).rows - 1
+                For myRow As Integer = pages(pageIndex).startRow To pages(pageIndex).startRow + pages(pageIndex).rows - 1
                     ' Dont print the header row (we did it above)
                     If (myRow <= 1) Then
                     Else
                         y = -12 + PrintingOptions.DataGridView1.RowHeadersWidth
-                        For col As Integer = pages(imaxPagesTall).startCol To pages(imaxPagesTall).startCol + pages(imaxPagesTall).columns - 1
+                        For col As Integer = pages(pageIndex).startCol To pages(pageIndex).startCol + pages(pageIndex).columns - 1
                             cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.Columns(col).Width, PrintingOptions.DataGridView1.Rows(myRow).Height)
                             e.Graphics.DrawRectangle(Pens.Black, cellBox)
                             e.Graphics.DrawString(PrintingOptions.DataGridView1(col, myRow).Value, PrintingOptions.DataGridView1.Font, Brushes.Black, cellBox, sf)
@@ -545,8 +545,8 @@ Public Class PrintingForm
 
                 ' Only one layout page is drawn per call. The loop leaves here and is resumed on
                 ' the next call.
-                If imaxPagesTall <> pages.Count - 1 Then
-                    currentPage = imaxPagesTall + 1
+                If pageIndex <> pages.Count - 1 Then
+                    currentPage = pageIndex + 1
                     e.HasMorePages = True
 
                     PageNumber += 1
@@ -572,15 +572,15 @@ Public Class PrintingForm
             ' For example, (1000 - 40) / 15.7 gives 61, and the loop below draws lines 0 to 60.
             linesPerPage = Int((printableHeight - 40) / printFont.GetHeight(100))
             While lineNum < linesPerPage
-                If (NumChars = -1) Then
+                If (nextWord = -1) Then
                     ' Each grid column from index 1 is one entry: the value in row 1 followed by
                     ' GetTeacher for that column. Leaving here ends the job, because HasMorePages
                     ' is still false.
-                    If i > PrintingOptions.DataGridView1.Columns.Count - 1 Then Exit Sub
-                    If (i = 0) Then i = 1
-                    PrintText = PrintingOptions.DataGridView1(i, 1).Value.ToString
-                    PrintText += "   " + GetTeacher(i)
-                    i += 1
+                    If nextColumn > PrintingOptions.DataGridView1.Columns.Count - 1 Then Exit Sub
+                    If (nextColumn = 0) Then nextColumn = 1
+                    PrintText = PrintingOptions.DataGridView1(nextColumn, 1).Value.ToString
+                    PrintText += "   " + GetTeacher(nextColumn)
+                    nextColumn += 1
                     line = PrintText
                     ' Draws a separator under the previous line, but only once yPos has moved past
                     ' the start.
@@ -588,22 +588,22 @@ Public Class PrintingForm
                     If (line Is Nothing) Then Exit While
                     nextChar = marginLeft + 40
                     words = line.Split()
-                    NumChars = 0
+                    nextWord = 0
                 End If
                 ' lineNum counts output lines, so an entry that wraps uses several of them.
                 yPos = marginTop + 40 + (lineNum * printFont.GetHeight(100))
-                While (NumChars < words.Length)
+                While (nextWord < words.Length)
                     Dim oneword As String
                     Dim wordsize As SizeF
-                    oneword = (words(NumChars) + " ")
+                    oneword = (words(nextWord) + " ")
                     ' The trailing space is measured too: Mono leaves it out, running the words together.
                     wordsize = e.Graphics.MeasureString(oneword, printFont, New PointF, New StringFormat(StringFormatFlags.MeasureTrailingSpaces))
-                    ' Words that no longer fit move to the next line. NumChars keeps its value, so
+                    ' Words that no longer fit move to the next line. nextWord keeps its value, so
                     ' the same word is tried again there.
                     If wordsize.Width + nextChar <= marginRight Then
                         e.Graphics.DrawString(oneword, printFont, Brushes.Black, New Point(nextChar, yPos))
                         nextChar += wordsize.Width
-                        NumChars += 1
+                        nextWord += 1
                     Else
                         nextChar = (marginLeft + 40)
                         Exit While
@@ -611,14 +611,14 @@ Public Class PrintingForm
                 End While
                 ' The entry is finished only when every word has been drawn. After that the next
                 ' pass fetches a new column.
-                If (NumChars = words.Length) Then NumChars = -1
+                If (nextWord = words.Length) Then nextWord = -1
                 lineNum += 1
             End While
             If (Not (line Is Nothing)) Then
                 e.HasMorePages = True
                 PageNumber += 1
-                ' The next page starts again at its first line, and i and NumChars carry on from
-                ' where this page stopped.
+                ' The next page starts again at its first line, and nextColumn and nextWord carry on
+                ' from where this page stopped.
                 lineNum = 0
             Else
                 e.HasMorePages = False
@@ -633,38 +633,38 @@ Public Class PrintingForm
             e.Graphics.DrawLine(myPen, p1, p2)
             linesPerPage = Int((printableHeight - 40) / printFont.GetHeight(100))
             While lineNum < linesPerPage
-                If (NumChars = -1) Then
+                If (nextWord = -1) Then
                     ' Same wrapping scheme as the staff list, using GetRooms for each column from
                     ' index 1.
-                    If i > PrintingOptions.DataGridView1.Columns.Count - 1 Then Exit Sub
-                    If (i = 0) Then i = 1
-                    PrintText = PrintingOptions.DataGridView1(i, 1).Value.ToString
-                    PrintText += "   " + GetRooms(i)
-                    i += 1
+                    If nextColumn > PrintingOptions.DataGridView1.Columns.Count - 1 Then Exit Sub
+                    If (nextColumn = 0) Then nextColumn = 1
+                    PrintText = PrintingOptions.DataGridView1(nextColumn, 1).Value.ToString
+                    PrintText += "   " + GetRooms(nextColumn)
+                    nextColumn += 1
                     line = PrintText
                     If yPos > 30 Then e.Graphics.DrawLine(System.Drawing.Pens.Black, marginLeft + 40, ((yPos) + printFont.Height), marginRight, (yPos) + printFont.Height)
                     If (line Is Nothing) Then Exit While
                     nextChar = marginLeft + 40
                     words = line.Split()
-                    NumChars = 0
+                    nextWord = 0
                 End If
                 yPos = marginTop + 40 + (lineNum * printFont.GetHeight(100))
-                While (NumChars < words.Length)
+                While (nextWord < words.Length)
                     Dim oneword As String
                     Dim wordsize As SizeF
-                    oneword = (words(NumChars) + " ")
+                    oneword = (words(nextWord) + " ")
                     ' The trailing space is measured too: Mono leaves it out, running the words together.
                     wordsize = e.Graphics.MeasureString(oneword, printFont, New PointF, New StringFormat(StringFormatFlags.MeasureTrailingSpaces))
                     If wordsize.Width + nextChar <= marginRight Then
                         e.Graphics.DrawString(oneword, printFont, Brushes.Black, New Point(nextChar, yPos))
                         nextChar += wordsize.Width
-                        NumChars += 1
+                        nextWord += 1
                     Else
                         nextChar = (marginLeft + 40)
                         Exit While
                     End If
                 End While
-                If (NumChars = words.Length) Then NumChars = -1
+                If (nextWord = words.Length) Then nextWord = -1
                 lineNum += 1
             End While
             If (Not (line Is Nothing)) Then
@@ -687,7 +687,7 @@ Public Class PrintingForm
             Static currentPage4 As Integer = 0
             ' Same per-call resumption as the daily timetable, with its own Static counter. All
             ' rows are body rows here, with no repeated header.
-            For imaxPagesTall = currentPage4 To pages.Count - 1
+            For pageIndex = currentPage4 To pages.Count - 1
                 cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.RowHeadersWidth, PrintingOptions.DataGridView1.ColumnHeadersHeight)
                 ' Create New Row
                 x = x + PrintingOptions.DataGridView1.ColumnHeadersHeight
@@ -695,9 +695,9 @@ Public Class PrintingForm
                 x = cellRect.Bottom
                 x = cellRect.Bottom + PrintingOptions.DataGridView1.ColumnHeadersHeight - 100
                 'Print all subsequent columns
-                For myRow As Integer = pages(imaxPagesTall).startRow To pages(imaxPagesTall).startRow + pages(imaxPagesTall).rows - 1
+                For myRow As Integer = pages(pageIndex).startRow To pages(pageIndex).startRow + pages(pageIndex).rows - 1
                     y = -12 + PrintingOptions.DataGridView1.RowHeadersWidth
-                    For col As Integer = pages(imaxPagesTall).startCol To pages(imaxPagesTall).startCol + pages(imaxPagesTall).columns - 1
+                    For col As Integer = pages(pageIndex).startCol To pages(pageIndex).startCol + pages(pageIndex).columns - 1
                         cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.Columns(col).Width, PrintingOptions.DataGridView1.Rows(myRow).Height)
                         e.Graphics.DrawRectangle(Pens.Black, cellBox)
                         e.Graphics.DrawString(PrintingOptions.DataGridView1(col, myRow).Value, PrintingOptions.DataGridView1.Font, Brushes.Black, cellBox, sf2)
@@ -705,8 +705,8 @@ Public Class PrintingForm
                     Next
                     x = x + PrintingOptions.DataGridView1.Rows(myRow).Height
                 Next
-                If imaxPagesTall <> pages.Count - 1 Then
-                    currentPage4 = imaxPagesTall + 1
+                If pageIndex <> pages.Count - 1 Then
+                    currentPage4 = pageIndex + 1
                     e.HasMorePages = True
                     PageNumber += 1
                     Exit Sub
@@ -728,10 +728,10 @@ Public Class PrintingForm
             Dim x As Integer = cellRect.Y + PrintingOptions.DataGridView1.ColumnHeadersHeight
             Dim cellBox As Rectangle
             Static currentPage6 As Integer = 0
-            For imaxPagesTall = currentPage6 To pages.Count - 1
-                For myRow As Integer = pages(imaxPagesTall).startRow To pages(imaxPagesTall).startRow + pages(imaxPagesTall).rows - 1
+            For pageIndex = currentPage6 To pages.Count - 1
+                For myRow As Integer = pages(pageIndex).startRow To pages(pageIndex).startRow + pages(pageIndex).rows - 1
                     y = PrintingOptions.DataGridView1.RowHeadersWidth
-                    For col As Integer = pages(imaxPagesTall).startCol To pages(imaxPagesTall).startCol + pages(imaxPagesTall).columns - 1
+                    For col As Integer = pages(pageIndex).startCol To pages(pageIndex).startCol + pages(pageIndex).columns - 1
                         cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.Columns(col).Width, PrintingOptions.DataGridView1.Rows(myRow).Height)
                         e.Graphics.DrawRectangle(Pens.Black, cellBox)
                         Dim value As String = ""
@@ -745,8 +745,8 @@ Public Class PrintingForm
                     Next
                     x = x + PrintingOptions.DataGridView1.Rows(myRow).Height
                 Next
-                If imaxPagesTall <> pages.Count - 1 Then
-                    currentPage6 = imaxPagesTall + 1
+                If pageIndex <> pages.Count - 1 Then
+                    currentPage6 = pageIndex + 1
                     e.HasMorePages = True
                     PageNumber += 1
                     Exit Sub
@@ -769,7 +769,7 @@ Public Class PrintingForm
             Dim cellBox As Rectangle
             ' Own Static page counter, so staff paging does not disturb the other grid modes.
             Static currentPage7 As Integer = 0
-            For imaxPagesTall = currentPage7 To pages.Count - 1
+            For pageIndex = currentPage7 To pages.Count - 1
                 cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.RowHeadersWidth, PrintingOptions.DataGridView1.ColumnHeadersHeight)
                 ' Create New Row
                 x = x + PrintingOptions.DataGridView1.ColumnHeadersHeight
@@ -777,9 +777,9 @@ Public Class PrintingForm
                 x = cellRect.Bottom
                 x = cellRect.Bottom + PrintingOptions.DataGridView1.ColumnHeadersHeight - 100
                 'Print all subsequent columns
-                For myRow As Integer = pages(imaxPagesTall).startRow To pages(imaxPagesTall).startRow + pages(imaxPagesTall).rows - 1
+                For myRow As Integer = pages(pageIndex).startRow To pages(pageIndex).startRow + pages(pageIndex).rows - 1
                     y = -12 + PrintingOptions.DataGridView1.RowHeadersWidth
-                    For col As Integer = pages(imaxPagesTall).startCol To pages(imaxPagesTall).startCol + pages(imaxPagesTall).columns - 1
+                    For col As Integer = pages(pageIndex).startCol To pages(pageIndex).startCol + pages(pageIndex).columns - 1
                         cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.Columns(col).Width, PrintingOptions.DataGridView1.Rows(myRow).Height)
                         e.Graphics.DrawRectangle(Pens.Black, cellBox)
                         e.Graphics.DrawString(PrintingOptions.DataGridView1.Item(col, myRow).Value, PrintingOptions.DataGridView1.Font, Brushes.Black, cellBox, sf)
@@ -787,8 +787,8 @@ Public Class PrintingForm
                     Next
                     x = x + PrintingOptions.DataGridView1.Rows(myRow).Height
                 Next
-                If imaxPagesTall <> pages.Count - 1 Then
-                    currentPage7 = imaxPagesTall + 1
+                If pageIndex <> pages.Count - 1 Then
+                    currentPage7 = pageIndex + 1
                     e.HasMorePages = True
                     PageNumber += 1
                     Exit Sub
@@ -807,7 +807,7 @@ Public Class PrintingForm
             Dim cellBox As Rectangle
             ' Own Static page counter for room timetables.
             Static currentPage8 As Integer = 0
-            For imaxPagesTall = currentPage8 To pages.Count - 1
+            For pageIndex = currentPage8 To pages.Count - 1
                 cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.RowHeadersWidth, PrintingOptions.DataGridView1.ColumnHeadersHeight)
                 ' Create New Row
                 x = x + PrintingOptions.DataGridView1.ColumnHeadersHeight
@@ -815,9 +815,9 @@ Public Class PrintingForm
                 x = cellRect.Bottom
                 x = cellRect.Bottom + PrintingOptions.DataGridView1.ColumnHeadersHeight - 100
                 'Print all subsequent columns
-                For myRow As Integer = pages(imaxPagesTall).startRow To pages(imaxPagesTall).startRow + pages(imaxPagesTall).rows - 1
+                For myRow As Integer = pages(pageIndex).startRow To pages(pageIndex).startRow + pages(pageIndex).rows - 1
                     y = -12 + PrintingOptions.DataGridView1.RowHeadersWidth
-                    For col As Integer = pages(imaxPagesTall).startCol To pages(imaxPagesTall).startCol + pages(imaxPagesTall).columns - 1
+                    For col As Integer = pages(pageIndex).startCol To pages(pageIndex).startCol + pages(pageIndex).columns - 1
                         cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.Columns(col).Width, PrintingOptions.DataGridView1.Rows(myRow).Height)
                         e.Graphics.DrawRectangle(Pens.Black, cellBox)
                         e.Graphics.DrawString(PrintingOptions.DataGridView1.Item(col, myRow).Value, PrintingOptions.DataGridView1.Font, Brushes.Black, cellBox, sf)
@@ -825,8 +825,8 @@ Public Class PrintingForm
                     Next
                     x = x + PrintingOptions.DataGridView1.Rows(myRow).Height
                 Next
-                If imaxPagesTall <> pages.Count - 1 Then
-                    currentPage8 = imaxPagesTall + 1
+                If pageIndex <> pages.Count - 1 Then
+                    currentPage8 = pageIndex + 1
                     e.HasMorePages = True
                     PageNumber += 1
                     Exit Sub
@@ -838,7 +838,7 @@ Public Class PrintingForm
         If printNum = 90 Then
             Static staffLine As Integer = 0
             Dim position As Int32 = 0
-            Dim text2 As String = ""
+            Dim text As String = ""
             Dim CurrentFont As Font = New System.Drawing.Font("Courier New", 12, GraphicsUnit.Point)
             lPP = e.MarginBounds.Height / CurrentFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, CurrentFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
@@ -846,26 +846,26 @@ Public Class PrintingForm
             e.Graphics.DrawString("PAGE " & PageNumber, CurrentFont, Brushes.Black, 700, marginBottom)
             If (printListstaff.Count = 0) Then Exit Sub
             While staffLine <= lPP - 10
-                ' listcounter2 is shared with the room list and the wrapped list. Finishing the
+                ' staffOrRoomIndex is shared with the room list and the wrapped list. Finishing the
                 ' list resets it to 0 so the next job starts at the first entry.
-                text2 = printListstaff.Item(listcounter2).ToString
+                text = printListstaff.Item(staffOrRoomIndex).ToString
                 position = marginTop + 20 + (staffLine * CurrentFont.GetHeight(100))
-                e.Graphics.DrawString(text2, CurrentFont, Brushes.Black, marginLeft, position, New StringFormat)
+                e.Graphics.DrawString(text, CurrentFont, Brushes.Black, marginLeft, position, New StringFormat)
                 staffLine += 1
-                listcounter2 += 1
-                If listcounter2 > printListstaff.Count - 1 Then
+                staffOrRoomIndex += 1
+                If staffOrRoomIndex > printListstaff.Count - 1 Then
                     ' A Nothing here marks the end of the list, and it is the only way
                     ' HasMorePages ends up false.
-                    text2 = Nothing : Exit While
+                    text = Nothing : Exit While
                 End If
             End While
             staffLine = 0
             PageNumber += 1
-            If text2 IsNot Nothing Then
+            If text IsNot Nothing Then
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
-                listcounter2 = 0 : PageNumber = 1
+                staffOrRoomIndex = 0 : PageNumber = 1
             End If
         End If
         ' ==============================================================
@@ -877,35 +877,35 @@ Public Class PrintingForm
             ' Unlike the other lists, this limit is taken from printableHeight, not MarginBounds.
             linesPerPage = CInt(printableHeight / CurrentFont.GetHeight(100)) - 4 'we have to subtract 4 otherwiser lingering is 2 lines shifted
             While lineNum <= linesPerPage 'lines per page
-                If (NumChars = -1) Then
-                    PrintText = printListstaff.Item(listcounter2).ToString
+                If (nextWord = -1) Then
+                    PrintText = printListstaff.Item(staffOrRoomIndex).ToString
                     If (line Is Nothing) Then Exit While
                     nextChar = marginLeft + 40
                     words = line.Split()
-                    NumChars = 0
+                    nextWord = 0
                 End If
                 yPos = marginTop + 40 + (lineNum * CurrentFont.GetHeight(100))
-                While (NumChars < words.Length)
-                    Dim oneword2 As String
+                While (nextWord < words.Length)
+                    Dim oneword As String
                     Dim wordsize As SizeF
-                    oneword2 = (words(NumChars))
-                    wordsize = e.Graphics.MeasureString(oneword2, CurrentFont)
+                    oneword = (words(nextWord))
+                    wordsize = e.Graphics.MeasureString(oneword, CurrentFont)
                     If wordsize.Width + nextChar <= marginRight Then
-                        e.Graphics.DrawString(oneword2, CurrentFont, Brushes.Black, New Point(nextChar, yPos))
+                        e.Graphics.DrawString(oneword, CurrentFont, Brushes.Black, New Point(nextChar, yPos))
                         nextChar += wordsize.Width
-                        NumChars += 1
+                        nextWord += 1
                     Else
                         nextChar = (marginLeft + 65)
                         Exit While
                     End If
                 End While
-                listcounter2 += 1
-                If listcounter2 > printListstaff.Count - 1 Then
+                staffOrRoomIndex += 1
+                If staffOrRoomIndex > printListstaff.Count - 1 Then
 
                     ' The end of printListstaff sets line to Nothing, which ends the job below.
                     line = Nothing : Exit While
                 End If
-                If (NumChars = words.Length) Then NumChars = -1
+                If (nextWord = words.Length) Then nextWord = -1
                 lineNum += 1
             End While
             If (Not (line Is Nothing)) Then
@@ -930,12 +930,12 @@ Public Class PrintingForm
             Dim text As String = ""
             If (printListRooms.Count = 0) Then Exit Sub
             While roomLine < lPP - 10
-                text = printListRooms(listcounter2).ToString
+                text = printListRooms(staffOrRoomIndex).ToString
                 y = marginTop + 20 + (roomLine * CurrentFont.GetHeight(100))
                 e.Graphics.DrawString(text, CurrentFont, Brushes.Black, marginLeft + 30, y, New StringFormat)
                 roomLine += 1
-                listcounter2 += 1
-                If listcounter2 > printListRooms.Count - 1 Then
+                staffOrRoomIndex += 1
+                If staffOrRoomIndex > printListRooms.Count - 1 Then
                     text = Nothing
                     Exit While
                 End If
@@ -947,7 +947,7 @@ Public Class PrintingForm
             Else
                 e.HasMorePages = False
                 ' Resets the shared counter and the page number only after the last page.
-                listcounter2 = 0 : PageNumber = 1
+                staffOrRoomIndex = 0 : PageNumber = 1
             End If
         End If
         If printNum = 11 Then
@@ -960,14 +960,14 @@ Public Class PrintingForm
             Dim text As String = ""
             If (printList.Count = 0) Then Exit Sub
             While subjectLine < lPP - 10
-                ' listcounter is shared by the subjects, blocks and classes lists. Each resets it
+                ' printListIndex is shared by the subjects, blocks and classes lists. Each resets it
                 ' to 0 when it finishes.
-                text = printList(listcounter).ToString
+                text = printList(printListIndex).ToString
                 x = marginTop + 20 + (subjectLine * printFont.GetHeight(100))
                 e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 30, x, New StringFormat)
                 subjectLine += 1
-                listcounter += 1
-                If listcounter > printList.Count - 1 Then
+                printListIndex += 1
+                If printListIndex > printList.Count - 1 Then
                     text = Nothing : Exit While
                 End If
             End While
@@ -977,7 +977,7 @@ Public Class PrintingForm
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
-                listcounter = 0 : PageNumber = 1
+                printListIndex = 0 : PageNumber = 1
             End If
         End If
         If (printNum = 12) Then
@@ -987,26 +987,26 @@ Public Class PrintingForm
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, 700, marginBottom)
-            Dim text2 As String = ""
+            Dim text As String = ""
             ' An empty list draws only the headers, and the job ends with that single page.
             If (printList.Count = 0) Then Exit Sub
             While blockLine < lPP - 10
-                text2 = printList(listcounter).ToString
+                text = printList(printListIndex).ToString
                 Lineposition = marginTop + 20 + (blockLine * printFont.GetHeight(100))
-                e.Graphics.DrawString(text2, printFont, Brushes.Black, marginLeft + 20, Lineposition, New StringFormat)
+                e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 20, Lineposition, New StringFormat)
                 blockLine += 1
-                listcounter += 1
-                If listcounter > printList.Count - 1 Then
-                    text2 = Nothing : Exit While
+                printListIndex += 1
+                If printListIndex > printList.Count - 1 Then
+                    text = Nothing : Exit While
                 End If
             End While
             blockLine = 0
             PageNumber += 1
-            If text2 IsNot Nothing Then
+            If text IsNot Nothing Then
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
-                listcounter = 0 : PageNumber = 1
+                printListIndex = 0 : PageNumber = 1
             End If
         End If
         '============================================================================================
@@ -1021,12 +1021,12 @@ Public Class PrintingForm
             ' An empty list prints only the header page.
             If (printList.Count = 0) Then Exit Sub
             While defaultBlockLine < lPP - 10
-                text = printList(listcounter).ToString
+                text = printList(printListIndex).ToString
                 Lineposition = marginTop + 20 + (defaultBlockLine * printFont.GetHeight(100))
                 e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 20, Lineposition, New StringFormat)
                 defaultBlockLine += 1
-                listcounter += 1
-                If listcounter > printList.Count - 1 Then
+                printListIndex += 1
+                If printListIndex > printList.Count - 1 Then
                     text = Nothing : Exit While
                 End If
             End While
@@ -1036,7 +1036,7 @@ Public Class PrintingForm
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
-                listcounter = 0 : PageNumber = 1
+                printListIndex = 0 : PageNumber = 1
             End If
         End If
         'Print all the changes which match Todays date =========================
@@ -1052,9 +1052,8 @@ Public Class PrintingForm
             linesOnPage = Int((marginBottom - 80) / LineHeight) - 1
             Static changeCounter As Integer = 0
             Dim text As String = ""
-            ' A local that hides the field of the same name. It counts lines on this page only and
-            ' starts at 0 on every page.
-            Dim listcounter2 As Integer = 0
+            ' Counts lines on this page only and starts at 0 on every page.
+            Dim changesOnPage As Integer = 0
             If (TempListC.Count = 0) Then Exit Sub
             Dim size As SizeF
             Dim Pox As Double
@@ -1070,14 +1069,14 @@ Public Class PrintingForm
                 text = TempListC.Item(changeCounter).ToString
                 ' The check comes before drawing, so entries 0 to linesOnPage - 1 are drawn.
                 ' changeCounter stays Static to resume on the next page.
-                If listcounter2 >= linesOnPage Then
+                If changesOnPage >= linesOnPage Then
                     text = Nothing
                     Exit While
                 End If
                 yPos += LineHeight
                 e.Graphics.DrawString(text, CurrentFont, Brushes.Black, marginLeft + 20, yPos, New StringFormat)
                 changeCounter += 1
-                listcounter2 += 1
+                changesOnPage += 1
             End While
             ' text is Nothing only when the page filled before the list ran out.
             If text Is Nothing Then
@@ -1099,12 +1098,12 @@ Public Class PrintingForm
             Dim text As String = ""
             If (printList.Count = 0) Then Exit Sub
             While classLine < lPP - 10
-                text = printList(listcounter).ToString
+                text = printList(printListIndex).ToString
                 y = marginTop + 20 + (classLine * printFont.GetHeight(100))
                 e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 20, y, New StringFormat)
                 classLine += 1
-                listcounter += 1
-                If listcounter > printList.Count - 1 Then
+                printListIndex += 1
+                If printListIndex > printList.Count - 1 Then
                     text = Nothing : Exit While
                 End If
             End While
@@ -1114,7 +1113,7 @@ Public Class PrintingForm
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
-                listcounter = 0 : PageNumber = 1
+                printListIndex = 0 : PageNumber = 1
             End If
         End If
         'Printing the Allotments for teacher number=============================================
@@ -1123,7 +1122,7 @@ Public Class PrintingForm
             Static allotLine As Integer = 0
             Dim text As String = ""
             Dim CurrentFont As Font = New System.Drawing.Font("Courier New", 12, GraphicsUnit.Point)
-            ' Own Static counter, separate from listcounter2, reset to 0 after the last page.
+            ' Own Static counter, separate from staffOrRoomIndex, reset to 0 after the last page.
             Static allotCounter As Integer = 0
             lPP = e.MarginBounds.Height / CurrentFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, CurrentFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
@@ -1159,7 +1158,7 @@ Public Class PrintingForm
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("Keep Notes for Forms:", printFont, Brushes.Black, marginLeft, marginTop + 10, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, 700, marginBottom)
-            Dim lineheight2 As Integer = 0
+            Dim Lineposition As Integer = 0
             Static formLine As Integer = 0
             lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             Dim text As String = ""
@@ -1168,13 +1167,13 @@ Public Class PrintingForm
             ' formLine steps by 2, so a blank line is left between notes and each page holds about
             ' half as many entries.
             While formLine < lPP - 10
-                ' listcounter3 is 1-based, and the job stops once it passes allprintforms.Count.
-                text = allprintforms.Item(listcounter3 - 1).ToString
-                lineheight2 = marginTop + 20 + (formLine * printFont.GetHeight(100)) + 40
-                e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 30, lineheight2, New StringFormat)
+                ' formNoteNumber is 1-based, and the job stops once it passes allprintforms.Count.
+                text = allprintforms.Item(formNoteNumber - 1).ToString
+                Lineposition = marginTop + 20 + (formLine * printFont.GetHeight(100)) + 40
+                e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 30, Lineposition, New StringFormat)
                 formLine += 2
-                listcounter3 += 1
-                If listcounter3 > allprintforms.Count Then
+                formNoteNumber += 1
+                If formNoteNumber > allprintforms.Count Then
                     text = Nothing : Exit While
                 End If
             End While
