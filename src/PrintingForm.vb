@@ -21,7 +21,7 @@ Public Class PrintingForm
     Dim nextColumn As Integer = 0
     Dim yPos As Single = 0
     Private Sub PrintingForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Restores the saved "Use Print Preview" choice, which MyprinPre reads to choose between
+        ' Restores the saved "Use Print Preview" choice, which PrintOrPreview reads to choose between
         ' preview and direct print.
         CheckBox1.Checked = My.Settings._id7_check
         ' Built once when the form loads, so it keeps the timetableselected value and short date
@@ -90,21 +90,21 @@ Public Class PrintingForm
         Me.Hide()
     End Sub
     Private Sub Staff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
-        ' Myfileaction runs before MyprinPre so whatever it prepares is in place before the first
+        ' Myfileaction runs before PrintOrPreview so whatever it prepares is in place before the first
         ' page is drawn.
         Myfileaction(126)
         printNum = 90
-        MyprinPre()
+        PrintOrPreview()
     End Sub
     Private Sub Rooms_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         Myfileaction2(65)
         printNum = 10
-        MyprinPre()
+        PrintOrPreview()
     End Sub
     Private Sub Subjects_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         Myfileaction(127)
         printNum = 11
-        MyprinPre()
+        PrintOrPreview()
     End Sub
     Private Sub TabledBlocks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         ' printNum is set first and the two loaders run in this order before printing starts.
@@ -115,12 +115,12 @@ Public Class PrintingForm
         BringToFront()
         Myfileaction2(0)
         Myfileaction(1291)
-        MyprinPre()
+        PrintOrPreview()
     End Sub
     Private Sub Defaultblocks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         Myfileaction(129)
         printNum = 14
-        MyprinPre()
+        PrintOrPreview()
     End Sub
 #Region "Print preview required for these"
     Private Sub DailyChanges_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
@@ -133,7 +133,7 @@ Public Class PrintingForm
         ' "45C.txt" in the daylyorg folder under Globals.
         Dim mychangefile As String = mypath + "\" + constfoldername + "\Globals\" + daylyorg + "\" + numday.ToString + "C.txt"
         If My.Computer.FileSystem.FileExists(mychangefile) Then
-            MyprinPre()
+            PrintOrPreview()
         Else
             MsgBox("Today no absences recorded")
         End If
@@ -141,7 +141,7 @@ Public Class PrintingForm
     Private Sub AllClasses_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         printNum = 16
         Myfileaction(1292)
-        MyprinPre()
+        PrintOrPreview()
     End Sub
     Private Sub TeachersAllotNumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
         ' Always opens the preview, whatever CheckBox1 says.
@@ -153,7 +153,7 @@ Public Class PrintingForm
     Private Sub AllformsToprint(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
         printNum = 20
         Myfileaction2(60)
-        MyprinPre()
+        PrintOrPreview()
     End Sub
 #End Region
 #Region "Printer Setup"
@@ -1227,7 +1227,7 @@ Public Class PrintingForm
     ''' Previews when CheckBox1 is checked and otherwise sends the job straight to the printer. Any
     ''' exception is reported with its stack trace and is not rethrown.
     ''' </summary>
-    Friend Sub MyprinPre()
+    Friend Sub PrintOrPreview()
         Try
             If (CheckBox1.Checked = True) Then
                 PrintPreviewDialog1.Document = PrintDocument1

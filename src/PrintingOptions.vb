@@ -146,7 +146,7 @@ Public Class PrintingOptions
         If ListBox1.SelectedItems.Count > 0 Then
             formselected = ListBox1.SelectedItem.ToString
 
-            PrintingForm.MyprinPre()
+            PrintingForm.PrintOrPreview()
             ' SelectedIndexChanged hides Maintt columns for the chosen day; this makes them all
             ' visible again.
             For i = 0 To Maintt.DataGridView1.Columns.Count - 1
