@@ -18,29 +18,26 @@ Module ForPrinting
     ''' </summary>
     Function GetTeacher(ByVal i As Integer) As String
         Dim mystring = ""
-        Dim strtt = ""
+        Dim cellText = ""
         Dim stringonly = ""
-        Dim tempS As String
 
         Myfileaction(1261)
         printListstaff.Sort()
         For index As Integer = 2 To Maintt.DataGridView1.Rows.Count - 1
             If Len(PrintingOptions.DataGridView1.Item(i, index).Value) > 0 Then
-                strtt = PrintingOptions.DataGridView1.Item(i, index).Value.ToString
-                If Not strtt = "" Then
+                cellText = PrintingOptions.DataGridView1.Item(i, index).Value.ToString
+                If Not cellText = "" Then
                     ' A cell starting with "*" holds several lines. The first line is skipped, and
                     ' each later line ends in a two-character teacher code.
-                    If strtt.StartsWith("*") Then
-                        tempS = ""
-                        Dim chunks As String() = strtt.Split(vbCrLf)
-                        For find As Integer = 1 To chunks.Count - 1
-                            tempS = Strings.Right(chunks(find), 2)
-                            mystring = mystring & tempS & " "
+                    If cellText.StartsWith("*") Then
+                        Dim chunks As String() = cellText.Split(vbCrLf)
+                        For lineIndex As Integer = 1 To chunks.Count - 1
+                            mystring = mystring & Strings.Right(chunks(lineIndex), 2) & " "
                         Next
                     End If
-                    If Not strtt.StartsWith("*") Then
-                        strtt = Right(strtt, 2)
-                        mystring = mystring & strtt & " "
+                    If Not cellText.StartsWith("*") Then
+                        cellText = Right(cellText, 2)
+                        mystring = mystring & cellText & " "
                     End If
                 End If
             End If
@@ -51,13 +48,13 @@ Module ForPrinting
         If PrintingOptions.RadioButton2.Checked Then
             Dim templist As New List(Of String)
             Dim splitlist = mystring.Split(" ").ToList()
-            For Each pr In printListstaff
-                If Not splitlist.Contains(pr) Then
-                    templist.Add(pr)
+            For Each teacherCode In printListstaff
+                If Not splitlist.Contains(teacherCode) Then
+                    templist.Add(teacherCode)
                 End If
             Next
-            For Each mos In templist
-                stringonly = stringonly & mos & " "
+            For Each code In templist
+                stringonly = stringonly & code & " "
             Next
             mystring = stringonly
         End If
@@ -65,13 +62,13 @@ Module ForPrinting
         If PrintingOptions.RadioButton1.Checked Then
             Dim templist As New List(Of String)
             Dim splitlist = mystring.Split(" ").ToList()
-            For Each prs In printListstaff
-                If splitlist.Contains(prs) Then
-                    templist.Add(prs)
+            For Each teacherCode In printListstaff
+                If splitlist.Contains(teacherCode) Then
+                    templist.Add(teacherCode)
                 End If
             Next
-            For Each mos In templist
-                stringonly = stringonly & mos & " "
+            For Each code In templist
+                stringonly = stringonly & code & " "
             Next
             mystring = stringonly
         End If
@@ -79,31 +76,29 @@ Module ForPrinting
     End Function
     Function GetRooms(ByVal i As Integer) As String
         Dim mystring = ""
-        Dim strtt = ""
+        Dim cellText = ""
         Dim stringonly = ""
-        Dim tempStr As String
         Myfileaction(1281)
         printListRooms.Sort()
         For index As Integer = 2 To Maintt.DataGridView1.Rows.Count - 1
             If Len(PrintingOptions.DataGridView1.Item(i, index).Value) > 1 Then
-                strtt = PrintingOptions.DataGridView1.Item(i, index).Value.ToString
-                If Not strtt = "" Then
+                cellText = PrintingOptions.DataGridView1.Item(i, index).Value.ToString
+                If Not cellText = "" Then
                     ' Each later non-empty line gives its second word as the room code.
-                    If strtt.StartsWith("*") And Len(strtt) > 7 Then
-                        strtt = Replace(strtt, vbCrLf, "|")
-                        Dim chunks As String() = strtt.Split("|")
-                        For find As Integer = 1 To chunks.Count - 1
-                            If Len(chunks(find)) > 0 Then
-                                strtt = Mid(chunks(find), InStr(chunks(find), " ") + 1).Split(" "c)(0)
-                                mystring = mystring & strtt & " "
+                    If cellText.StartsWith("*") And Len(cellText) > 7 Then
+                        cellText = Replace(cellText, vbCrLf, "|")
+                        Dim chunks As String() = cellText.Split("|")
+                        For lineIndex As Integer = 1 To chunks.Count - 1
+                            If Len(chunks(lineIndex)) > 0 Then
+                                cellText = Mid(chunks(lineIndex), InStr(chunks(lineIndex), " ") + 1).Split(" "c)(0)
+                                mystring = mystring & cellText & " "
                             End If
                         Next
                     End If
-                    ' After the loop above, strtt holds the last room code or still starts with
+                    ' After the loop above, cellText holds the last room code or still starts with
                     ' "*", so this branch never runs for a multi-line cell.
-                    If Not strtt.StartsWith("*") And Len(Trim(strtt)) > 5 Then
-                        tempStr = Mid(strtt, InStr(strtt, " ") + 1).Split(" "c)(0)
-                        mystring = mystring & tempStr & " "
+                    If Not cellText.StartsWith("*") And Len(Trim(cellText)) > 5 Then
+                        mystring = mystring & Mid(cellText, InStr(cellText, " ") + 1).Split(" "c)(0) & " "
                     End If
                 End If
             End If
@@ -112,13 +107,13 @@ Module ForPrinting
         If PrintingOptions.RadioButton2.Checked Then
             Dim templist As New List(Of String)
             Dim splitlist = mystring.Split(" ").ToList()
-            For Each pr In printListRooms
-                If Not splitlist.Contains(pr) Then
-                    templist.Add(pr)
+            For Each roomCode In printListRooms
+                If Not splitlist.Contains(roomCode) Then
+                    templist.Add(roomCode)
                 End If
             Next
-            For Each mos In templist
-                stringonly = stringonly & mos & " "
+            For Each code In templist
+                stringonly = stringonly & code & " "
             Next
             mystring = stringonly
         End If
@@ -126,13 +121,13 @@ Module ForPrinting
         If PrintingOptions.RadioButton1.Checked Then
             Dim templist As New List(Of String)
             Dim splitlist = mystring.Split(" ").ToList()
-            For Each prr In printListRooms
-                If splitlist.Contains(prr) Then
-                    templist.Add(prr)
+            For Each roomCode In printListRooms
+                If splitlist.Contains(roomCode) Then
+                    templist.Add(roomCode)
                 End If
             Next
-            For Each mos In templist
-                stringonly = stringonly & mos & " "
+            For Each code In templist
+                stringonly = stringonly & code & " "
             Next
             mystring = stringonly
         End If
