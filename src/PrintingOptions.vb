@@ -113,11 +113,7 @@ Public Class PrintingOptions
             Dim delimiterChars() As Char = {","}
             textconstr = Trim(textconstr)
             Dim words As String() = textconstr.Split(delimiterChars)
-            Dim s As String
             Dim i As Integer
-
-            For Each s In words
-            Next
 
             ' The first three and last three comma fields are skipped, and empty fields are
             ' dropped. With 10 fields, indices 3 to 6 give four items; with fewer than 7 fields
@@ -135,7 +131,6 @@ Public Class PrintingOptions
 
     Private Sub OK_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim i As Integer = 0
-        Dim pri As Boolean
         ' Single-item mode needs a selection; all-items mode is driven by the selection loops
         ' below.
         If ListBox1.SelectedItems.Count = 0 And RadioButton3.Checked = True Then
@@ -269,7 +264,7 @@ Public Class PrintingOptions
                 selectedDay = ListBox1.SelectedItem.ToString
             End If
 
-            ' === Set visibility of original breaks ===
+            ' Set visibility of original breaks
             For i As Integer = 0 To YardDutyCover.DataGridView1.Columns.Count - 1
                 If allDaysPrint Then
                     YardDutyCover.DataGridView1.Columns(i).Visible = True
@@ -281,11 +276,11 @@ Public Class PrintingOptions
                 End If
             Next
 
-            ' === Clear previous table ===
+            ' Clear previous table
             DataGridView1.Columns.Clear()
             DataGridView1.Rows.Clear()
 
-            ' === Clone visible columns ===
+            ' Clone visible columns
             Dim visibleColumnIndices As New List(Of Integer)
 
             For Each originalCol As DataGridViewColumn In YardDutyCover.DataGridView1.Columns
@@ -301,7 +296,7 @@ Public Class PrintingOptions
                 End If
             Next
 
-            ' === Clone visible rows ===
+            ' Clone visible rows
             For Each row As DataGridViewRow In YardDutyCover.DataGridView1.Rows
                 ' The new-row placeholder is skipped so no empty row is added to the preview.
                 If Not row.IsNewRow Then
@@ -411,13 +406,13 @@ Public Class PrintingOptions
             ' A list to store the "source" index of each visible column
             Dim visibleColumnIndices As New List(Of Integer)
 
-            ' === Clone visible columns ===
+            ' Clone visible columns
             For Each originalCol As DataGridViewColumn In YardDutyCover.DataGridView1.Columns
                 If originalCol.Visible Then
                     Dim newCol As DataGridViewColumn = CType(originalCol.Clone(), DataGridViewColumn)
                     newCol.HeaderText = originalCol.HeaderText
                     newCol.Width = originalCol.Width
-                    ' === Explicitly copy default cell style to preserve font size and color ===
+                    ' Explicitly copy default cell style to preserve font size and color
                     Dim newStyle As New DataGridViewCellStyle(originalCol.DefaultCellStyle)
                     newCol.DefaultCellStyle = newStyle
                     DataGridView1.Columns.Add(newCol)
@@ -426,7 +421,7 @@ Public Class PrintingOptions
                 End If
             Next
 
-            ' === Clone visible rows ===
+            ' Clone visible rows
             For Each row As DataGridViewRow In YardDutyCover.DataGridView1.Rows
                 If Not row.IsNewRow Then
                     Dim newRowIndex As Integer = DataGridView1.Rows.Add()
@@ -443,9 +438,7 @@ Public Class PrintingOptions
         ' Unlike the Maintt copy, every Staffttable column is copied, hidden ones included.
         If printNum = 8 Or printNum = 7 Then
             Dim columncount As Integer = 0
-            Dim staffcount As Integer = 0
             DataGridView1.Columns.Clear()
-            Dim staffnum As Integer = Staffttable.DataGridView1.Rows.Count
             Dim visibleColumns As New List(Of Integer) ' Stores visible column indexes
             For Each column As DataGridViewColumn In Staffttable.DataGridView1.Columns
                 DataGridView1.Columns.Add(column.Clone()) ' Clone & add column
@@ -484,7 +477,7 @@ Public Class PrintingOptions
             Dim c As Integer = 0
             Dim cellText As String = ""
             Dim cellText2 As String = ""
-            Dim val3 As String = ""
+            Dim mergedText As String = ""
             Dim r2 As Integer = 0
             For c = 0 To (DataGridView1.ColumnCount - 1)
                 For r = 0 To (DataGridView1.RowCount - 1)
@@ -497,9 +490,8 @@ Public Class PrintingOptions
                                     cellText2 = DataGridView1.Item(c, r2).Value.ToString
                                     If cellText = cellText2 Then
                                         DataGridView1.Item(c, r2).Value = Mid(cellText2, 1, 5)
-                                        val3 = DataGridView1.Item(c, r2).Value
-                                        val3 = cellText.Replace("|", vbCrLf)
-                                        DataGridView1.Item(c, r).Value = val3
+                                        mergedText = cellText.Replace("|", vbCrLf)
+                                        DataGridView1.Item(c, r).Value = mergedText
                                         ' Mono sizes rows only as AutoSizeRowsMode changes: fit this one to its lines.
                                         DataGridView1.AutoResizeRow(r)
                                     End If
@@ -534,7 +526,7 @@ Public Class PrintingOptions
             Dim c As Integer = 0
             Dim cellText As String = ""
             Dim cellText2 As String = ""
-            Dim val3 As String = ""
+            Dim mergedText As String = ""
             Dim r2 As Integer = 0
             For c = 0 To (DataGridView1.ColumnCount - 1)
                 For r = 0 To (DataGridView1.RowCount - 1)
@@ -546,9 +538,8 @@ Public Class PrintingOptions
                                     cellText2 = DataGridView1.Item(c, r2).Value.ToString
                                     If cellText = cellText2 Then
                                         DataGridView1.Item(c, r2).Value = Mid(cellText2, 1, 5)
-                                        val3 = DataGridView1.Item(c, r2).Value
-                                        val3 = cellText.Replace("|", vbCrLf)
-                                        DataGridView1.Item(c, r).Value = val3
+                                        mergedText = cellText.Replace("|", vbCrLf)
+                                        DataGridView1.Item(c, r).Value = mergedText
                                     End If
                                 End If
                             Next
