@@ -13,7 +13,7 @@ Public Class Analyser
     Private linesPerPage As Single = 0
     Private yPosition As Single = 0
 
-    Private st1, st2, st3 As String
+    Private schoolStart, cycleDays, teachingMinutes As String
 
 
     Private Sub Analyser_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -23,21 +23,21 @@ Public Class Analyser
         Myfileaction2(70)
 
         ' Split the string to access individual values
-        Dim rets As String() = mytxt.Split(","c)
+        Dim values As String() = mytxt.Split(","c)
 
         ' Ensure the array has at least 19 elements to avoid IndexOutOfRangeException
-        If rets.Length < 19 Then
+        If values.Length < 19 Then
             MessageBox.Show("Settings file is incomplete or corrupted." & vbCrLf & _
-                            "Expected at least 19 values, found " & rets.Length.ToString())
+                            "Expected at least 19 values, found " & values.Length.ToString())
             Exit Sub
         End If
 
         ' Assign values to the variables
-        st1 = rets(17) ' School starts at
-        st2 = rets(0)  ' Days in cycle
-        st3 = rets(18) ' Lesson put at the end of the day
+        schoolStart = values(17) ' School starts at
+        cycleDays = values(0)  ' Days in cycle
+        teachingMinutes = values(18) ' Lesson put at the end of the day
 
-        ShowStructuralAnalysis(st1, st2, st3)
+        ShowStructuralAnalysis(schoolStart, cycleDays, teachingMinutes)
 
         ' checks if the active file is the CURRENT time table
         If timetableselected = "Current" Then
@@ -48,19 +48,19 @@ Public Class Analyser
 
     End Sub
 
-    Private Sub ShowStructuralAnalysis(st1 As String, st2 As String, st3 As String)
+    Private Sub ShowStructuralAnalysis(schoolStart As String, cycleDays As String, teachingMinutes As String)
 
-        Dim nst1, nst3 As String
+        Dim startTime, minutesText As String
 
-        nst1 = Trim(st1)      ' start of school day
+        startTime = Trim(schoolStart)      ' start of school day
 
-        ' Convert st2 to numeric daysincycle (integer)
-        If Int32.TryParse(Trim(st2), daysincycle) = False Then
-            MessageBox.Show("Invalid value for Days in Cycle: " & Trim(st2))
+        ' Convert cycleDays to numeric daysincycle (integer)
+        If Int32.TryParse(Trim(cycleDays), daysincycle) = False Then
+            MessageBox.Show("Invalid value for Days in Cycle: " & Trim(cycleDays))
             Exit Sub
         End If
 
-        nst3 = Trim(st3)      ' rest factor
+        minutesText = Trim(teachingMinutes)      ' rest factor
 
         ' lessons per day
         Myfileaction2(80)
@@ -99,13 +99,13 @@ Public Class Analyser
 
         ' {0,-40} pads the label to 40 characters and {1,5} right-aligns the value in 5. The
         ' columns line up because the box uses the monospaced Courier New font.
-        Dim strone As String = String.Format("{0,-40}{1,5}", "School starts at:", nst1) & vbCrLf & vbCrLf
+        Dim strone As String = String.Format("{0,-40}{1,5}", "School starts at:", startTime) & vbCrLf & vbCrLf
 
         Dim strtwo As String = String.Format("{0,-40}{1,5}", "Days in cycle:", daysincycle) & vbCrLf
 
         Dim strthree As String = String.Format("{0,-40}{1,5}", "Number of lessons to cover:", intSum) & vbCrLf
 
-        Dim strfour As String = String.Format("{0,-40}{1,7}", "Teaching times in minutes per teacher (100%):", nst3) & vbCrLf
+        Dim strfour As String = String.Format("{0,-40}{1,7}", "Teaching times in minutes per teacher (100%):", minutesText) & vbCrLf
 
         Dim strfive As String = String.Format("{0,-40}{1,5}", "Number of lessons per day:", lessonsPerDay) & vbCrLf
         Dim strsix As String = String.Format("{0,-40}{1,5}", "Number of forms:", formsCount) & vbCrLf
@@ -157,7 +157,7 @@ Public Class Analyser
         mytxt = ""
     End Sub
 
-    Private Sub Pint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
+    Private Sub Print_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
 
         ' Get the string to print.
         StringToPrint = Trim(TextBox1.Text)
