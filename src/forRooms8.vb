@@ -112,8 +112,6 @@ Module forRooms8
 
             Staffttable.DataGridView1.ColumnCount = daysincycle + 1 'called "Master" in the class timetable code
             Staffttable.DataGridView1.RowCount = numbertimeslots + 1 'called "Master" in the class timetable code
-            Dim columns As Integer = Maintt.DataGridView1.ColumnCount - 1 'callled "CTT" in the class timetable code
-            Dim rows As Integer = Maintt.DataGridView1.RowCount - 1 'callled "CTT" in the class timetable code
             ' Add data headings
             Staffttable.DataGridView1.Item(0, 0).Value = "Staff"
             For i = 1 To Staffttable.DataGridView1.RowCount - 1
@@ -160,8 +158,6 @@ Module forRooms8
             ' ====================
             Staffttable.DataGridView1.ColumnCount = daysincycle + 1
             Staffttable.DataGridView1.RowCount = numbertimeslots + 1
-            Dim columns As Integer = Maintt.DataGridView1.ColumnCount - 1 'callled "CTT" in the class timetable code
-            Dim rows As Integer = Maintt.DataGridView1.RowCount - 1 'callled "CTT" in the class timetable code
             ' Add data headings
             Staffttable.DataGridView1.Item(0, 0).Value = "Room"
             Dim weekIndex As Integer ' Correct index for backing arrays
@@ -259,11 +255,10 @@ Module forRooms8
         Dim i As Integer
         Dim j As Integer
         Dim k As Integer
-        Dim count As Integer
         Dim mDesc As String
-        Dim mform As String
+        Dim room As String
         Dim mtime As String
-        Dim strelement() As String
+        Dim parts() As String
 
         Dim sComma As String
         Dim sOutput As String
@@ -279,8 +274,7 @@ Module forRooms8
         '
         Dim cttRows As Integer = Maintt.DataGridView1.RowCount - 1
         ' preset the Message string
-        count = 0
-        mform = currentroom
+        room = currentroom
 
         k = 0
         ' loop across columns of main timetable (-1 as master has extra column for time slots)
@@ -314,48 +308,48 @@ Module forRooms8
 
                         ' Contains necessary cell value and targeted room: the room is a word
                         ' between spaces, so room R1 does not match R10.
-                        If (mDesc & " ").Contains(" " & mform & " ") Then
+                        If (mDesc & " ").Contains(" " & room & " ") Then
 
                             ' Sort out the strings from the doubled up entries
                             ' Decide what to do based on the first character being an asterisk
                             If mDesc.StartsWith("*") Then
-                                strelement = mDesc.Split("|")
+                                parts = mDesc.Split("|")
 
                                 Dim element As Integer = 0
                                 ' Starting at 1 skips the part before the first "|", which holds
                                 ' the leading asterisk. For example, "*|a b c" splits into "*" and
                                 ' "a b c", and only "a b c" is tested.
-                                For element = 1 To strelement.Length - 1
-                                    If (strelement(element) & " ").Contains(" " & mform & " ") Then
-                                        Dim strasplit() As String
-                                        strasplit = strelement(element).Split(" ")
+                                For element = 1 To parts.Length - 1
+                                    If (parts(element) & " ").Contains(" " & room & " ") Then
+                                        Dim words() As String
+                                        words = parts(element).Split(" ")
                                         ' Parts 0 and 2 are kept and part 1 is dropped, so "a b c"
                                         ' becomes mtime & " a c". A single part writes nothing and
                                         ' the cell keeps any earlier value. Splitting is on one
                                         ' space, so doubled spaces give empty parts that count
                                         ' toward Length.
-                                        If strasplit.Length >= 3 Then
-                                            sComma = mtime & " " & strasplit(0) & " " & strasplit(2)
+                                        If words.Length >= 3 Then
+                                            sComma = mtime & " " & words(0) & " " & words(2)
                                             ' Every matching row in Maintt column k writes this
                                             ' same cell (i, j), so the last match down the column
                                             ' is the one left showing.
                                             Staffttable.DataGridView1.Item(i, j).Value = sComma
-                                        ElseIf strasplit.Length = 2 Then
-                                            sComma = mtime & " " & strasplit(0)
+                                        ElseIf words.Length = 2 Then
+                                            sComma = mtime & " " & words(0)
                                             Staffttable.DataGridView1.Item(i, j).Value = sComma
                                         End If
                                     End If
                                 Next element
                             Else ' Format does not start with asterisk
-                                Dim strasplit() As String
-                                strasplit = mDesc.Split(" ")
+                                Dim words() As String
+                                words = mDesc.Split(" ")
                                 ' Same rule as the asterisk branch: three or more parts keep parts
                                 ' 0 and 2, two parts keep part 0, and one part writes nothing.
-                                If strasplit.Length >= 3 Then
-                                    sOutput = mtime & " " & strasplit(0) & " " & strasplit(2)
+                                If words.Length >= 3 Then
+                                    sOutput = mtime & " " & words(0) & " " & words(2)
                                     Staffttable.DataGridView1.Item(i, j).Value = sOutput
-                                ElseIf strasplit.Length = 2 Then
-                                    sOutput = mtime & " " & strasplit(0)
+                                ElseIf words.Length = 2 Then
+                                    sOutput = mtime & " " & words(0)
                                     Staffttable.DataGridView1.Item(i, j).Value = sOutput
                                 End If
                             End If
@@ -378,10 +372,10 @@ Module forRooms8
         Dim i As Integer
         Dim j As Integer
         Dim k As Integer
-        Dim mform As String
+        Dim teacher As String
         Dim mtime As String
         Dim mDesc As String
-        Dim strelement() As String
+        Dim parts() As String
 
         ' Clear the display table
         For i = 1 To Staffttable.DataGridView1.ColumnCount - 1
@@ -391,7 +385,7 @@ Module forRooms8
         Next i
 
         ' preset the Message string
-        mform = currentteacher
+        teacher = currentteacher
         Dim rows As Integer = Maintt.DataGridView1.RowCount - 1
 
         ' Main Loop for examining rows and columns
@@ -417,39 +411,39 @@ Module forRooms8
                     ' loop across to next column (the weekday is stored in cell [0, row])
 
                     ' Perform cell values null checks as part of the if clause to avoid exceptions
-                    Dim mDesc1 = Maintt.DataGridView1.Item(k, row).Value
-                    Dim mtime1 = Maintt.DataGridView1.Item(0, row).Value
+                    Dim descValue = Maintt.DataGridView1.Item(k, row).Value
+                    Dim timeValue = Maintt.DataGridView1.Item(0, row).Value
 
                     ' AndAlso stops before ToString when either cell is Nothing. Descriptions of
                     ' two characters or fewer are skipped even if they contain currentteacher.
-                    If mDesc1 IsNot Nothing AndAlso mtime1 IsNot Nothing AndAlso
-                       mDesc1.ToString.Length > 2 Then
+                    If descValue IsNot Nothing AndAlso timeValue IsNot Nothing AndAlso
+                       descValue.ToString.Length > 2 Then
 
-                        mDesc = mDesc1.ToString ' Contains description
-                        mtime = mtime1.ToString ' Contains timeslot
-                        ' Contains necessary cell value and targeted teacher. mform is a list
+                        mDesc = descValue.ToString ' Contains description
+                        mtime = timeValue.ToString ' Contains timeslot
+                        ' Contains necessary cell value and targeted teacher. teacher is a list
                         ' entry such as " JS", so it matches only as the last word of the cell
                         ' or of a block part, and J does not match JS.
-                        If (mDesc & "|").Contains(mform & "|") Then
+                        If (mDesc & "|").Contains(teacher & "|") Then
                             Dim resultString As String
                             ' Decide what to do based on the first character being an asterisk
                             If mDesc.StartsWith("*") Then
-                                strelement = mDesc.Split("|")
+                                parts = mDesc.Split("|")
 
                                 ' Unlike RoomTable8, element 0 (the part before the first "|") is
                                 ' also tested against currentteacher.
-                                For Each element As String In strelement
-                                    If element.EndsWith(mform) Then
-                                        Dim strasplit() As String = element.Split(" ")
-                                        resultString = FormatCell(mtime, strasplit)
+                                For Each element As String In parts
+                                    If element.EndsWith(teacher) Then
+                                        Dim words() As String = element.Split(" ")
+                                        resultString = FormatCell(mtime, words)
                                         If resultString <> String.Empty Then
                                             Staffttable.DataGridView1.Item(i, j).Value = resultString
                                         End If
                                     End If
                                 Next element
                             Else ' Format does not start with asterisk
-                                Dim strasplit() As String = mDesc.Split(" ")
-                                resultString = FormatCell(mtime, strasplit)
+                                Dim words() As String = mDesc.Split(" ")
+                                resultString = FormatCell(mtime, words)
                                 If resultString <> String.Empty Then
                                     Staffttable.DataGridView1.Item(i, j).Value = resultString
                                 End If
@@ -465,13 +459,12 @@ Module forRooms8
     End Sub 'end of Staffttable
 
     ''' <summary>
-    ''' Keeps parts 0 and 1, where RoomTable8 keeps 0 and 2, so "a b c" gives myform &amp; " a b".
+    ''' Keeps parts 0 and 1, where RoomTable8 keeps 0 and 2, so "a b c" gives timeSlot &amp; " a b".
     ''' Fewer than two parts give String.Empty, which callers treat as leave the cell unchanged.
-    ''' Callers pass the time slot as myform.
     ''' </summary>
-    Private Function FormatCell(myform As String, parts() As String) As String
+    Private Function FormatCell(timeSlot As String, parts() As String) As String
         If parts.Length >= 2 Then
-            Return myform & " " & parts(0) & " " & parts(1)
+            Return timeSlot & " " & parts(0) & " " & parts(1)
         Else
             Return String.Empty
         End If
