@@ -45,11 +45,10 @@ Module Mconstr
         Next
     End Sub
     Public Sub Teachertable()
-        Dim itimes, lessons, i, ii, iii, iiii, filled As Integer
-        Dim lesson, grabbeditem, toadd As String
+        Dim lessons, i, ii, iii, iiii, filled As Integer
+        Dim lesson, teacher, toadd As String
         toadd = ""
         If FileAction.currentteacher = "" Then Exit Sub
-        itimes = Maintt.DataGridView1.ColumnCount - 1
         lessons = Maintt.DataGridView1.RowCount - 1
         filled = 0
         For i = 1 To Staffttable.DataGridView1.ColumnCount - 1
@@ -63,7 +62,7 @@ Module Mconstr
         For i = 1 To Staffttable.DataGridView1.ColumnCount - 1
             For ii = 1 To Staffttable.DataGridView1.RowCount - 1
                 iii += 1
-                grabbeditem = FileAction.currentteacher
+                teacher = FileAction.currentteacher
                 ' Maintt rows 0 and 1 are skipped, and column 0 holds the class name.
                 For iiii = 2 To lessons
                     lesson = CStr(Maintt.DataGridView1.Item(iii, iiii).Value)
@@ -72,12 +71,12 @@ Module Mconstr
                     ' A lesson starting with "*" holds several "|"-separated parts. Only a part
                     ' ending in " teacher|" counts as a match.
                     If Left(lesson, 1) = "*" Then
-                        If lesson.Contains(" " & grabbeditem & "|") Then
-                            Dim needed() As String = lesson.Split(CChar("|"))
-                            For jj = 0 To needed.Length - 1
-                                If needed(jj).EndsWith(" " & grabbeditem) Then
-                                    Dim toAdd0() As String = needed(jj).Split(" "c)
-                                    toadd = localcls & " " & toAdd0(0) & " " & toAdd0(1)
+                        If lesson.Contains(" " & teacher & "|") Then
+                            Dim parts() As String = lesson.Split("|"c)
+                            For jj = 0 To parts.Length - 1
+                                If parts(jj).EndsWith(" " & teacher) Then
+                                    Dim words() As String = parts(jj).Split(" "c)
+                                    toadd = localcls & " " & words(0) & " " & words(1)
                                 End If
                             Next
                             ' A later matching class row overwrites an earlier one in the same
@@ -86,9 +85,9 @@ Module Mconstr
                         End If
                     End If
                     If Len(lesson) > 0 And Not lesson.StartsWith("*") Then
-                        If lesson.EndsWith(" " & grabbeditem) Then
-                            Dim needed() As String = lesson.Split(CChar(" "))
-                            Staffttable.DataGridView1.Item(i, ii).Value = Trim(localcls & " " & needed(0) & " " & needed(1))
+                        If lesson.EndsWith(" " & teacher) Then
+                            Dim parts() As String = lesson.Split(" "c)
+                            Staffttable.DataGridView1.Item(i, ii).Value = Trim(localcls & " " & parts(0) & " " & parts(1))
                         End If
                     End If
                 Next iiii
@@ -107,7 +106,6 @@ Module Mconstr
 
     End Sub
     Public Sub Roomtable()
-        Dim cols As Integer = Maintt.DataGridView1.ColumnCount - 1
         Dim rows As Integer = Maintt.DataGridView1.RowCount - 1
         Dim toadd As String = ""
         For i = 1 To Staffttable.DataGridView1.ColumnCount - 1
@@ -115,7 +113,7 @@ Module Mconstr
                 Staffttable.DataGridView1.Item(i, ii).Value = ""
             Next ii
         Next i
-        Dim grabbeditem As String = FileAction.currentroom
+        Dim room As String = FileAction.currentroom
         Dim lesson As String
         Dim iii As Integer = 0
         For i = 1 To Staffttable.DataGridView1.ColumnCount - 1
@@ -127,24 +125,24 @@ Module Mconstr
                     Dim localcls As String = CStr(Maintt.DataGridView1.Item(0, iiii).Value)
                     If Left(lesson, 1) = "*" Then
                         ' In a block part the room is the word between the subject and the teacher.
-                        If lesson.Contains(" " & grabbeditem & " ") Then
-                            Dim needed() As String = lesson.Split(CChar("|"))
-                            For jj = 0 To needed.Length - 1
-                                If needed(jj).Contains(" " & grabbeditem & " ") Then
-                                    Dim toAdd0() As String = needed(jj).Split(" "c)
-                                    toadd = localcls & " " & toAdd0(0) & " " & toAdd0(1)
+                        If lesson.Contains(" " & room & " ") Then
+                            Dim parts() As String = lesson.Split("|"c)
+                            For jj = 0 To parts.Length - 1
+                                If parts(jj).Contains(" " & room & " ") Then
+                                    Dim words() As String = parts(jj).Split(" "c)
+                                    toadd = localcls & " " & words(0) & " " & words(1)
                                 End If
                             Next jj
                             Staffttable.DataGridView1.Item(i, ii).Value = toadd
                         End If
                     End If
                     If Len(lesson) > 0 AndAlso Not lesson.StartsWith("*") Then
-                        Dim needed() As String = lesson.Split(CChar(" "))
+                        Dim parts() As String = lesson.Split(" "c)
                         ' For plain lessons the room must be exactly the second space-separated
                         ' token. The third token is added only if it exists.
-                        If needed.Length >= 2 AndAlso needed(1) = grabbeditem Then
-                            Dim tt As String = If(needed.Length >= 3, needed(2), "")
-                            Staffttable.DataGridView1.Item(i, ii).Value = Trim(localcls & " " & needed(0) & " " & tt)
+                        If parts.Length >= 2 AndAlso parts(1) = room Then
+                            Dim tt As String = If(parts.Length >= 3, parts(2), "")
+                            Staffttable.DataGridView1.Item(i, ii).Value = Trim(localcls & " " & parts(0) & " " & tt)
                         End If
                     End If
                 Next iiii
@@ -153,69 +151,68 @@ Module Mconstr
 
     End Sub
     Friend Sub Upgrade()
-        Dim x, y, i, j, k2, ii, jj As Integer
-        Dim list1, list2 As String
+        Dim x, y, i, lessonsLeft, itemCount, parsed, lessonCount As Integer
+        Dim subject, newItem As String
         Dim grabbed As String = ""
-        Dim badded As Integer = 0
+        Dim matched As Integer = 0
 
-        k2 = Tformttools.ListBox1.Items.Count
+        itemCount = Tformttools.ListBox1.Items.Count
         ' Each item is "NAME count", and the count is lowered by the number of TformTT cells whose
         ' first token is NAME. For example, "MAT 5" with two MAT cells becomes "MAT 3".
-        For i = 0 To k2 - 1
+        For i = 0 To itemCount - 1
             Tformttools.ListBox1.SelectedIndex = i
             Dim grab() As String = CStr(Tformttools.ListBox1.SelectedItem).Split(" "c)
             ' A count that does not parse is treated as 0.
-            If Integer.TryParse(Trim(grab(1)), ii) Then
-                jj = ii
+            If Integer.TryParse(Trim(grab(1)), parsed) Then
+                lessonCount = parsed
             Else
-                jj = 0
+                lessonCount = 0
             End If
 
-            list1 = Trim(grab(0))
+            subject = Trim(grab(0))
             ' "STU" is matched as "Study" in the grid and is written back as "STU".
-            If list1 = "STU" Then list1 = "Study"
+            If subject = "STU" Then subject = "Study"
             For x = 1 To TformTT.DataGridView1.ColumnCount - 1
                 For y = 1 To TformTT.DataGridView1.RowCount - 1
                     If Len(Trim(CStr(TformTT.DataGridView1.Item(x, y).Value))) > 0 Then
                         grabbed = Trim(CStr(TformTT.DataGridView1.Item(x, y).Value))
                         Dim clean() As String
                         If grabbed.StartsWith("*") Then
-                            clean = grabbed.Split(CChar("|"))
+                            clean = grabbed.Split("|"c)
                         Else
-                            clean = grabbed.Split(CChar(" "))
+                            clean = grabbed.Split(" "c)
                         End If
-                        If clean(0) = list1 Then
-                            badded += 1
-                            ' badded counts matches for this item only, so j always counts down
-                            ' from the item's original number.
-                            j = jj - badded
-                            list2 = list1 & " " & CStr(j)
+                        If clean(0) = subject Then
+                            matched += 1
+                            ' matched counts matches for this item only, so lessonsLeft always counts
+                            ' down from the item's original number.
+                            lessonsLeft = lessonCount - matched
+                            newItem = subject & " " & CStr(lessonsLeft)
                             ' The item is removed and reinserted at the same index, which keeps
                             ' the list order and the loop index i valid.
                             Tformttools.ListBox1.Items.RemoveAt(i)
-                            If Not list2.Contains("Study") Then
-                                Tformttools.ListBox1.Items.Insert(i, list2)
+                            If Not newItem.Contains("Study") Then
+                                Tformttools.ListBox1.Items.Insert(i, newItem)
                             Else
-                                list2 = "STU " & CStr(j)
-                                Tformttools.ListBox1.Items.Insert(i, list2)
+                                newItem = "STU " & CStr(lessonsLeft)
+                                Tformttools.ListBox1.Items.Insert(i, newItem)
                             End If
                         End If
                     End If
                 Next y
             Next x
-            badded = 0
+            matched = 0
         Next i
     End Sub
     Public Sub Noclashes(ByVal teachOrroom As String, ByVal idC As String)
         Dim x, y As Integer
         Dim value As Object
         Dim dataval As String
-        Dim proofer As String = teachOrroom
         Dim frrows, chk As Integer
         frrows = Maintt.DataGridView1.RowCount - 1
         chk = 0
-        Dim replaem() As String
-        Dim repstudy As String = idC & "(" & proofer & ")"
+        Dim tokens() As String
+        Dim repstudy As String = idC & "(" & teachOrroom & ")"
 
         ' chk walks the TformTT cells column by column, which maps each cell to a Maintt period
         ' column, as in Teachertable.
@@ -225,19 +222,19 @@ Module Mconstr
                 ' An existing "R(" mark is cut back to its first token, so repeated runs do not
                 ' stack marks.
                 If dataval.Contains("R(") Then
-                    replaem = dataval.Split(" "c)
-                    TformTT.DataGridView1(x, y).Value = replaem(0)
+                    tokens = dataval.Split(" "c)
+                    TformTT.DataGridView1(x, y).Value = tokens(0)
                 End If
                 value = TformTT.DataGridView1.Item(x, y).Value
                 chk += 1
                 Dim ii As Integer
                 For ii = 2 To frrows
                     If Len(Maintt.DataGridView1.Rows(ii).Cells(chk).Value) > 0 Then
-                        If CStr(Maintt.DataGridView1.Rows(ii).Cells(chk).Value).Split(" "c, "|"c).Contains(proofer) Then
+                        If CStr(Maintt.DataGridView1.Rows(ii).Cells(chk).Value).Split(" "c, "|"c).Contains(teachOrroom) Then
                             ' These tests use dataval, the text read before the cut. The appended
                             ' text starts from value, the text after it.
                             If dataval = "" Then
-                                TformTT.DataGridView1.Item(x, y).Value = CStr(repstudy)
+                                TformTT.DataGridView1.Item(x, y).Value = repstudy
                             ElseIf dataval <> "" And dataval.StartsWith("T(") And Not dataval.Contains(repstudy) Then
                                 TformTT.DataGridView1.Item(x, y).Value = value.ToString & " " & repstudy
                             End If
