@@ -1,6 +1,6 @@
 Option Explicit On
 
-Module forRooms8
+Module TimetablePrinting
 
     ''' <summary>
     ''' printNum picks the form to prepare: 6 is the class timetable form, 7 the staff form and 8
@@ -470,4 +470,4 @@ Module forRooms8
         End If
     End Function
 
-End Module 'End of forRooms8
+End Module 'End of TimetablePrinting
