@@ -5,12 +5,12 @@ Imports System.Drawing.Printing
 ''' reset when a job ends.
 ''' </summary>
 Public Class PrintingForm
-    Dim listcounter As Integer = 0
-    Dim listcounter2 As Integer = 0
+    Dim printListIndex As Integer = 0
+    Dim staffOrRoomIndex As Integer = 0
     ''' <summary>
-    ''' Starts at 1 because the forms list (printNum 20) reads allprintforms at listcounter3 - 1.
+    ''' Starts at 1 because the forms list (printNum 20) reads allprintforms at formNoteNumber - 1.
     ''' </summary>
-    Dim listcounter3 As Integer = 1
+    Dim formNoteNumber As Integer = 1
     Dim lPP As Integer = 0
     Dim PageNumber As Integer = 1
     Dim stHeaderprint As String = ""
@@ -18,18 +18,17 @@ Public Class PrintingForm
     Dim lineNum As Integer = 0
     Dim PrintText As String = ""
     Dim line As String = ""
-    Dim i As Integer = 0
+    Dim nextColumn As Integer = 0
     Dim yPos As Single = 0
     Private Sub PrintingForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Restores the saved "Use Print Preview" choice, which MyprinPre reads to choose between
+        ' Restores the saved "Use Print Preview" choice, which PrintOrPreview reads to choose between
         ' preview and direct print.
         CheckBox1.Checked = My.Settings._id7_check
         ' Built once when the form loads, so it keeps the timetableselected value and short date
         ' from that moment for every job printed from this form.
         stHeaderprint = My.Settings.SchoolName & " : " & timetableselected & " : TimeTabler :  " & Now.ToString("d")
-        Dim Wording As String = "Teacher Allotment"
         ' Replaces the designer caption, which ends in a carriage return and line feed.
-        Button18.Text = Wording
+        Button18.Text = "Teacher Allotment"
         ' Mono's print preview leaves its Print button without an action: PrintFromPreview sends the
         ' document to the printer, and EndPrint then closes the preview.
         PrintFromPreview(PrintPreviewDialog1, PrintDocument1)
@@ -91,21 +90,21 @@ Public Class PrintingForm
         Me.Hide()
     End Sub
     Private Sub Staff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
-        ' Myfileaction runs before MyprinPre so whatever it prepares is in place before the first
+        ' Myfileaction runs before PrintOrPreview so whatever it prepares is in place before the first
         ' page is drawn.
         Myfileaction(126)
         printNum = 90
-        MyprinPre()
+        PrintOrPreview()
     End Sub
     Private Sub Rooms_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         Myfileaction2(65)
         printNum = 10
-        MyprinPre()
+        PrintOrPreview()
     End Sub
     Private Sub Subjects_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         Myfileaction(127)
         printNum = 11
-        MyprinPre()
+        PrintOrPreview()
     End Sub
     Private Sub TabledBlocks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         ' printNum is set first and the two loaders run in this order before printing starts.
@@ -116,12 +115,12 @@ Public Class PrintingForm
         BringToFront()
         Myfileaction2(0)
         Myfileaction(1291)
-        MyprinPre()
+        PrintOrPreview()
     End Sub
     Private Sub Defaultblocks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         Myfileaction(129)
         printNum = 14
-        MyprinPre()
+        PrintOrPreview()
     End Sub
 #Region "Print preview required for these"
     Private Sub DailyChanges_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
@@ -134,7 +133,7 @@ Public Class PrintingForm
         ' "45C.txt" in the daylyorg folder under Globals.
         Dim mychangefile As String = mypath + "\" + constfoldername + "\Globals\" + daylyorg + "\" + numday.ToString + "C.txt"
         If My.Computer.FileSystem.FileExists(mychangefile) Then
-            MyprinPre()
+            PrintOrPreview()
         Else
             MsgBox("Today no absences recorded")
         End If
@@ -142,7 +141,7 @@ Public Class PrintingForm
     Private Sub AllClasses_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         printNum = 16
         Myfileaction(1292)
-        MyprinPre()
+        PrintOrPreview()
     End Sub
     Private Sub TeachersAllotNumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
         ' Always opens the preview, whatever CheckBox1 says.
@@ -154,7 +153,7 @@ Public Class PrintingForm
     Private Sub AllformsToprint(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
         printNum = 20
         Myfileaction2(60)
-        MyprinPre()
+        PrintOrPreview()
     End Sub
 #End Region
 #Region "Printer Setup"
@@ -348,7 +347,7 @@ Public Class PrintingForm
             ' preview start again at the first page.
             PageNumber = 1
             lineNum = 0
-            i = 0
+            nextColumn = 0
         End If
         If printNum = 8 Then
             yPos = 50
@@ -359,7 +358,7 @@ Public Class PrintingForm
         If printNum = 9 Then
             PageNumber = 1
             lineNum = 0
-            i = 0
+            nextColumn = 0
         End If
         If printNum = 15 Then
             ' Loads TempListC for the daily changes layout at the start of every job.
@@ -367,7 +366,7 @@ Public Class PrintingForm
         End If
         If printNum = 20 Then
             ' The forms list position starts at 1 again for every job.
-            listcounter3 = 1
+            formNoteNumber = 1
         End If
     End Sub
     Private Sub PrintDocument1_EndPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.EndPrint
@@ -378,36 +377,32 @@ Public Class PrintingForm
             PageNumber = 1
             lineNum = 0
             yPos = 0
-            i = 0
+            nextColumn = 0
         End If
         If printNum = 2 Then
-            printNum = 2
             PageNumber = 1
             lineNum = 0
             yPos = 0
-            i = 0
+            nextColumn = 0
         End If
         If printNum = 3 Then
-            printNum = 3
             PageNumber = 1
             lineNum = 0
             yPos = 0
-            i = 0
+            nextColumn = 0
         End If
         If printNum = 4 Then
-            printNum = 4
             PageNumber = 1
             lineNum = 0
             yPos = 0
-            i = 0
+            nextColumn = 0
         End If
         If printNum = 9 Then
-            printNum = 9
             PageNumber = 1
             lineNum = 0
-            listcounter2 = 0
+            staffOrRoomIndex = 0
             yPos = 0
-            i = 0
+            nextColumn = 0
         End If
         If printNum = 20 Then
             PageNumber = 1
@@ -441,7 +436,6 @@ Public Class PrintingForm
         Dim marginRight As Single = area.Right - 20
         Dim marginTop As Single = area.Top + 60
         Dim marginBottom As Single = area.Bottom - 30
-        Dim printableWidth As Single = marginRight - marginLeft
         Dim printableHeight As Single = marginBottom - marginTop
 
         ' Drawn before the page content, so the content is printed on top of the light gray text.
@@ -462,7 +456,7 @@ Public Class PrintingForm
         '_________________________________________________________________________
         Static nextChar As Single = 0
         Static words() As String
-        Static NumChars As Single = -1
+        Static nextWord As Single = -1
         '============================================================================================  
         If printNum = 1 Then
             'Print the daily timetable
@@ -504,7 +498,7 @@ Public Class PrintingForm
             ' Static, so each PrintPage call continues from the page after the one drawn last. It
             ' returns to 0 only after the final page.
             Static currentPage As Integer = 0
-            For imaxPagesTall As Integer = currentPage To pages.Count - 1
+            For pageIndex As Integer = currentPage To pages.Count - 1
                 cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.RowHeadersWidth, PrintingOptions.DataGridView1.ColumnHeadersHeight)
                 ' Create New Row
                 x = x + PrintingOptions.DataGridView1.ColumnHeadersHeight
@@ -521,7 +515,7 @@ Public Class PrintingForm
                     ' stop the page.
                     Try
                         'Print header
-                        For colHeader As Integer = pages(imaxPagesTall).startCol To pages(imaxPagesTall).startCol + pages(imaxPagesTall).columns - 1
+                        For colHeader As Integer = pages(pageIndex).startCol To pages(pageIndex).startCol + pages(pageIndex).columns - 1
                             cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.Columns(colHeader).Width, PrintingOptions.DataGridView1.Rows(row).Height)
                             e.Graphics.DrawRectangle(Pens.Black, cellBox)
                             e.Graphics.DrawString(PrintingOptions.DataGridView1(colHeader, row).Value, PrintingOptions.DataGridView1.Font, Brushes.Black, cellBox, sf)
@@ -534,12 +528,12 @@ Public Class PrintingForm
                     row += 1
                 Loop
                 ' Print all subsequent columns
-                For myRow As Integer = pages(imaxPagesTall).startRow To pages(imaxPagesTall).startRow + pages(imaxPagesTall).rows - 1
+                For myRow As Integer = pages(pageIndex).startRow To pages(pageIndex).startRow + pages(pageIndex).rows - 1
                     ' Dont print the header row (we did it above)
                     If (myRow <= 1) Then
                     Else
                         y = -12 + PrintingOptions.DataGridView1.RowHeadersWidth
-                        For col As Integer = pages(imaxPagesTall).startCol To pages(imaxPagesTall).startCol + pages(imaxPagesTall).columns - 1
+                        For col As Integer = pages(pageIndex).startCol To pages(pageIndex).startCol + pages(pageIndex).columns - 1
                             cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.Columns(col).Width, PrintingOptions.DataGridView1.Rows(myRow).Height)
                             e.Graphics.DrawRectangle(Pens.Black, cellBox)
                             e.Graphics.DrawString(PrintingOptions.DataGridView1(col, myRow).Value, PrintingOptions.DataGridView1.Font, Brushes.Black, cellBox, sf)
@@ -551,8 +545,8 @@ Public Class PrintingForm
 
                 ' Only one layout page is drawn per call. The loop leaves here and is resumed on
                 ' the next call.
-                If imaxPagesTall <> pages.Count - 1 Then
-                    currentPage = imaxPagesTall + 1
+                If pageIndex <> pages.Count - 1 Then
+                    currentPage = pageIndex + 1
                     e.HasMorePages = True
 
                     PageNumber += 1
@@ -578,15 +572,15 @@ Public Class PrintingForm
             ' For example, (1000 - 40) / 15.7 gives 61, and the loop below draws lines 0 to 60.
             linesPerPage = Int((printableHeight - 40) / printFont.GetHeight(100))
             While lineNum < linesPerPage
-                If (NumChars = -1) Then
+                If (nextWord = -1) Then
                     ' Each grid column from index 1 is one entry: the value in row 1 followed by
                     ' GetTeacher for that column. Leaving here ends the job, because HasMorePages
                     ' is still false.
-                    If i > PrintingOptions.DataGridView1.Columns.Count - 1 Then Exit Sub
-                    If (i = 0) Then i = 1
-                    PrintText = PrintingOptions.DataGridView1(i, 1).Value.ToString
-                    PrintText += "   " + GetTeacher(i)
-                    i += 1
+                    If nextColumn > PrintingOptions.DataGridView1.Columns.Count - 1 Then Exit Sub
+                    If (nextColumn = 0) Then nextColumn = 1
+                    PrintText = PrintingOptions.DataGridView1(nextColumn, 1).Value.ToString
+                    PrintText += "   " + GetTeacher(nextColumn)
+                    nextColumn += 1
                     line = PrintText
                     ' Draws a separator under the previous line, but only once yPos has moved past
                     ' the start.
@@ -594,22 +588,22 @@ Public Class PrintingForm
                     If (line Is Nothing) Then Exit While
                     nextChar = marginLeft + 40
                     words = line.Split()
-                    NumChars = 0
+                    nextWord = 0
                 End If
                 ' lineNum counts output lines, so an entry that wraps uses several of them.
                 yPos = marginTop + 40 + (lineNum * printFont.GetHeight(100))
-                While (NumChars < words.Length)
+                While (nextWord < words.Length)
                     Dim oneword As String
                     Dim wordsize As SizeF
-                    oneword = (words(NumChars) + " ")
+                    oneword = (words(nextWord) + " ")
                     ' The trailing space is measured too: Mono leaves it out, running the words together.
                     wordsize = e.Graphics.MeasureString(oneword, printFont, New PointF, New StringFormat(StringFormatFlags.MeasureTrailingSpaces))
-                    ' Words that no longer fit move to the next line. NumChars keeps its value, so
+                    ' Words that no longer fit move to the next line. nextWord keeps its value, so
                     ' the same word is tried again there.
                     If wordsize.Width + nextChar <= marginRight Then
                         e.Graphics.DrawString(oneword, printFont, Brushes.Black, New Point(nextChar, yPos))
                         nextChar += wordsize.Width
-                        NumChars += 1
+                        nextWord += 1
                     Else
                         nextChar = (marginLeft + 40)
                         Exit While
@@ -617,14 +611,14 @@ Public Class PrintingForm
                 End While
                 ' The entry is finished only when every word has been drawn. After that the next
                 ' pass fetches a new column.
-                If (NumChars = words.Length) Then NumChars = -1
+                If (nextWord = words.Length) Then nextWord = -1
                 lineNum += 1
             End While
             If (Not (line Is Nothing)) Then
                 e.HasMorePages = True
                 PageNumber += 1
-                ' The next page starts again at its first line, and i and NumChars carry on from
-                ' where this page stopped.
+                ' The next page starts again at its first line, and nextColumn and nextWord carry on
+                ' from where this page stopped.
                 lineNum = 0
             Else
                 e.HasMorePages = False
@@ -639,38 +633,38 @@ Public Class PrintingForm
             e.Graphics.DrawLine(myPen, p1, p2)
             linesPerPage = Int((printableHeight - 40) / printFont.GetHeight(100))
             While lineNum < linesPerPage
-                If (NumChars = -1) Then
+                If (nextWord = -1) Then
                     ' Same wrapping scheme as the staff list, using GetRooms for each column from
                     ' index 1.
-                    If i > PrintingOptions.DataGridView1.Columns.Count - 1 Then Exit Sub
-                    If (i = 0) Then i = 1
-                    PrintText = PrintingOptions.DataGridView1(i, 1).Value.ToString
-                    PrintText += "   " + GetRooms(i)
-                    i += 1
+                    If nextColumn > PrintingOptions.DataGridView1.Columns.Count - 1 Then Exit Sub
+                    If (nextColumn = 0) Then nextColumn = 1
+                    PrintText = PrintingOptions.DataGridView1(nextColumn, 1).Value.ToString
+                    PrintText += "   " + GetRooms(nextColumn)
+                    nextColumn += 1
                     line = PrintText
                     If yPos > 30 Then e.Graphics.DrawLine(System.Drawing.Pens.Black, marginLeft + 40, ((yPos) + printFont.Height), marginRight, (yPos) + printFont.Height)
                     If (line Is Nothing) Then Exit While
                     nextChar = marginLeft + 40
                     words = line.Split()
-                    NumChars = 0
+                    nextWord = 0
                 End If
                 yPos = marginTop + 40 + (lineNum * printFont.GetHeight(100))
-                While (NumChars < words.Length)
+                While (nextWord < words.Length)
                     Dim oneword As String
                     Dim wordsize As SizeF
-                    oneword = (words(NumChars) + " ")
+                    oneword = (words(nextWord) + " ")
                     ' The trailing space is measured too: Mono leaves it out, running the words together.
                     wordsize = e.Graphics.MeasureString(oneword, printFont, New PointF, New StringFormat(StringFormatFlags.MeasureTrailingSpaces))
                     If wordsize.Width + nextChar <= marginRight Then
                         e.Graphics.DrawString(oneword, printFont, Brushes.Black, New Point(nextChar, yPos))
                         nextChar += wordsize.Width
-                        NumChars += 1
+                        nextWord += 1
                     Else
                         nextChar = (marginLeft + 40)
                         Exit While
                     End If
                 End While
-                If (NumChars = words.Length) Then NumChars = -1
+                If (nextWord = words.Length) Then nextWord = -1
                 lineNum += 1
             End While
             If (Not (line Is Nothing)) Then
@@ -693,7 +687,7 @@ Public Class PrintingForm
             Static currentPage4 As Integer = 0
             ' Same per-call resumption as the daily timetable, with its own Static counter. All
             ' rows are body rows here, with no repeated header.
-            For imaxPagesTall = currentPage4 To pages.Count - 1
+            For pageIndex = currentPage4 To pages.Count - 1
                 cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.RowHeadersWidth, PrintingOptions.DataGridView1.ColumnHeadersHeight)
                 ' Create New Row
                 x = x + PrintingOptions.DataGridView1.ColumnHeadersHeight
@@ -701,9 +695,9 @@ Public Class PrintingForm
                 x = cellRect.Bottom
                 x = cellRect.Bottom + PrintingOptions.DataGridView1.ColumnHeadersHeight - 100
                 'Print all subsequent columns
-                For myRow As Integer = pages(imaxPagesTall).startRow To pages(imaxPagesTall).startRow + pages(imaxPagesTall).rows - 1
+                For myRow As Integer = pages(pageIndex).startRow To pages(pageIndex).startRow + pages(pageIndex).rows - 1
                     y = -12 + PrintingOptions.DataGridView1.RowHeadersWidth
-                    For col As Integer = pages(imaxPagesTall).startCol To pages(imaxPagesTall).startCol + pages(imaxPagesTall).columns - 1
+                    For col As Integer = pages(pageIndex).startCol To pages(pageIndex).startCol + pages(pageIndex).columns - 1
                         cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.Columns(col).Width, PrintingOptions.DataGridView1.Rows(myRow).Height)
                         e.Graphics.DrawRectangle(Pens.Black, cellBox)
                         e.Graphics.DrawString(PrintingOptions.DataGridView1(col, myRow).Value, PrintingOptions.DataGridView1.Font, Brushes.Black, cellBox, sf2)
@@ -711,8 +705,8 @@ Public Class PrintingForm
                     Next
                     x = x + PrintingOptions.DataGridView1.Rows(myRow).Height
                 Next
-                If imaxPagesTall <> pages.Count - 1 Then
-                    currentPage4 = imaxPagesTall + 1
+                If pageIndex <> pages.Count - 1 Then
+                    currentPage4 = pageIndex + 1
                     e.HasMorePages = True
                     PageNumber += 1
                     Exit Sub
@@ -734,10 +728,10 @@ Public Class PrintingForm
             Dim x As Integer = cellRect.Y + PrintingOptions.DataGridView1.ColumnHeadersHeight
             Dim cellBox As Rectangle
             Static currentPage6 As Integer = 0
-            For imaxPagesTall = currentPage6 To pages.Count - 1
-                For myRow As Integer = pages(imaxPagesTall).startRow To pages(imaxPagesTall).startRow + pages(imaxPagesTall).rows - 1
+            For pageIndex = currentPage6 To pages.Count - 1
+                For myRow As Integer = pages(pageIndex).startRow To pages(pageIndex).startRow + pages(pageIndex).rows - 1
                     y = PrintingOptions.DataGridView1.RowHeadersWidth
-                    For col As Integer = pages(imaxPagesTall).startCol To pages(imaxPagesTall).startCol + pages(imaxPagesTall).columns - 1
+                    For col As Integer = pages(pageIndex).startCol To pages(pageIndex).startCol + pages(pageIndex).columns - 1
                         cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.Columns(col).Width, PrintingOptions.DataGridView1.Rows(myRow).Height)
                         e.Graphics.DrawRectangle(Pens.Black, cellBox)
                         Dim value As String = ""
@@ -751,8 +745,8 @@ Public Class PrintingForm
                     Next
                     x = x + PrintingOptions.DataGridView1.Rows(myRow).Height
                 Next
-                If imaxPagesTall <> pages.Count - 1 Then
-                    currentPage6 = imaxPagesTall + 1
+                If pageIndex <> pages.Count - 1 Then
+                    currentPage6 = pageIndex + 1
                     e.HasMorePages = True
                     PageNumber += 1
                     Exit Sub
@@ -775,7 +769,7 @@ Public Class PrintingForm
             Dim cellBox As Rectangle
             ' Own Static page counter, so staff paging does not disturb the other grid modes.
             Static currentPage7 As Integer = 0
-            For imaxPagesTall = currentPage7 To pages.Count - 1
+            For pageIndex = currentPage7 To pages.Count - 1
                 cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.RowHeadersWidth, PrintingOptions.DataGridView1.ColumnHeadersHeight)
                 ' Create New Row
                 x = x + PrintingOptions.DataGridView1.ColumnHeadersHeight
@@ -783,9 +777,9 @@ Public Class PrintingForm
                 x = cellRect.Bottom
                 x = cellRect.Bottom + PrintingOptions.DataGridView1.ColumnHeadersHeight - 100
                 'Print all subsequent columns
-                For myRow As Integer = pages(imaxPagesTall).startRow To pages(imaxPagesTall).startRow + pages(imaxPagesTall).rows - 1
+                For myRow As Integer = pages(pageIndex).startRow To pages(pageIndex).startRow + pages(pageIndex).rows - 1
                     y = -12 + PrintingOptions.DataGridView1.RowHeadersWidth
-                    For col As Integer = pages(imaxPagesTall).startCol To pages(imaxPagesTall).startCol + pages(imaxPagesTall).columns - 1
+                    For col As Integer = pages(pageIndex).startCol To pages(pageIndex).startCol + pages(pageIndex).columns - 1
                         cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.Columns(col).Width, PrintingOptions.DataGridView1.Rows(myRow).Height)
                         e.Graphics.DrawRectangle(Pens.Black, cellBox)
                         e.Graphics.DrawString(PrintingOptions.DataGridView1.Item(col, myRow).Value, PrintingOptions.DataGridView1.Font, Brushes.Black, cellBox, sf)
@@ -793,8 +787,8 @@ Public Class PrintingForm
                     Next
                     x = x + PrintingOptions.DataGridView1.Rows(myRow).Height
                 Next
-                If imaxPagesTall <> pages.Count - 1 Then
-                    currentPage7 = imaxPagesTall + 1
+                If pageIndex <> pages.Count - 1 Then
+                    currentPage7 = pageIndex + 1
                     e.HasMorePages = True
                     PageNumber += 1
                     Exit Sub
@@ -813,7 +807,7 @@ Public Class PrintingForm
             Dim cellBox As Rectangle
             ' Own Static page counter for room timetables.
             Static currentPage8 As Integer = 0
-            For imaxPagesTall = currentPage8 To pages.Count - 1
+            For pageIndex = currentPage8 To pages.Count - 1
                 cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.RowHeadersWidth, PrintingOptions.DataGridView1.ColumnHeadersHeight)
                 ' Create New Row
                 x = x + PrintingOptions.DataGridView1.ColumnHeadersHeight
@@ -821,9 +815,9 @@ Public Class PrintingForm
                 x = cellRect.Bottom
                 x = cellRect.Bottom + PrintingOptions.DataGridView1.ColumnHeadersHeight - 100
                 'Print all subsequent columns
-                For myRow As Integer = pages(imaxPagesTall).startRow To pages(imaxPagesTall).startRow + pages(imaxPagesTall).rows - 1
+                For myRow As Integer = pages(pageIndex).startRow To pages(pageIndex).startRow + pages(pageIndex).rows - 1
                     y = -12 + PrintingOptions.DataGridView1.RowHeadersWidth
-                    For col As Integer = pages(imaxPagesTall).startCol To pages(imaxPagesTall).startCol + pages(imaxPagesTall).columns - 1
+                    For col As Integer = pages(pageIndex).startCol To pages(pageIndex).startCol + pages(pageIndex).columns - 1
                         cellBox = New Rectangle(y, x, PrintingOptions.DataGridView1.Columns(col).Width, PrintingOptions.DataGridView1.Rows(myRow).Height)
                         e.Graphics.DrawRectangle(Pens.Black, cellBox)
                         e.Graphics.DrawString(PrintingOptions.DataGridView1.Item(col, myRow).Value, PrintingOptions.DataGridView1.Font, Brushes.Black, cellBox, sf)
@@ -831,8 +825,8 @@ Public Class PrintingForm
                     Next
                     x = x + PrintingOptions.DataGridView1.Rows(myRow).Height
                 Next
-                If imaxPagesTall <> pages.Count - 1 Then
-                    currentPage8 = imaxPagesTall + 1
+                If pageIndex <> pages.Count - 1 Then
+                    currentPage8 = pageIndex + 1
                     e.HasMorePages = True
                     PageNumber += 1
                     Exit Sub
@@ -844,37 +838,34 @@ Public Class PrintingForm
         If printNum = 90 Then
             Static staffLine As Integer = 0
             Dim position As Int32 = 0
-            Dim text2 As String = ""
+            Dim text As String = ""
             Dim CurrentFont As Font = New System.Drawing.Font("Courier New", 12, GraphicsUnit.Point)
-            Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
             lPP = e.MarginBounds.Height / CurrentFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, CurrentFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, CurrentFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, CurrentFont, Brushes.Black, 700, marginBottom)
             If (printListstaff.Count = 0) Then Exit Sub
             While staffLine <= lPP - 10
-                ' listcounter2 is shared with the room list and the wrapped list. Finishing the
+                ' staffOrRoomIndex is shared with the room list and the wrapped list. Finishing the
                 ' list resets it to 0 so the next job starts at the first entry.
-                text2 = printListstaff.Item(listcounter2).ToString
-                Dim size As SizeF
-                size = e.Graphics.MeasureString(text2, printFont)
+                text = printListstaff.Item(staffOrRoomIndex).ToString
                 position = marginTop + 20 + (staffLine * CurrentFont.GetHeight(100))
-                e.Graphics.DrawString(text2, CurrentFont, Brushes.Black, marginLeft, position, New StringFormat)
+                e.Graphics.DrawString(text, CurrentFont, Brushes.Black, marginLeft, position, New StringFormat)
                 staffLine += 1
-                listcounter2 += 1
-                If listcounter2 > printListstaff.Count - 1 Then
+                staffOrRoomIndex += 1
+                If staffOrRoomIndex > printListstaff.Count - 1 Then
                     ' A Nothing here marks the end of the list, and it is the only way
                     ' HasMorePages ends up false.
-                    text2 = Nothing : Exit While
+                    text = Nothing : Exit While
                 End If
             End While
             staffLine = 0
             PageNumber += 1
-            If text2 IsNot Nothing Then
+            If text IsNot Nothing Then
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
-                listcounter2 = 0 : PageNumber = 1
+                staffOrRoomIndex = 0 : PageNumber = 1
             End If
         End If
         ' ==============================================================
@@ -886,35 +877,35 @@ Public Class PrintingForm
             ' Unlike the other lists, this limit is taken from printableHeight, not MarginBounds.
             linesPerPage = CInt(printableHeight / CurrentFont.GetHeight(100)) - 4 'we have to subtract 4 otherwiser lingering is 2 lines shifted
             While lineNum <= linesPerPage 'lines per page
-                If (NumChars = -1) Then
-                    PrintText = printListstaff.Item(listcounter2).ToString
+                If (nextWord = -1) Then
+                    PrintText = printListstaff.Item(staffOrRoomIndex).ToString
                     If (line Is Nothing) Then Exit While
                     nextChar = marginLeft + 40
                     words = line.Split()
-                    NumChars = 0
+                    nextWord = 0
                 End If
                 yPos = marginTop + 40 + (lineNum * CurrentFont.GetHeight(100))
-                While (NumChars < words.Length)
-                    Dim oneword2 As String
+                While (nextWord < words.Length)
+                    Dim oneword As String
                     Dim wordsize As SizeF
-                    oneword2 = (words(NumChars))
-                    wordsize = e.Graphics.MeasureString(oneword2, CurrentFont)
+                    oneword = (words(nextWord))
+                    wordsize = e.Graphics.MeasureString(oneword, CurrentFont)
                     If wordsize.Width + nextChar <= marginRight Then
-                        e.Graphics.DrawString(oneword2, CurrentFont, Brushes.Black, New Point(nextChar, yPos))
+                        e.Graphics.DrawString(oneword, CurrentFont, Brushes.Black, New Point(nextChar, yPos))
                         nextChar += wordsize.Width
-                        NumChars += 1
+                        nextWord += 1
                     Else
                         nextChar = (marginLeft + 65)
                         Exit While
                     End If
                 End While
-                listcounter2 += 1
-                If listcounter2 > printListstaff.Count - 1 Then
+                staffOrRoomIndex += 1
+                If staffOrRoomIndex > printListstaff.Count - 1 Then
 
                     ' The end of printListstaff sets line to Nothing, which ends the job below.
                     line = Nothing : Exit While
                 End If
-                If (NumChars = words.Length) Then NumChars = -1
+                If (nextWord = words.Length) Then nextWord = -1
                 lineNum += 1
             End While
             If (Not (line Is Nothing)) Then
@@ -930,7 +921,6 @@ Public Class PrintingForm
             Dim y As Int32 = 0
             Static roomLine As Integer = 0
             Dim CurrentFont As Font = New System.Drawing.Font("Courier New", 12, GraphicsUnit.Point)
-            Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
             ' Strictly less than lPP - 10, so each page holds one entry fewer than the staff list
             ' at the same line height.
             lPP = e.MarginBounds.Height / CurrentFont.GetHeight(100)
@@ -940,12 +930,12 @@ Public Class PrintingForm
             Dim text As String = ""
             If (printListRooms.Count = 0) Then Exit Sub
             While roomLine < lPP - 10
-                text = printListRooms(listcounter2).ToString
+                text = printListRooms(staffOrRoomIndex).ToString
                 y = marginTop + 20 + (roomLine * CurrentFont.GetHeight(100))
                 e.Graphics.DrawString(text, CurrentFont, Brushes.Black, marginLeft + 30, y, New StringFormat)
                 roomLine += 1
-                listcounter2 += 1
-                If listcounter2 > printListRooms.Count - 1 Then
+                staffOrRoomIndex += 1
+                If staffOrRoomIndex > printListRooms.Count - 1 Then
                     text = Nothing
                     Exit While
                 End If
@@ -957,13 +947,12 @@ Public Class PrintingForm
             Else
                 e.HasMorePages = False
                 ' Resets the shared counter and the page number only after the last page.
-                listcounter2 = 0 : PageNumber = 1
+                staffOrRoomIndex = 0 : PageNumber = 1
             End If
         End If
         If printNum = 11 Then
             Dim x As Int32 = 0
             Static subjectLine As Integer = 0
-            Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
             lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
@@ -971,14 +960,14 @@ Public Class PrintingForm
             Dim text As String = ""
             If (printList.Count = 0) Then Exit Sub
             While subjectLine < lPP - 10
-                ' listcounter is shared by the subjects, blocks and classes lists. Each resets it
+                ' printListIndex is shared by the subjects, blocks and classes lists. Each resets it
                 ' to 0 when it finishes.
-                text = printList(listcounter).ToString
+                text = printList(printListIndex).ToString
                 x = marginTop + 20 + (subjectLine * printFont.GetHeight(100))
                 e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 30, x, New StringFormat)
                 subjectLine += 1
-                listcounter += 1
-                If listcounter > printList.Count - 1 Then
+                printListIndex += 1
+                If printListIndex > printList.Count - 1 Then
                     text = Nothing : Exit While
                 End If
             End While
@@ -988,44 +977,42 @@ Public Class PrintingForm
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
-                listcounter = 0 : PageNumber = 1
+                printListIndex = 0 : PageNumber = 1
             End If
         End If
         If (printNum = 12) Then
             Static blockLine As Integer = 0
             Dim Lineposition As Int32 = 0
-            Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
             lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, 700, marginBottom)
-            Dim text2 As String = ""
+            Dim text As String = ""
             ' An empty list draws only the headers, and the job ends with that single page.
             If (printList.Count = 0) Then Exit Sub
             While blockLine < lPP - 10
-                text2 = printList(listcounter).ToString
+                text = printList(printListIndex).ToString
                 Lineposition = marginTop + 20 + (blockLine * printFont.GetHeight(100))
-                e.Graphics.DrawString(text2, printFont, Brushes.Black, marginLeft + 20, Lineposition, New StringFormat)
+                e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 20, Lineposition, New StringFormat)
                 blockLine += 1
-                listcounter += 1
-                If listcounter > printList.Count - 1 Then
-                    text2 = Nothing : Exit While
+                printListIndex += 1
+                If printListIndex > printList.Count - 1 Then
+                    text = Nothing : Exit While
                 End If
             End While
             blockLine = 0
             PageNumber += 1
-            If text2 IsNot Nothing Then
+            If text IsNot Nothing Then
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
-                listcounter = 0 : PageNumber = 1
+                printListIndex = 0 : PageNumber = 1
             End If
         End If
         '============================================================================================
         If (printNum = 14) Then
             Static defaultBlockLine As Integer = 0
             Dim Lineposition As Int32 = 0
-            Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
             lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
@@ -1034,12 +1021,12 @@ Public Class PrintingForm
             ' An empty list prints only the header page.
             If (printList.Count = 0) Then Exit Sub
             While defaultBlockLine < lPP - 10
-                text = printList(listcounter).ToString
+                text = printList(printListIndex).ToString
                 Lineposition = marginTop + 20 + (defaultBlockLine * printFont.GetHeight(100))
                 e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 20, Lineposition, New StringFormat)
                 defaultBlockLine += 1
-                listcounter += 1
-                If listcounter > printList.Count - 1 Then
+                printListIndex += 1
+                If printListIndex > printList.Count - 1 Then
                     text = Nothing : Exit While
                 End If
             End While
@@ -1049,7 +1036,7 @@ Public Class PrintingForm
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
-                listcounter = 0 : PageNumber = 1
+                printListIndex = 0 : PageNumber = 1
             End If
         End If
         'Print all the changes which match Todays date =========================
@@ -1065,10 +1052,8 @@ Public Class PrintingForm
             linesOnPage = Int((marginBottom - 80) / LineHeight) - 1
             Static changeCounter As Integer = 0
             Dim text As String = ""
-            Dim myCount As Integer = TempListC.Count
-            ' A local that hides the field of the same name. It counts lines on this page only and
-            ' starts at 0 on every page.
-            Dim listcounter2 As Integer = 0
+            ' Counts lines on this page only and starts at 0 on every page.
+            Dim changesOnPage As Integer = 0
             If (TempListC.Count = 0) Then Exit Sub
             Dim size As SizeF
             Dim Pox As Double
@@ -1084,14 +1069,14 @@ Public Class PrintingForm
                 text = TempListC.Item(changeCounter).ToString
                 ' The check comes before drawing, so entries 0 to linesOnPage - 1 are drawn.
                 ' changeCounter stays Static to resume on the next page.
-                If listcounter2 >= linesOnPage Then
+                If changesOnPage >= linesOnPage Then
                     text = Nothing
                     Exit While
                 End If
                 yPos += LineHeight
                 e.Graphics.DrawString(text, CurrentFont, Brushes.Black, marginLeft + 20, yPos, New StringFormat)
                 changeCounter += 1
-                listcounter2 += 1
+                changesOnPage += 1
             End While
             ' text is Nothing only when the page filled before the list ran out.
             If text Is Nothing Then
@@ -1106,7 +1091,6 @@ Public Class PrintingForm
         If printNum = 16 Then
             Dim y As Int32 = 0
             Static classLine As Integer = 0
-            Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
             lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
@@ -1114,12 +1098,12 @@ Public Class PrintingForm
             Dim text As String = ""
             If (printList.Count = 0) Then Exit Sub
             While classLine < lPP - 10
-                text = printList(listcounter).ToString
+                text = printList(printListIndex).ToString
                 y = marginTop + 20 + (classLine * printFont.GetHeight(100))
                 e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 20, y, New StringFormat)
                 classLine += 1
-                listcounter += 1
-                If listcounter > printList.Count - 1 Then
+                printListIndex += 1
+                If printListIndex > printList.Count - 1 Then
                     text = Nothing : Exit While
                 End If
             End While
@@ -1129,7 +1113,7 @@ Public Class PrintingForm
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
-                listcounter = 0 : PageNumber = 1
+                printListIndex = 0 : PageNumber = 1
             End If
         End If
         'Printing the Allotments for teacher number=============================================
@@ -1138,10 +1122,8 @@ Public Class PrintingForm
             Static allotLine As Integer = 0
             Dim text As String = ""
             Dim CurrentFont As Font = New System.Drawing.Font("Courier New", 12, GraphicsUnit.Point)
-            ' Own Static counter, separate from listcounter2, reset to 0 after the last page.
+            ' Own Static counter, separate from staffOrRoomIndex, reset to 0 after the last page.
             Static allotCounter As Integer = 0
-            Dim size As SizeF
-            Dim bnds As Rectangle = New Rectangle(marginLeft, marginTop, printableWidth, printableHeight)
             lPP = e.MarginBounds.Height / CurrentFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, CurrentFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString("Teachers allotted lesson numbers:  Page: " & PageNumber, CurrentFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
@@ -1153,7 +1135,6 @@ Public Class PrintingForm
             If (printListstaff.Count = 0) Then Exit Sub
             While allotLine <= lPP - 10
                 text = printListstaff.Item(allotCounter).ToString
-                size = e.Graphics.MeasureString(text, CurrentFont)
                 x = marginTop + 25 + (allotLine * CurrentFont.GetHeight(100))
                 e.Graphics.DrawString(text, CurrentFont, Brushes.Black, e.MarginBounds.Left + 30, x)
                 allotLine += 1
@@ -1177,7 +1158,7 @@ Public Class PrintingForm
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("Keep Notes for Forms:", printFont, Brushes.Black, marginLeft, marginTop + 10, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, 700, marginBottom)
-            Dim lineheight2 As Integer = 0
+            Dim Lineposition As Integer = 0
             Static formLine As Integer = 0
             lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             Dim text As String = ""
@@ -1186,13 +1167,13 @@ Public Class PrintingForm
             ' formLine steps by 2, so a blank line is left between notes and each page holds about
             ' half as many entries.
             While formLine < lPP - 10
-                ' listcounter3 is 1-based, and the job stops once it passes allprintforms.Count.
-                text = allprintforms.Item(listcounter3 - 1).ToString
-                lineheight2 = marginTop + 20 + (formLine * printFont.GetHeight(100)) + 40
-                e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 30, lineheight2, New StringFormat)
+                ' formNoteNumber is 1-based, and the job stops once it passes allprintforms.Count.
+                text = allprintforms.Item(formNoteNumber - 1).ToString
+                Lineposition = marginTop + 20 + (formLine * printFont.GetHeight(100)) + 40
+                e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 30, Lineposition, New StringFormat)
                 formLine += 2
-                listcounter3 += 1
-                If listcounter3 > allprintforms.Count Then
+                formNoteNumber += 1
+                If formNoteNumber > allprintforms.Count Then
                     text = Nothing : Exit While
                 End If
             End While
@@ -1246,7 +1227,7 @@ Public Class PrintingForm
     ''' Previews when CheckBox1 is checked and otherwise sends the job straight to the printer. Any
     ''' exception is reported with its stack trace and is not rethrown.
     ''' </summary>
-    Friend Sub MyprinPre()
+    Friend Sub PrintOrPreview()
         Try
             If (CheckBox1.Checked = True) Then
                 PrintPreviewDialog1.Document = PrintDocument1
@@ -1261,8 +1242,7 @@ Public Class PrintingForm
         Catch ex As Exception
 
 
-            Dim st As New StackTrace(True)
-            st = New StackTrace(ex, True)
+            Dim st As New StackTrace(ex, True)
             MessageBox.Show("Line: " & st.ToString, "Error")
         End Try
     End Sub
