@@ -351,7 +351,7 @@ Module coveraction
                     nonBlankLines.Add(line)
                 End If
             Next
-            ' Step 2: Write all non-blank lines back to the file
+            ' Write all non-blank lines back to the file
             File.WriteAllLines(filePath, nonBlankLines.ToArray())
 
         Next
