@@ -203,12 +203,12 @@ Public Class AllotOrg
             For Each item As String In mylist
                 If Not usedList.Contains(item) Then
                     Dim found As Boolean = False
-                    For x As Integer = 0 To hsitorylist.Count - 1
+                    For x As Integer = 0 To historyList.Count - 1
                         ' Show the first history line that starts with the teacher code in place
                         ' of the bare code. Later clicks read only the leading code, so history
                         ' lines must begin with it.
-                        If hsitorylist(x).StartsWith(item) Then
-                            ListBox3.Items.Add(hsitorylist(x))
+                        If historyList(x).StartsWith(item) Then
+                            ListBox3.Items.Add(historyList(x))
                             found = True
                             Exit For
                         End If
@@ -371,7 +371,7 @@ Public Class AllotOrg
     Private Sub CheckAbs_Click(sender As Object, e As EventArgs) Handles Button3.Click
         myflag = 100
         ListBox3.Items.Clear()
-        For Each historyline As String In hsitorylist
+        For Each historyline As String In historyList
             ListBox3.Items.Add(historyline)
         Next
 

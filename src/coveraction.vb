@@ -10,10 +10,10 @@ Module coveraction
 
     Dim changelist As New List(Of String)
     Friend abscover As New List(Of String)
-    Friend hsitorylist As New List(Of String)
+    Friend historyList As New List(Of String)
     Friend changeteacher As String = ""
     Friend Sub Mycover(num As Integer)
-'1 sets up a new file 10 remove blank lines 30 load all the lines into hsitorylist
+'1 sets up a new file 10 remove blank lines 30 load all the lines into historyList
 '40 add one to status 50 subtract 1 from status
 '60 diplay data in listbox3
         Select Case num
@@ -67,7 +67,7 @@ Module coveraction
                 Mycover(10) 'delete blank lines
                 Dim alltext1() As String = File.ReadAllLines(Filename)
                 Dim idex As String
-                hsitorylist.Clear()
+                historyList.Clear()
                 For mm As Integer = 0 To alltext1.Count - 1
                     Dim idexx As String() = alltext1(mm).Split("_")
                     ' idex keeps the trailing underscore, so each list entry reads id_days.
@@ -85,26 +85,26 @@ Module coveraction
                         Dim passedString As String = dayssetdigit.Substring(pastbars, Math.Min(14, remainingLen))
 
                         ' Store the results as idex_passedString (1_Y NNNNNNNNNNNNNN)
-                        hsitorylist.Add(idex + passedString)
+                        historyList.Add(idex + passedString)
                     Else
                         ' Handle the case when remainingLen is 0
 
-                        hsitorylist.Add(idex + "")
+                        historyList.Add(idex + "")
                     End If
                 Next
 
             Case 40 'cover +1
                 Dim abssick As String = changeteacher ' teacher will be defined by where button 1000 or 1002 is clicked
                 Dim counter As Integer
-                For counter = 0 To hsitorylist.Count - 1
-                    Dim substringline As String = hsitorylist(counter)
+                For counter = 0 To historyList.Count - 1
+                    Dim substringline As String = historyList(counter)
                     ' Only the first two characters are compared, so changeteacher must be two
                     ' initials. A longer id never matches, and a line shorter than two characters
                     ' throws.
                     Dim idex4Chars As String = Trim(substringline.Substring(0, 2)) 'get the first 2 letters of the string. These are the initials.
                     If Trim(abssick) = Trim(idex4Chars) Then
                         ' The count is only the single last character of the line. Changes here
-                        ' stay in hsitorylist and are not written to CoverHistory.txt.
+                        ' stay in historyList and are not written to CoverHistory.txt.
                         Dim linewithoutnum As String = substringline.Substring(0, substringline.Length - 1)
                         ' Get the last digit (num)
                         Dim lastdigit As String = CStr(substringline(substringline.Length - 1))
@@ -113,8 +113,8 @@ Module coveraction
                             number += 1
                             ' Append the updated number back to the string
                             linewithoutnum &= number.ToString()
-                            ' Update the line in hsitorylist
-                            hsitorylist(counter) = linewithoutnum
+                            ' Update the line in historyList
+                            historyList(counter) = linewithoutnum
                         Else
                             ' Exit Sub skips Mycover(60), so the list box is not refreshed. Lines
                             ' already changed earlier in this loop keep their new count.
@@ -128,8 +128,8 @@ Module coveraction
             Case 50 'cover -1
                 Dim absnot As String = changeteacher ' teacher cell value is decided at the start of loop
                 Dim counter As Integer
-                For counter = 0 To hsitorylist.Count - 1
-                    Dim substringline As String = hsitorylist(counter)
+                For counter = 0 To historyList.Count - 1
+                    Dim substringline As String = historyList(counter)
                     Dim idex4Chars As String = Trim(substringline.Substring(0, 2)) 'get the first 2 letters of the string. These are the initials.
                     If Trim(absnot) = Trim(idex4Chars) Then
                         Dim linewithoutnum As String = substringline.Substring(0, substringline.Length - 1)
@@ -144,16 +144,16 @@ Module coveraction
                         If lastdigit > 0 Then lastdigit -= 1 ' if it is zero then don't take anything off. keep it at 0
                         ' Append the updated number back to the substring
                         linewithoutnum &= lastdigit.ToString()
-                        ' Update the line in hsitorylist
-                        hsitorylist(counter) = linewithoutnum
+                        ' Update the line in historyList
+                        historyList(counter) = linewithoutnum
 
                     End If
                 Next
                 Mycover(60)
             Case 60
                 AllotOrg.ListBox3.Items.Clear()
-                For yyy As Integer = 0 To hsitorylist.Count - 1
-                    AllotOrg.ListBox3.Items.Add(hsitorylist(yyy))
+                For yyy As Integer = 0 To historyList.Count - 1
+                    AllotOrg.ListBox3.Items.Add(historyList(yyy))
                 Next
 
         End Select
