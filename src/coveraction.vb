@@ -29,11 +29,11 @@ Module coveraction
                 ' An existing history is never overwritten here.
                 If File.Exists(historypath) Then Exit Sub
                 Using sw As StreamWriter = File.AppendText(historypath)
-                    For Each ttt As String In File.ReadAllLines(origfile)
-                        Dim iidd As String() = ttt.Split(","c)
+                    For Each staffLine As String In File.ReadAllLines(origfile)
+                        Dim fields As String() = staffLine.Split(","c)
                         ' Each Staff.txt line needs at least three comma fields. The third field
                         ' becomes the id, followed by the _idcov template.
-                        sw.WriteLine(iidd(2) + "_" + My.Settings._idcov)
+                        sw.WriteLine(fields(2) + "_" + My.Settings._idcov)
                     Next
 
                 End Using
@@ -43,10 +43,10 @@ Module coveraction
                 Dim blanklines As Integer
                 Dim alllines() As String = File.ReadAllLines(historyfile)
                 filecont.Clear()
-                For bb As Integer = 0 To alllines.Count - 1
-                    If Len(Trim(alllines(bb))) > 0 Then
-                        filecont.Add(alllines(bb))
-                    ElseIf Len(Trim(alllines(bb))) = 0 Then
+                For i As Integer = 0 To alllines.Count - 1
+                    If Len(Trim(alllines(i))) > 0 Then
+                        filecont.Add(alllines(i))
+                    ElseIf Len(Trim(alllines(i))) = 0 Then
                         blanklines += 1
                     End If
                 Next
@@ -57,39 +57,38 @@ Module coveraction
                     filecont.Clear()
                 End If
             Case 30
-                Dim firstday As Integer = dayOfYear
                 ' Shows at most the last 14 days up to the current day. For day 19, pastbars is 5,
                 ' so Substring(5, 14) covers days 6 to 19. Before day 15 it starts at day 1.
-                Dim pastbars As Integer = Math.Max(0, firstday - 14) 'seleced day 19. selected day - 14 is the pastbars count. 0 is the first character so 0 might be better than 1
+                Dim pastbars As Integer = Math.Max(0, dayOfYear - 14) 'seleced day 19. selected day - 14 is the pastbars count. 0 is the first character so 0 might be better than 1
                 Dim Filename As String = mypath + "\" + constfoldername + "\Globals\CoverHistory.txt"
                 ' Blank lines are removed first, because a line without an underscore makes
-                ' idexx(1) throw.
+                ' parts(1) throw.
                 Mycover(10) 'delete blank lines
-                Dim alltext1() As String = File.ReadAllLines(Filename)
-                Dim idex As String
+                Dim historyLines() As String = File.ReadAllLines(Filename)
+                Dim idPrefix As String
                 historyList.Clear()
-                For mm As Integer = 0 To alltext1.Count - 1
-                    Dim idexx As String() = alltext1(mm).Split("_")
-                    ' idex keeps the trailing underscore, so each list entry reads id_days.
-                    idex = Trim(idexx(0) & "_") 'saves days part of history as idex
+                For i As Integer = 0 To historyLines.Count - 1
+                    Dim parts As String() = historyLines(i).Split("_")
+                    ' idPrefix keeps the trailing underscore, so each list entry reads id_days.
+                    idPrefix = Trim(parts(0) & "_") 'saves days part of history as idPrefix
 
-                    Dim dayssetdigit As String = idexx(1)
+                    Dim dayFlags As String = parts(1)
                     ' Allow for zero as well, so you can start your string from the beginning if day start is less than 14
                     ' Also, if the day exceeds the length of your string, you'll try to read past the length of the string
                     ' Should only read from beginning of the string to the left of remaining length
                     ' Older entries will be truncated since a max of 14 days will always display on the 15th character onward
-                    Dim remainingLen As Integer = Math.Max(0, dayssetdigit.Length - pastbars)
+                    Dim remainingLen As Integer = Math.Max(0, dayFlags.Length - pastbars)
 
                     ' Make sure you handle the case where remainingLen could be zero
                     If remainingLen > 0 Then
-                        Dim passedString As String = dayssetdigit.Substring(pastbars, Math.Min(14, remainingLen))
+                        Dim passedString As String = dayFlags.Substring(pastbars, Math.Min(14, remainingLen))
 
-                        ' Store the results as idex_passedString (1_Y NNNNNNNNNNNNNN)
-                        historyList.Add(idex + passedString)
+                        ' Store the results as idPrefix_passedString (1_Y NNNNNNNNNNNNNN)
+                        historyList.Add(idPrefix + passedString)
                     Else
                         ' Handle the case when remainingLen is 0
 
-                        historyList.Add(idex + "")
+                        historyList.Add(idPrefix + "")
                     End If
                 Next
 
@@ -152,8 +151,8 @@ Module coveraction
                 Mycover(60)
             Case 60
                 AllotOrg.ListBox3.Items.Clear()
-                For yyy As Integer = 0 To historyList.Count - 1
-                    AllotOrg.ListBox3.Items.Add(historyList(yyy))
+                For i As Integer = 0 To historyList.Count - 1
+                    AllotOrg.ListBox3.Items.Add(historyList(i))
                 Next
 
         End Select
