@@ -93,20 +93,20 @@ Module coveraction
                 Next
 
             Case 40 'cover +1
-                Dim abssick As String = changeteacher ' teacher will be defined by where button 1000 or 1002 is clicked
+                ' The teacher in changeteacher will be defined by where button 1000 or 1002 is clicked
                 Dim counter As Integer
                 For counter = 0 To historyList.Count - 1
-                    Dim substringline As String = historyList(counter)
+                    Dim historyLine As String = historyList(counter)
                     ' Only the first two characters are compared, so changeteacher must be two
                     ' initials. A longer id never matches, and a line shorter than two characters
                     ' throws.
-                    Dim idex4Chars As String = Trim(substringline.Substring(0, 2)) 'get the first 2 letters of the string. These are the initials.
-                    If Trim(abssick) = Trim(idex4Chars) Then
+                    Dim initials As String = Trim(historyLine.Substring(0, 2)) 'get the first 2 letters of the string. These are the initials.
+                    If Trim(changeteacher) = initials Then
                         ' The count is only the single last character of the line. Changes here
                         ' stay in historyList and are not written to CoverHistory.txt.
-                        Dim linewithoutnum As String = substringline.Substring(0, substringline.Length - 1)
+                        Dim linewithoutnum As String = historyLine.Substring(0, historyLine.Length - 1)
                         ' Get the last digit (num)
-                        Dim lastdigit As String = CStr(substringline(substringline.Length - 1))
+                        Dim lastdigit As String = CStr(historyLine(historyLine.Length - 1))
                         Dim number As Integer
                         If Integer.TryParse(lastdigit, number) Then
                             number += 1
@@ -125,18 +125,18 @@ Module coveraction
                 Next
                 Mycover(60)
             Case 50 'cover -1
-                Dim absnot As String = changeteacher ' teacher cell value is decided at the start of loop
+                ' The teacher cell value in changeteacher is decided at the start of loop
                 Dim counter As Integer
                 For counter = 0 To historyList.Count - 1
-                    Dim substringline As String = historyList(counter)
-                    Dim idex4Chars As String = Trim(substringline.Substring(0, 2)) 'get the first 2 letters of the string. These are the initials.
-                    If Trim(absnot) = Trim(idex4Chars) Then
-                        Dim linewithoutnum As String = substringline.Substring(0, substringline.Length - 1)
+                    Dim historyLine As String = historyList(counter)
+                    Dim initials As String = Trim(historyLine.Substring(0, 2)) 'get the first 2 letters of the string. These are the initials.
+                    If Trim(changeteacher) = initials Then
+                        Dim linewithoutnum As String = historyLine.Substring(0, historyLine.Length - 1)
                         ' Get the last digit (num)
                         Dim lastdigit As Integer
                         ' A line with no day shown ends with the underscore: warned of, as in case 40.
-                        If Not Integer.TryParse(substringline.Substring(substringline.Length - 1), lastdigit) Then
-                            MessageBox.Show("Invalid cover history entry: " & substringline.Substring(substringline.Length - 1), "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        If Not Integer.TryParse(historyLine.Substring(historyLine.Length - 1), lastdigit) Then
+                            MessageBox.Show("Invalid cover history entry: " & historyLine.Substring(historyLine.Length - 1), "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             Exit Sub
                         End If
                         'If current Not >1 then take it away 1. If it is one leave it there
