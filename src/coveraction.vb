@@ -173,18 +173,18 @@ Module coveraction
             ' Read the contents of the file into an array
             Dim line As String
             Dim lines() As String = File.ReadAllLines(Filename)
-            Dim numstring As String()
+            Dim parts As String()
             Dim newline As String
             For Each line In lines
 
-                numstring = line.Split("_"c)
+                parts = line.Split("_"c)
                 ' The id must equal the whole part before the first underscore.
-                If id = numstring(0) Then
-                    If day >= 1 AndAlso day <= numstring(1).Length Then
+                If id = parts(0) Then
+                    If day >= 1 AndAlso day <= parts(1).Length Then
                         ' Modify the string only if it's a valid position
-                        numstring(1) = numstring(1).Remove(day - 1, 1).Insert(day - 1, "1")
+                        parts(1) = parts(1).Remove(day - 1, 1).Insert(day - 1, "1")
                     End If
-                    newline = String.Join("_", numstring)
+                    newline = String.Join("_", parts)
 
                     ' The file is re-read on every match, so earlier replacements in this loop are
                     ' kept. Every identical copy of the line changes, not just this one, but no line
@@ -211,17 +211,17 @@ Module coveraction
             ' Read the contents of the file into an array
             Dim line As String
             Dim lines() As String = File.ReadAllLines(Filename)
-            Dim numstring As String()
+            Dim parts As String()
             Dim newline As String
             For Each line In lines
 
-                numstring = line.Split("_"c)
-                If id = numstring(0) Then
-                    If day >= 1 AndAlso day <= numstring(1).Length Then
+                parts = line.Split("_"c)
+                If id = parts(0) Then
+                    If day >= 1 AndAlso day <= parts(1).Length Then
                         ' Modify the string only if it's a valid position
-                        numstring(1) = numstring(1).Remove(day - 1, 1).Insert(day - 1, "0")
+                        parts(1) = parts(1).Remove(day - 1, 1).Insert(day - 1, "0")
                     End If
-                    newline = String.Join("_", numstring)
+                    newline = String.Join("_", parts)
 
                     File.WriteAllLines(Filename, File.ReadAllLines(Filename).Select(Function(l) If(l = line, newline, l)))
                 End If
