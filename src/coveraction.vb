@@ -315,7 +315,7 @@ Module coveraction
     End Sub
     Friend Sub Remfromhistory(idd As String)
 
-        Dim firstday As Integer
+        Dim index As Integer
         changelist.Clear()
 
         ' Only folders directly under IcWork are searched. Any folder whose path contains CURRENT
@@ -328,10 +328,10 @@ Module coveraction
             End If
         Next
 
-        For firstday = changelist.Count - 1 To 0 Step -1
+        For index = changelist.Count - 1 To 0 Step -1
 
             ' Read the file and replace the relevant lines
-            Dim filePath As String = changelist(firstday)
+            Dim filePath As String = changelist(index)
             Dim lines() As String = File.ReadAllLines(filePath)
             For i As Integer = 0 To lines.Length - 1
                 ' Only the line of that id goes, not one whose id merely contains it (AB in ABE).
