@@ -472,17 +472,17 @@ Module coveraction
                     ' Iterate through unavailable slots
                     For i As Integer = 1 To parts.Length - 1
                         ' Each slot after the teacher needs at least four comma fields. The third
-                        ' is the day name and the fourth is the issue.
+                        ' is the day name and the fourth is the period.
                         Dim slot As String() = parts(i).Trim().Split(","c)
                         If slot.Length >= 4 Then
-                            Dim unavaildate As String = slot(2).Trim()
-                            Dim issue As String = slot(3).Trim()
+                            Dim day As String = slot(2).Trim()
+                            Dim period As String = slot(3).Trim()
 
                             'only add it if it concerns today
-                            If Not String.Equals(unavaildate, currentDayName, StringComparison.OrdinalIgnoreCase) Then Continue For
+                            If Not String.Equals(day, currentDayName, StringComparison.OrdinalIgnoreCase) Then Continue For
 
                             ' Process the unavailability and add to merge list
-                            Dim entry As String = $"{unavaildate},{issue},{teacher},Unavailable"
+                            Dim entry As String = $"{day},{period},{teacher},Unavailable"
                             directions.Add(entry)
                         End If
                     Next
