@@ -16,8 +16,8 @@ Module Mergemod
                 ' makes CInt throw. The name is split off at "\" or "/", as under MONO_IOMAP the
                 ' returned paths mix both.
                 fileList = Directory.GetFiles(mypath & "\" & constfoldername & "\Globals\" & daylyorg & "\", "*C.txt").OrderBy(Function(p)
-                                                                                                                                Dim eff = p.Split("\"c, "/"c).Last
-                                                                                                                                Return CInt(eff.Substring(0, eff.IndexOf("C")))
+                                                                                                                                Dim fileName = p.Split("\"c, "/"c).Last
+                                                                                                                                Return CInt(fileName.Substring(0, fileName.IndexOf("C")))
                                                                                                                             End Function)
                 mergefile = mypath & "\" & constfoldername & "\Globals\" & daylyorg & "\merge.txt"
                 secondfile = mypath & "\" & constfoldername & "\Globals\" & daylyorg & "\merge1.txt"
