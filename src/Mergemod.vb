@@ -46,12 +46,12 @@ Module Mergemod
             Case 10
                 mymergefile = mypath & "\" & constfoldername & "\Globals\" & daylyorg & "\merge.txt"
                 If My.Computer.FileSystem.FileExists(mymergefile) Then
-                    Dim fileSystem() As String = System.IO.File.ReadAllLines(mymergefile)
+                    Dim mergeLines() As String = System.IO.File.ReadAllLines(mymergefile)
                     ' Process or display the lines as needed
                     Analyser.TextBox1.Text = Analyser.TextBox1.Text + vbNewLine
                     Analyser.TextBox1.Text += "(Daynumber, Day, Timeslot,Teacher abs and covered)" & vbNewLine
-                    For Each i As String In fileSystem
-                        Analyser.TextBox1.Text += i & vbNewLine
+                    For Each mergeLine As String In mergeLines
+                        Analyser.TextBox1.Text += mergeLine & vbNewLine
                     Next
                 End If
             Case 30
