@@ -78,14 +78,14 @@ Module Mergemod
                         teachercount = 0
                         For Each mline As String In mylines
                             'line handle
-                            Dim lower = mline.Split(" ").Last()
+                            Dim lastWord = mline.Split(" ").Last()
                             ' This is an exact match on the last space-separated word of a record,
                             ' with no trimming, unlike the room count.
-                            If lower = teacher Then
+                            If lastWord = teacher Then
                                 teachercount += 1
                                 ' Only the final count is kept. For example, a teacher found in 3
                                 ' records gives "ABC 3 Covered in Total".
-                                temp = lower & " " & teachercount.ToString & " Covered in Total"
+                                temp = lastWord & " " & teachercount.ToString & " Covered in Total"
                             End If
                         Next
                         If Len(temp) > 0 Then
