@@ -100,7 +100,6 @@ Module Mergemod
                 ' The shared list is reused here for room lines, so teacher codes from case 30 are
                 ' discarded.
                 allTeachers.Clear()
-                Dim teacherroomname As String = ""
                 Dim temp As String = ""
                 Dim newline As String = ""
 
@@ -110,23 +109,21 @@ Module Mergemod
                 If My.Computer.FileSystem.FileExists(roomspath) Then
                     templines = IO.File.ReadAllLines(roomspath)
                     For s As Integer = 0 To templines.Count - 1
-                        teacherroomname = templines(s)
-                        allTeachers.Add(teacherroomname)
+                        allTeachers.Add(templines(s))
                     Next
                 End If
                 If My.Computer.FileSystem.FileExists(mymergepath) Then
                     Dim mylines() As String = IO.File.ReadAllLines(mymergepath)
-                    Dim rooms As Integer = 0
-                    For Each teacher As String In allTeachers
+                    Dim roomCount As Integer = 0
+                    For Each roomLine As String In allTeachers
                         ' The room code is the first comma field, but the whole Rooms.txt line is
                         ' reported.
-                        Dim roomabb As String = teacher.Split(",").First
-                        rooms = 0
-                        For Each tline As String In mylines
-                            Dim roomline As String = tline
-                            If Trim(roomline.Split(" ").Last) = roomabb Then
-                                rooms += 1
-                                temp = teacher & " " & rooms.ToString & " Covered in Total"
+                        Dim roomabb As String = roomLine.Split(",").First
+                        roomCount = 0
+                        For Each mline As String In mylines
+                            If Trim(mline.Split(" ").Last) = roomabb Then
+                                roomCount += 1
+                                temp = roomLine & " " & roomCount.ToString & " Covered in Total"
                             End If
                         Next
                         If Len(temp) > 0 Then
