@@ -95,44 +95,41 @@ Public Class AllotOrg
     ''' </summary>
     Private Sub SelectTeacher()
 
-        Dim SearchStr As String = box1str
-        If Len(SearchStr) = 0 Then
+        If Len(box1str) = 0 Then
             MsgBox("Please select item to cover")
             Exit Sub
         End If
-        ' Expects at least four space-separated fields (week, day, period, group). Fewer fields
-        ' throw an index error.
-        Dim mycols() As String = SearchStr.Split(" "c)
-        Dim CurrentWeek As String = ""
-        Dim CurrentDay As String = ""
-        CurrentWeek = mycols(0)
-        CurrentDay = mycols(1)
-        Dim CurrentPeriod As String = mycols(2)
-        Dim CurrentGroup As String = mycols(3)
+        ' Expects at least four space-separated fields (day, period, absent teacher, form). Fewer
+        ' fields throw an index error.
+        Dim mycols() As String = box1str.Split(" "c)
+        Dim lessonDay As String = ""
+        Dim lessonPeriod As String = ""
+        lessonDay = mycols(0)
+        lessonPeriod = mycols(1)
+        Dim absentTeacher As String = mycols(2)
+        Dim lessonForm As String = mycols(3)
 
-        If myflag = 1 Then CurrentGroup = mycols(3)
-        If myflag = 2 Then CurrentPeriod = mycols(2)  ' for rooms
+        If myflag = 1 Then lessonForm = mycols(3)
+        If myflag = 2 Then absentTeacher = mycols(2)  ' for rooms
         toCover = mycols(0) & " " & mycols(1) & " " & mycols(2) & " " & mycols(3)
 
-        Dim usedTeachers As New List(Of String)
-        Dim mylist As List(Of String) = allTeachers
-        Dim tfcolumnvide As Integer = Maintt.DataGridView1.ColumnCount - 1
-        Dim tfrowvide As Integer = Maintt.DataGridView1.RowCount - 1
+        Dim lastColumn As Integer = Maintt.DataGridView1.ColumnCount - 1
+        Dim lastRow As Integer = Maintt.DataGridView1.RowCount - 1
         Dim DayDate As String
         Dim FRow As String
         DayDate = CStr(Maintt.DataGridView1.Item(0, 0).Value)
         FRow = CStr(Maintt.DataGridView1.Item(0, 1).Value)
         Dim selectedColumn As Integer = -1 ' Initialize with an invalid index
         Dim i, k As Integer
-        ' Search for the column by week and day
-        For i = 1 To tfcolumnvide
-            Dim weekCell As String = If(Maintt.DataGridView1.Item(i, 0).Value IsNot Nothing, Maintt.DataGridView1.Item(i, 0).Value.ToString().Trim(), "")
-            ' Empty cells compare as "", and only the text before the first space of the day cell
-            ' is matched.
-            Dim dayCell As String = If(Maintt.DataGridView1.Item(i, 1).Value IsNot Nothing, Maintt.DataGridView1.Item(i, 1).Value.ToString().Trim().Split(" "c)(0), "")
+        ' Search for the column by day and period
+        For i = 1 To lastColumn
+            Dim dayCell As String = If(Maintt.DataGridView1.Item(i, 0).Value IsNot Nothing, Maintt.DataGridView1.Item(i, 0).Value.ToString().Trim(), "")
+            ' Empty cells compare as "", and only the text before the first space of the period
+            ' cell is matched.
+            Dim periodCell As String = If(Maintt.DataGridView1.Item(i, 1).Value IsNot Nothing, Maintt.DataGridView1.Item(i, 1).Value.ToString().Trim().Split(" "c)(0), "")
 
-            If String.Equals(weekCell, CurrentWeek, StringComparison.OrdinalIgnoreCase) AndAlso
-               String.Equals(dayCell, CurrentDay, StringComparison.OrdinalIgnoreCase) Then
+            If String.Equals(dayCell, lessonDay, StringComparison.OrdinalIgnoreCase) AndAlso
+               String.Equals(periodCell, lessonPeriod, StringComparison.OrdinalIgnoreCase) Then
                 selectedColumn = i
                 Exit For
             End If
@@ -145,17 +142,17 @@ Public Class AllotOrg
 
         ' Collecting used teachers
         Dim usedList As New List(Of String)
-        Dim Cvide As String
+        Dim cellText As String
 
-        For k = 2 To tfrowvide
-            Cvide = If(Maintt.DataGridView1.Item(selectedColumn, k).Value IsNot Nothing, Maintt.DataGridView1.Item(selectedColumn, k).Value.ToString().Trim(), "")
+        For k = 2 To lastRow
+            cellText = If(Maintt.DataGridView1.Item(selectedColumn, k).Value IsNot Nothing, Maintt.DataGridView1.Item(selectedColumn, k).Value.ToString().Trim(), "")
 
-            If Len(Cvide) <> 0 Then
+            If Len(cellText) <> 0 Then
                 If myflag = 1 Then
                     ' Check teachers
                     For Each myteacher As String In allTeachers
                         ' A code counts as busy when the cell contains it preceded by a space.
-                        If Cvide.Contains(" " & myteacher) AndAlso Not usedList.Contains(myteacher) Then
+                        If cellText.Contains(" " & myteacher) AndAlso Not usedList.Contains(myteacher) Then
                             usedList.Add(myteacher)
                         End If
                     Next
@@ -165,7 +162,7 @@ Public Class AllotOrg
                         ' The room code is the first three characters of each room entry, trimmed.
                         ' An entry shorter than three characters throws.
                         Dim room As String = item.Substring(0, 3).Trim()
-                        If Cvide.Contains(" " & room) AndAlso Not usedList.Contains(room) Then
+                        If cellText.Contains(" " & room) AndAlso Not usedList.Contains(room) Then
                             usedList.Add(room)
                         End If
                     Next
@@ -178,8 +175,8 @@ Public Class AllotOrg
             For Each item As String In allTeachers
                 For x As Integer = 0 To ListBox2.Items.Count - 1
                     Dim item2 As String = ListBox2.Items(x).ToString()
-                    ' A teacher already named in a cover line with the same week and day text
-                    ' counts as used, whatever the period, so they are not offered again that day.
+                    ' A teacher already named in a cover line with the same day and period text
+                    ' counts as used, so they are not offered twice for that period.
                     If item2.Contains(item) AndAlso item2.Contains(mycols(0)) AndAlso item2.Contains(mycols(1)) AndAlso Not usedList.Contains(item) Then
                         usedList.Add(item)
                     End If
@@ -200,7 +197,7 @@ Public Class AllotOrg
 
         If myflag = 1 Then
             ' Filter out used teachers
-            For Each item As String In mylist
+            For Each item As String In allTeachers
                 If Not usedList.Contains(item) Then
                     Dim found As Boolean = False
                     For x As Integer = 0 To historyList.Count - 1
