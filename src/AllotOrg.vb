@@ -283,36 +283,35 @@ Public Class AllotOrg
         If ListBox2.SelectedItem Is Nothing Then Exit Sub
 
         If ListBox2.Items.Count = 1 Then Myfileaction2(34)
-        Dim tempWeek As String
-        Dim writestr1 As String = ListBox2.SelectedItem.ToString
+        Dim dayNumber As String
+        Dim coverLine As String = ListBox2.SelectedItem.ToString
         ' Split on single spaces: "12 3 4 7A Covered by:  AB" yields "Covered" at 4, "by:" at 5,
         ' an empty string at 6 from the double space, and the code at 7. The indices assume the
         ' four-field prefix written by ListBox3_MouseDown.
         Dim mycols1() As String = ListBox2.SelectedItem.ToString.Split(" "c)
         changeteacher = mycols1(7)
-        tempWeek = Today.DayOfYear.ToString
+        dayNumber = Today.DayOfYear.ToString
 
-        Dim line1 As String = mycols1(0) & " " & mycols1(1) & " " & mycols1(2) & " " & mycols1(3) & " " & mycols1(4) & " " & mycols1(6) & " " & mycols1(7)
-        Dim line2 As String = mycols1(0) & " " & mycols1(1) & " " & mycols1(2) & " " & mycols1(3)
+        Dim lessonLine As String = mycols1(0) & " " & mycols1(1) & " " & mycols1(2) & " " & mycols1(3)
 
-        ListBox1.Items.Add(line2)
+        ListBox1.Items.Add(lessonLine)
         ListBox2.Items.Remove(ListBox2.SelectedItem)
         Mycover(50)
-        Call removefromCoverfile(tempWeek, mycols1(7))
+        Call removefromCoverfile(dayNumber, mycols1(7))
         'read cover file
-        Dim MyCommanCfileStr As String
+        Dim yearFolder As String
         Dim CoverFilePath As String
-        Dim Letterfilename As String
+        Dim coverFileName As String
 
-        MyCommanCfileStr = (Date.Now.Year).ToString & "DailyOrg"
+        yearFolder = (Date.Now.Year).ToString & "DailyOrg"
         ' The cover file is named by today's day of year, e.g. day 45 gives "45C.txt" in the
         ' current year's DailyOrg folder; before the first save there is none.
-        Letterfilename = tempWeek & "C.txt"
-        CoverFilePath = Path.Combine(mypath, constfoldername, "Globals", MyCommanCfileStr, Letterfilename)
+        coverFileName = dayNumber & "C.txt"
+        CoverFilePath = Path.Combine(mypath, constfoldername, "Globals", yearFolder, coverFileName)
         Dim strCoverFile As String
         strCoverFile = If(File.Exists(CoverFilePath), My.Computer.FileSystem.ReadAllText(CoverFilePath), "")
-        If strCoverFile.Contains(writestr1) Then
-            File.WriteAllLines(CoverFilePath, File.ReadAllLines(CoverFilePath).Where(Function(l) Not l.Contains(writestr1)))
+        If strCoverFile.Contains(coverLine) Then
+            File.WriteAllLines(CoverFilePath, File.ReadAllLines(CoverFilePath).Where(Function(l) Not l.Contains(coverLine)))
         End If
 
         ' remove from merge file
@@ -323,9 +322,9 @@ Public Class AllotOrg
             lines = File.ReadAllLines(mergfile).ToList
             ' Walk backwards so RemoveAt does not shift the lines still to be checked.
             For i As Integer = lines.Count - 1 To 0 Step -1
-                Dim lineafile As String = lines(i)
+                Dim mergeLine As String = lines(i)
                 ' Only today's line: an earlier week's same cover stays.
-                If lineafile = tempWeek & " " & writestr1 Then
+                If mergeLine = dayNumber & " " & coverLine Then
                     lines.RemoveAt(i)
                 End If
             Next i
