@@ -65,16 +65,15 @@ Public Class Staffttable
 
         Dim RowIndex As Integer
         Dim ColumnIndex As Integer
-        Dim tem As String
-        Dim tem1 As String
+        Dim teacherId As String
         'SETS UP AN INDEX ROW AND COLUMN 
         RowIndex = Me.DataGridView1.CurrentCell.RowIndex
         ColumnIndex = Me.DataGridView1.CurrentCell.ColumnIndex
 
-        tem1 = Label1.Text.Trim()
+        teacherId = Label1.Text.Trim()
         ' The ID must be a whole word of the lesson ("MAT R01 AB" or a block part), so "AT" leaves
         ' "MAT R01 JS" and an empty ID matches nothing.
-        If (Not (TformTT.DataGridView1.Item(ColumnIndex, RowIndex).Value Is Nothing) AndAlso TformTT.DataGridView1.Item(ColumnIndex, RowIndex).Value.ToString.Split({" "c, "|"c}, StringSplitOptions.RemoveEmptyEntries).Contains(tem1)) Then
+        If (Not (TformTT.DataGridView1.Item(ColumnIndex, RowIndex).Value Is Nothing) AndAlso TformTT.DataGridView1.Item(ColumnIndex, RowIndex).Value.ToString.Split({" "c, "|"c}, StringSplitOptions.RemoveEmptyEntries).Contains(teacherId)) Then
             TformTT.DataGridView1.Item(ColumnIndex, RowIndex).Value = "" 'erases self
         End If
         If Label1.Text = "" Then
