@@ -99,15 +99,14 @@ Public Class Staffttable
         End If
 
 
-        Dim strsrc As String
-        Dim tem As String
-        Dim space As String
+        Dim record As String
+        Dim marker As String
         'sets up variables for identifying swap cell values in teacher slots and days
         Dim col, row As Integer
 
-        strsrc = ""
+        record = ""
 
-        tem = Trim(Button2.Text)
+        marker = Trim(Button2.Text)
         'finds swap cell values in teacher slots and days
         col = 0
         row = 0
@@ -125,15 +124,15 @@ Public Class Staffttable
                 ' A cell never filled means no teacher or room has been loaded (the room view before a
                 ' room is picked), so there is nothing to save.
                 If DataGridView1.Item(col, row).Value Is Nothing Then Exit Sub
-                If DataGridView1.Item(col, row).Value.ToString <> "" And DataGridView1.Item(col, row).Value.ToString = tem Then
+                If DataGridView1.Item(col, row).Value.ToString <> "" And DataGridView1.Item(col, row).Value.ToString = marker Then
 
                     ''days secrion
 
-                    Dim thisslot As String = ""
-                    Dim thisday As String = ""
+                    Dim dayName As String = ""
+                    Dim period As String = ""
 
                     If DataGridView1.Item(col, 0).Value IsNot Nothing Then
-                        thisslot = DataGridView1.Item(col, 0).Value.ToString.Trim()
+                        dayName = DataGridView1.Item(col, 0).Value.ToString.Trim()
                     End If
 
                     'time secrion
@@ -141,14 +140,14 @@ Public Class Staffttable
                     If DataGridView1.Item(0, row).Value IsNot Nothing Then
                         ' Only the text before the first space is kept, so the key matches the
                         ' master grid's row 1, which is cut the same way below.
-                        thisday = DataGridView1.Item(0, row).Value.ToString.Trim().Split(" "c)(0)
+                        period = DataGridView1.Item(0, row).Value.ToString.Trim().Split(" "c)(0)
                     End If
 
-                    ' Each marked cell adds " row,col,slot,day". With ID T1 and two cells the
-                    ' record becomes "T1 3,2,P2,Day1 4,2,P2,Day2". Entergrid splits the record on
-                    ' spaces, so slot or day text that holds a space is broken into pieces and
-                    ' reload warns about an invalid cell index.
-                    strsrc = strsrc & " " & row.ToString & "," & col.ToString & "," & thisslot & "," & thisday
+                    ' Each marked cell adds " row,col,day,period". With ID T1 and two cells the
+                    ' record becomes "T1 2,2,Tuesday,9:35 3,2,Tuesday,10:25". Entergrid splits the
+                    ' record on spaces, so day or period text that holds a space is broken into
+                    ' pieces and reload warns about an invalid cell index.
+                    record = record & " " & row.ToString & "," & col.ToString & "," & dayName & "," & period
 
                 End If
             Next
@@ -156,26 +155,26 @@ Public Class Staffttable
 
         ' add this record to all timetable delete list
         '^^^^^^^^^^^^^^^^EDITED TIMETABLE TABLE^^^^^^^^^^^^
-        Dim listraw As New List(Of String)()
+        Dim markedSlots As New List(Of String)()
 
         For row = 1 To DataGridView1.RowCount - 1
             For col = 1 To DataGridView1.ColumnCount - 1
                 If DataGridView1.Item(col, row).Value.ToString <> "" Then
-                    If DataGridView1.Item(col, row).Value.ToString = tem Then
-                        Dim thisslot As String = ""
-                        Dim thisday As String = ""
+                    If DataGridView1.Item(col, row).Value.ToString = marker Then
+                        Dim dayName As String = ""
+                        Dim period As String = ""
                         If DataGridView1.Item(col, 0).Value IsNot Nothing Then
-                            thisslot = DataGridView1.Item(col, 0).Value.ToString.Trim()
+                            dayName = DataGridView1.Item(col, 0).Value.ToString.Trim()
                         End If
                         If DataGridView1.Item(0, row).Value IsNot Nothing Then
                             'code to take numbers and split
                             Dim rowStr As String = DataGridView1.Item(0, row).Value.ToString.Trim()
                             Dim rowParts() As String = rowStr.Split(" "c)
-                            thisday = rowParts(0)
+                            period = rowParts(0)
 
                         End If
 
-                        listraw.Add(thisslot & "|" & thisday)
+                        markedSlots.Add(dayName & "|" & period)
                     End If
                 End If
             Next
@@ -183,30 +182,30 @@ Public Class Staffttable
         'loops through all timetable
         For col = 1 To Maintt.DataGridView1.ColumnCount - 1
             ' Get the value in the first row of the current column
-            Dim tem2 As String = ""
-            Dim thisday As String = ""
+            Dim dayName As String = ""
+            Dim period As String = ""
             If Maintt.DataGridView1.Item(col, 0).Value IsNot Nothing Then
-                tem2 = Maintt.DataGridView1.Item(col, 0).Value.ToString().Trim()
+                dayName = Maintt.DataGridView1.Item(col, 0).Value.ToString().Trim()
             End If
             If Maintt.DataGridView1.Item(col, 1).Value IsNot Nothing Then
                 'code to take numbers and split
                 Dim rowStr As String = Maintt.DataGridView1.Item(col, 1).Value.ToString.Trim()
                 Dim rowParts() As String = rowStr.Split(" "c)
-                thisday = rowParts(0)
+                period = rowParts(0)
 
             End If
 
-            ' Check if the slot|dayNumber pair is in the list
-            If listraw.Contains(tem2 & "|" & thisday) Then
+            ' Check if the day|period pair is in the list
+            If markedSlots.Contains(dayName & "|" & period) Then
                 ' Loop through each row from 2 to last row
                 For row = 2 To Maintt.DataGridView1.RowCount - 1
-                    Dim tem1 As String = ""
+                    Dim cellText As String = ""
                     If Maintt.DataGridView1.Item(col, row).Value IsNot Nothing Then
-                        tem1 = Maintt.DataGridView1.Item(col, row).Value.ToString()
+                        cellText = Maintt.DataGridView1.Item(col, row).Value.ToString()
                     End If
 
                     ' Check if the cell holds the teacher's (or room's) ID as a whole word
-                    If tem1.Split({" "c, "|"c}, StringSplitOptions.RemoveEmptyEntries).Contains(Trim(FileAction.currentteacher)) Then
+                    If cellText.Split({" "c, "|"c}, StringSplitOptions.RemoveEmptyEntries).Contains(Trim(FileAction.currentteacher)) Then
                         ' Clear the cell content
                         Maintt.DataGridView1.Item(col, row).Value = ""
                     End If
@@ -216,18 +215,18 @@ Public Class Staffttable
 
 
         If Text = "Rooms on list" Then
-            strsrc = Label2.Text.Trim & strsrc
+            record = Label2.Text.Trim & record
         Else
-            ' The ID is joined to strsrc, which starts with a space, so the ID becomes the first
+            ' The ID is joined to record, which starts with a space, so the ID becomes the first
             ' space-separated token, the one Entergrid skips. With no cells marked the record is
             ' the ID alone, and it still replaces the old record.
-            strsrc = Label1.Text.Trim & strsrc
+            record = Label1.Text.Trim & record
         End If
 
         Maittools.Savemytimetable()
         ' Added after the old records for this ID were removed, so the list ends with one record
         ' for it.
-        fileaction2.TempListC.Add(strsrc)
+        fileaction2.TempListC.Add(record)
         fileaction2.Myfileaction2(17)
 
     End Sub
