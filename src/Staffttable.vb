@@ -241,13 +241,11 @@ Public Class Staffttable
         Dim cellindex As String = ""
         Dim replacement As String = "Unavailable"
         Dim cellinfo() As String
-        Dim cole As Integer
-        Dim collenum As Integer
+        Dim entryIndex As Integer
+        Dim recordIndex As Integer
         Dim rowenum As Integer
-        Dim unavailab As String = ""
+        Dim record As String = ""
 
-        Dim keyrowv As Integer = 0
-        Dim keycolv As Integer = 0
         Dim rown As Integer
         Dim coln As Integer
         coln = DataGridView1.ColumnCount - 1
@@ -259,21 +257,21 @@ Public Class Staffttable
         End If
 
         If changedcounter > 0 And coln <> -1 Then
-            For collenum = 0 To fileaction2.TempListC.Count - 1
-                If Len(fileaction2.TempListC(collenum).ToString) > 0 And FileAction.currentteacher <> "" _
+            For recordIndex = 0 To fileaction2.TempListC.Count - 1
+                If Len(fileaction2.TempListC(recordIndex).ToString) > 0 And FileAction.currentteacher <> "" _
                     Then
-                    unavailab = fileaction2.TempListC(collenum).ToString
+                    record = fileaction2.TempListC(recordIndex).ToString
 
-                    If unavailab.Split(" "c)(0) = Trim(FileAction.currentteacher) Then
+                    If record.Split(" "c)(0) = Trim(FileAction.currentteacher) Then
 
-                        Dim numberlist() As String = unavailab.Split(" ")
+                        Dim entries() As String = record.Split(" ")
 
                         ' Index 0 is the ID, so cell entries start at 1.
-                        For cole = 1 To numberlist.Length - 1
+                        For entryIndex = 1 To entries.Length - 1
 
                             'CHANGING FROM FILE FORM TO GRID FORM
                             'get cell index
-                            cellindex = numberlist(cole)
+                            cellindex = entries(entryIndex)
 
                             cellinfo = cellindex.Split(",")
                             Dim rowValue As Integer
@@ -282,18 +280,15 @@ Public Class Staffttable
                             ' is ignored, so records point at grid positions, not named slots.
                             If cellinfo.Length > 1 AndAlso Integer.TryParse(cellinfo(0), rowValue) AndAlso Integer.TryParse(cellinfo(1), colValue) Then
 
-                                keyrowv = rowValue
-                                keycolv = colValue
-
                                 ' Positions outside 1..rown and 1..coln match nothing and are
                                 ' dropped without a message.
                                 For rowenum = 1 To rown
 
-                                    If rowenum = keyrowv Then
+                                    If rowenum = rowValue Then
                                         For colenum = 1 To coln
-                                            If colenum = keycolv Then
+                                            If colenum = colValue Then
                                                 'add new value to target cell
-                                                DataGridView1.CurrentCell = DataGridView1.Item(keycolv, keyrowv)
+                                                DataGridView1.CurrentCell = DataGridView1.Item(colValue, rowValue)
                                                 DataGridView1.CurrentCell.Value = replacement
 
                                             End If
@@ -302,7 +297,7 @@ Public Class Staffttable
                                 Next
                             Else
                                 ' Handle the case when the cellinfo contains "1C0" or any other invalid data
-                                MessageBox.Show("Invalid cell index data at line " & cole & ": " & cellindex, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                MessageBox.Show("Invalid cell index data at line " & entryIndex & ": " & cellindex, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             End If
 
                         Next
