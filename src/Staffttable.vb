@@ -312,10 +312,8 @@ Public Class Staffttable
     Protected Friend Sub IfListbox()
         'puts lesson slots down column 1
         Dim dayz As Integer
-        Dim g As Integer
         Dim p As Integer
         Dim h As Integer
-        Dim k As String = ""
         'X is cycle days)  
         DataGridView1.ColumnCount = FileAction.daysincycle + 1
         DataGridView1.RowCount = FileAction.numbertimeslots + 1
@@ -345,10 +343,8 @@ Public Class Staffttable
         ' Fills down each column, then moves right. With 5 slot rows the 6th value goes to (2,1).
         ' If Maintt has more columns than this grid has cells, cellcol runs past the last column.
         For h = 1 To Maintt.DataGridView1.ColumnCount - 1
-            'GETTING VALUE
-            k = FileAction.roomselected
             'FILLING IN VALUE
-            DataGridView1(cellcol, cellrow).Value = Trim(k)
+            DataGridView1(cellcol, cellrow).Value = Trim(FileAction.roomselected)
             If cellrow < DataGridView1.RowCount - 1 Then
                 cellrow += 1
             Else : cellrow = 1 : cellcol += 1
