@@ -1,6 +1,6 @@
 Imports System.Globalization
 
-Module myDatstuff
+Module myDateStuff
     Function GetISOWeekOfYear(dt As DateTime) As Integer
         Dim cal As Calendar = CultureInfo.InvariantCulture.Calendar
         Dim day As DayOfWeek = cal.GetDayOfWeek(dt)
