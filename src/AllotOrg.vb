@@ -55,7 +55,7 @@ Public Class AllotOrg
         TempListC.Clear()
         If ReliefTeacher.Visible = True Then ReliefTeacher.Close()
         Me.Close()
-        dailyorgCoice.Show()
+        dailyorgChoice.Show()
     End Sub
 
     Private Sub DateTimePicker1_ValueChanged(sender As Object, e As EventArgs) Handles DateTimePicker1.ValueChanged
@@ -428,7 +428,7 @@ Public Class AllotOrg
     ''' Runs on every close, including Exit, so the choice form always comes back.
     ''' </summary>
     Private Sub AllotOrg_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        dailyorgCoice.Show()
+        dailyorgChoice.Show()
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox1.SelectedIndexChanged

@@ -223,7 +223,7 @@ Module ColorAction
         Maintt.Button8.Hide()
         Maintt.Label1.Hide()
         Maintt.Label2.Hide()
-        dailyorgCoice.Show()
+        dailyorgChoice.Show()
     End Sub
 
     Friend Sub Myclear()

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Records today's absent teachers, the periods they miss and a replacement where known, as
-''' "Day Teacher Period ->Replacement" lines in Globals\&lt;daylyorg&gt;\&lt;day of year&gt;A.txt. dailyorgCoice
+''' "Day Teacher Period ->Replacement" lines in Globals\&lt;daylyorg&gt;\&lt;day of year&gt;A.txt. dailyorgChoice
 ''' fills it through Myfileaction2 40, 42, 44 and 48 after showing it.
 ''' </summary>
 Public Class DailyOrg
@@ -51,6 +51,6 @@ Public Class DailyOrg
     End Sub
 
     Private Sub DailyOrg_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        dailyorgCoice.Show()
+        dailyorgChoice.Show()
     End Sub
 End Class

@@ -36,14 +36,14 @@ Public Class PrintingForm
     End Sub
     Private Sub Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         ' generalflag records where the menu was opened from. 20 returns to TimeTablerTools with
-        ' no list selection and closes Maintt; 21 returns to dailyorgCoice.
+        ' no list selection and closes Maintt; 21 returns to dailyorgChoice.
         If generalflag = 20 Then
             TimeTablerTools.Show()
             TimeTablerTools.ListBox1.SelectedIndex = -1
             Maintt.Close()
         Else
             If generalflag = 21 Then
-                dailyorgCoice.Show()
+                dailyorgChoice.Show()
                 ChowMaintt()
             End If
         End If

@@ -28,7 +28,7 @@ Public Class DailyTests
         main.TextBox1.Text = "Dora"
         main.TextBox2.Text = "pw"
         main.Button2.PerformClick()
-        F.dailyorgCoice.Button1.PerformClick()
+        F.dailyorgChoice.Button1.PerformClick()
         Return F.DailyOrg
     End Function
 
@@ -46,7 +46,7 @@ Public Class DailyTests
     ''' <summary>DailyOrg's Exit, then Cover Changes.</summary>
     Private Shared Function OpenCover() As AllotOrg
         F.DailyOrg.Button4.PerformClick()
-        F.dailyorgCoice.Button2.PerformClick()
+        F.dailyorgChoice.Button2.PerformClick()
         Return F.AllotOrg
     End Function
 
@@ -92,7 +92,7 @@ Public Class DailyTests
         Assert.Equal({"KL"}, a.ListBox3.Items.Cast(Of String).Select(Function(s) s.Substring(0, 2)))
         ' Once named to replace AB at 9:35, KL is not free to cover then.
         a.Close()
-        F.dailyorgCoice.Button1.PerformClick()
+        F.dailyorgChoice.Button1.PerformClick()
         Record("AB", "KL", "9:35")
         a = OpenCover()
         Mouse(a.ListBox1, "OnMouseClick", 0)
@@ -197,9 +197,9 @@ Public Class DailyTests
         OpenDaily()
         F.DailyOrg.Button4.PerformClick()
         Directory.Delete(TestEnv.Work("Globals", Global.InClass.fileaction2.daylyorg))
-        F.dailyorgCoice.Button2.PerformClick()
+        F.dailyorgChoice.Button2.PerformClick()
         Assert.Contains("No data recorded" & vbCrLf & "Use Daily Changes first!", Dialogs.Seen)
-        F.dailyorgCoice.Button1.PerformClick()
+        F.dailyorgChoice.Button1.PerformClick()
         Record("JS", "", "8:45", "9:35")
         ' KL's history line holds no days, so the list shows it ending with the underscore.
         Dim history = TestEnv.Work("Globals", "CoverHistory.txt")

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class dailyorgCoice
+Partial Class dailyorgChoice
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -77,7 +77,7 @@ Partial Class dailyorgCoice
         Me.Button4.Text = "Prints"
         Me.Button4.UseVisualStyleBackColor = True
         '
-        'dailyorgCoice
+        'dailyorgChoice
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
@@ -89,7 +89,7 @@ Partial Class dailyorgCoice
         Me.Controls.Add(Me.Button1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.MaximizeBox = False
-        Me.Name = "dailyorgCoice"
+        Me.Name = "dailyorgChoice"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.TopMost = True
         Me.ControlBox = False

@@ -1,5 +1,5 @@
-Public Class dailyorgCoice
-    Private Sub dailyorgCoice_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+Public Class dailyorgChoice
+    Private Sub dailyorgChoice_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Text = "InClass: " & Date.Now.Date.ToString("MM/dd/yyyy")
     End Sub
 
