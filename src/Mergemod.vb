@@ -16,8 +16,8 @@ Module Mergemod
                 ' makes CInt throw. The name is split off at "\" or "/", as under MONO_IOMAP the
                 ' returned paths mix both.
                 fileList = Directory.GetFiles(mypath & "\" & constfoldername & "\Globals\" & daylyorg & "\", "*C.txt").OrderBy(Function(p)
-                                                                                                                                Dim eff = p.Split("\"c, "/"c).Last
-                                                                                                                                Return CInt(eff.Substring(0, eff.IndexOf("C")))
+                                                                                                                                Dim fileName = p.Split("\"c, "/"c).Last
+                                                                                                                                Return CInt(fileName.Substring(0, fileName.IndexOf("C")))
                                                                                                                             End Function)
                 mergefile = mypath & "\" & constfoldername & "\Globals\" & daylyorg & "\merge.txt"
                 secondfile = mypath & "\" & constfoldername & "\Globals\" & daylyorg & "\merge1.txt"
@@ -46,12 +46,12 @@ Module Mergemod
             Case 10
                 mymergefile = mypath & "\" & constfoldername & "\Globals\" & daylyorg & "\merge.txt"
                 If My.Computer.FileSystem.FileExists(mymergefile) Then
-                    Dim fileSystem() As String = System.IO.File.ReadAllLines(mymergefile)
+                    Dim mergeLines() As String = System.IO.File.ReadAllLines(mymergefile)
                     ' Process or display the lines as needed
                     Analyser.TextBox1.Text = Analyser.TextBox1.Text + vbNewLine
                     Analyser.TextBox1.Text += "(Daynumber, Day, Timeslot,Teacher abs and covered)" & vbNewLine
-                    For Each i As String In fileSystem
-                        Analyser.TextBox1.Text += i & vbNewLine
+                    For Each mergeLine As String In mergeLines
+                        Analyser.TextBox1.Text += mergeLine & vbNewLine
                     Next
                 End If
             Case 30
@@ -78,14 +78,14 @@ Module Mergemod
                         teachercount = 0
                         For Each mline As String In mylines
                             'line handle
-                            Dim lower = mline.Split(" ").Last()
+                            Dim lastWord = mline.Split(" ").Last()
                             ' This is an exact match on the last space-separated word of a record,
                             ' with no trimming, unlike the room count.
-                            If lower = teacher Then
+                            If lastWord = teacher Then
                                 teachercount += 1
                                 ' Only the final count is kept. For example, a teacher found in 3
                                 ' records gives "ABC 3 Covered in Total".
-                                temp = lower & " " & teachercount.ToString & " Covered in Total"
+                                temp = lastWord & " " & teachercount.ToString & " Covered in Total"
                             End If
                         Next
                         If Len(temp) > 0 Then
@@ -100,7 +100,6 @@ Module Mergemod
                 ' The shared list is reused here for room lines, so teacher codes from case 30 are
                 ' discarded.
                 allTeachers.Clear()
-                Dim teacherroomname As String = ""
                 Dim temp As String = ""
                 Dim newline As String = ""
 
@@ -110,23 +109,21 @@ Module Mergemod
                 If My.Computer.FileSystem.FileExists(roomspath) Then
                     templines = IO.File.ReadAllLines(roomspath)
                     For s As Integer = 0 To templines.Count - 1
-                        teacherroomname = templines(s)
-                        allTeachers.Add(teacherroomname)
+                        allTeachers.Add(templines(s))
                     Next
                 End If
                 If My.Computer.FileSystem.FileExists(mymergepath) Then
                     Dim mylines() As String = IO.File.ReadAllLines(mymergepath)
-                    Dim rooms As Integer = 0
-                    For Each teacher As String In allTeachers
+                    Dim roomCount As Integer = 0
+                    For Each roomLine As String In allTeachers
                         ' The room code is the first comma field, but the whole Rooms.txt line is
                         ' reported.
-                        Dim roomabb As String = teacher.Split(",").First
-                        rooms = 0
-                        For Each tline As String In mylines
-                            Dim roomline As String = tline
-                            If Trim(roomline.Split(" ").Last) = roomabb Then
-                                rooms += 1
-                                temp = teacher & " " & rooms.ToString & " Covered in Total"
+                        Dim roomabb As String = roomLine.Split(",").First
+                        roomCount = 0
+                        For Each mline As String In mylines
+                            If Trim(mline.Split(" ").Last) = roomabb Then
+                                roomCount += 1
+                                temp = roomLine & " " & roomCount.ToString & " Covered in Total"
                             End If
                         Next
                         If Len(temp) > 0 Then

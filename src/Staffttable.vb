@@ -65,16 +65,15 @@ Public Class Staffttable
 
         Dim RowIndex As Integer
         Dim ColumnIndex As Integer
-        Dim tem As String
-        Dim tem1 As String
+        Dim teacherId As String
         'SETS UP AN INDEX ROW AND COLUMN 
         RowIndex = Me.DataGridView1.CurrentCell.RowIndex
         ColumnIndex = Me.DataGridView1.CurrentCell.ColumnIndex
 
-        tem1 = Label1.Text.Trim()
+        teacherId = Label1.Text.Trim()
         ' The ID must be a whole word of the lesson ("MAT R01 AB" or a block part), so "AT" leaves
         ' "MAT R01 JS" and an empty ID matches nothing.
-        If (Not (TformTT.DataGridView1.Item(ColumnIndex, RowIndex).Value Is Nothing) AndAlso TformTT.DataGridView1.Item(ColumnIndex, RowIndex).Value.ToString.Split({" "c, "|"c}, StringSplitOptions.RemoveEmptyEntries).Contains(tem1)) Then
+        If (Not (TformTT.DataGridView1.Item(ColumnIndex, RowIndex).Value Is Nothing) AndAlso TformTT.DataGridView1.Item(ColumnIndex, RowIndex).Value.ToString.Split({" "c, "|"c}, StringSplitOptions.RemoveEmptyEntries).Contains(teacherId)) Then
             TformTT.DataGridView1.Item(ColumnIndex, RowIndex).Value = "" 'erases self
         End If
         If Label1.Text = "" Then
@@ -100,15 +99,14 @@ Public Class Staffttable
         End If
 
 
-        Dim strsrc As String
-        Dim tem As String
-        Dim space As String
+        Dim record As String
+        Dim marker As String
         'sets up variables for identifying swap cell values in teacher slots and days
         Dim col, row As Integer
 
-        strsrc = ""
+        record = ""
 
-        tem = Trim(Button2.Text)
+        marker = Trim(Button2.Text)
         'finds swap cell values in teacher slots and days
         col = 0
         row = 0
@@ -126,15 +124,15 @@ Public Class Staffttable
                 ' A cell never filled means no teacher or room has been loaded (the room view before a
                 ' room is picked), so there is nothing to save.
                 If DataGridView1.Item(col, row).Value Is Nothing Then Exit Sub
-                If DataGridView1.Item(col, row).Value.ToString <> "" And DataGridView1.Item(col, row).Value.ToString = tem Then
+                If DataGridView1.Item(col, row).Value.ToString <> "" And DataGridView1.Item(col, row).Value.ToString = marker Then
 
                     ''days secrion
 
-                    Dim thisslot As String = ""
-                    Dim thisday As String = ""
+                    Dim dayName As String = ""
+                    Dim period As String = ""
 
                     If DataGridView1.Item(col, 0).Value IsNot Nothing Then
-                        thisslot = DataGridView1.Item(col, 0).Value.ToString.Trim()
+                        dayName = DataGridView1.Item(col, 0).Value.ToString.Trim()
                     End If
 
                     'time secrion
@@ -142,14 +140,14 @@ Public Class Staffttable
                     If DataGridView1.Item(0, row).Value IsNot Nothing Then
                         ' Only the text before the first space is kept, so the key matches the
                         ' master grid's row 1, which is cut the same way below.
-                        thisday = DataGridView1.Item(0, row).Value.ToString.Trim().Split(" "c)(0)
+                        period = DataGridView1.Item(0, row).Value.ToString.Trim().Split(" "c)(0)
                     End If
 
-                    ' Each marked cell adds " row,col,slot,day". With ID T1 and two cells the
-                    ' record becomes "T1 3,2,P2,Day1 4,2,P2,Day2". Entergrid splits the record on
-                    ' spaces, so slot or day text that holds a space is broken into pieces and
-                    ' reload warns about an invalid cell index.
-                    strsrc = strsrc & " " & row.ToString & "," & col.ToString & "," & thisslot & "," & thisday
+                    ' Each marked cell adds " row,col,day,period". With ID T1 and two cells the
+                    ' record becomes "T1 2,2,Tuesday,9:35 3,2,Tuesday,10:25". Entergrid splits the
+                    ' record on spaces, so day or period text that holds a space is broken into
+                    ' pieces and reload warns about an invalid cell index.
+                    record = record & " " & row.ToString & "," & col.ToString & "," & dayName & "," & period
 
                 End If
             Next
@@ -157,26 +155,26 @@ Public Class Staffttable
 
         ' add this record to all timetable delete list
         '^^^^^^^^^^^^^^^^EDITED TIMETABLE TABLE^^^^^^^^^^^^
-        Dim listraw As New List(Of String)()
+        Dim markedSlots As New List(Of String)()
 
         For row = 1 To DataGridView1.RowCount - 1
             For col = 1 To DataGridView1.ColumnCount - 1
                 If DataGridView1.Item(col, row).Value.ToString <> "" Then
-                    If DataGridView1.Item(col, row).Value.ToString = tem Then
-                        Dim thisslot As String = ""
-                        Dim thisday As String = ""
+                    If DataGridView1.Item(col, row).Value.ToString = marker Then
+                        Dim dayName As String = ""
+                        Dim period As String = ""
                         If DataGridView1.Item(col, 0).Value IsNot Nothing Then
-                            thisslot = DataGridView1.Item(col, 0).Value.ToString.Trim()
+                            dayName = DataGridView1.Item(col, 0).Value.ToString.Trim()
                         End If
                         If DataGridView1.Item(0, row).Value IsNot Nothing Then
                             'code to take numbers and split
                             Dim rowStr As String = DataGridView1.Item(0, row).Value.ToString.Trim()
                             Dim rowParts() As String = rowStr.Split(" "c)
-                            thisday = rowParts(0)
+                            period = rowParts(0)
 
                         End If
 
-                        listraw.Add(thisslot & "|" & thisday)
+                        markedSlots.Add(dayName & "|" & period)
                     End If
                 End If
             Next
@@ -184,30 +182,30 @@ Public Class Staffttable
         'loops through all timetable
         For col = 1 To Maintt.DataGridView1.ColumnCount - 1
             ' Get the value in the first row of the current column
-            Dim tem2 As String = ""
-            Dim thisday As String = ""
+            Dim dayName As String = ""
+            Dim period As String = ""
             If Maintt.DataGridView1.Item(col, 0).Value IsNot Nothing Then
-                tem2 = Maintt.DataGridView1.Item(col, 0).Value.ToString().Trim()
+                dayName = Maintt.DataGridView1.Item(col, 0).Value.ToString().Trim()
             End If
             If Maintt.DataGridView1.Item(col, 1).Value IsNot Nothing Then
                 'code to take numbers and split
                 Dim rowStr As String = Maintt.DataGridView1.Item(col, 1).Value.ToString.Trim()
                 Dim rowParts() As String = rowStr.Split(" "c)
-                thisday = rowParts(0)
+                period = rowParts(0)
 
             End If
 
-            ' Check if the slot|dayNumber pair is in the list
-            If listraw.Contains(tem2 & "|" & thisday) Then
+            ' Check if the day|period pair is in the list
+            If markedSlots.Contains(dayName & "|" & period) Then
                 ' Loop through each row from 2 to last row
                 For row = 2 To Maintt.DataGridView1.RowCount - 1
-                    Dim tem1 As String = ""
+                    Dim cellText As String = ""
                     If Maintt.DataGridView1.Item(col, row).Value IsNot Nothing Then
-                        tem1 = Maintt.DataGridView1.Item(col, row).Value.ToString()
+                        cellText = Maintt.DataGridView1.Item(col, row).Value.ToString()
                     End If
 
                     ' Check if the cell holds the teacher's (or room's) ID as a whole word
-                    If tem1.Split({" "c, "|"c}, StringSplitOptions.RemoveEmptyEntries).Contains(Trim(FileAction.currentteacher)) Then
+                    If cellText.Split({" "c, "|"c}, StringSplitOptions.RemoveEmptyEntries).Contains(Trim(FileAction.currentteacher)) Then
                         ' Clear the cell content
                         Maintt.DataGridView1.Item(col, row).Value = ""
                     End If
@@ -217,18 +215,18 @@ Public Class Staffttable
 
 
         If Text = "Rooms on list" Then
-            strsrc = Label2.Text.Trim & strsrc
+            record = Label2.Text.Trim & record
         Else
-            ' The ID is joined to strsrc, which starts with a space, so the ID becomes the first
+            ' The ID is joined to record, which starts with a space, so the ID becomes the first
             ' space-separated token, the one Entergrid skips. With no cells marked the record is
             ' the ID alone, and it still replaces the old record.
-            strsrc = Label1.Text.Trim & strsrc
+            record = Label1.Text.Trim & record
         End If
 
         Maittools.Savemytimetable()
         ' Added after the old records for this ID were removed, so the list ends with one record
         ' for it.
-        fileaction2.TempListC.Add(strsrc)
+        fileaction2.TempListC.Add(record)
         fileaction2.Myfileaction2(17)
 
     End Sub
@@ -243,13 +241,11 @@ Public Class Staffttable
         Dim cellindex As String = ""
         Dim replacement As String = "Unavailable"
         Dim cellinfo() As String
-        Dim cole As Integer
-        Dim collenum As Integer
+        Dim entryIndex As Integer
+        Dim recordIndex As Integer
         Dim rowenum As Integer
-        Dim unavailab As String = ""
+        Dim record As String = ""
 
-        Dim keyrowv As Integer = 0
-        Dim keycolv As Integer = 0
         Dim rown As Integer
         Dim coln As Integer
         coln = DataGridView1.ColumnCount - 1
@@ -261,21 +257,21 @@ Public Class Staffttable
         End If
 
         If changedcounter > 0 And coln <> -1 Then
-            For collenum = 0 To fileaction2.TempListC.Count - 1
-                If Len(fileaction2.TempListC(collenum).ToString) > 0 And FileAction.currentteacher <> "" _
+            For recordIndex = 0 To fileaction2.TempListC.Count - 1
+                If Len(fileaction2.TempListC(recordIndex).ToString) > 0 And FileAction.currentteacher <> "" _
                     Then
-                    unavailab = fileaction2.TempListC(collenum).ToString
+                    record = fileaction2.TempListC(recordIndex).ToString
 
-                    If unavailab.Split(" "c)(0) = Trim(FileAction.currentteacher) Then
+                    If record.Split(" "c)(0) = Trim(FileAction.currentteacher) Then
 
-                        Dim numberlist() As String = unavailab.Split(" ")
+                        Dim entries() As String = record.Split(" ")
 
                         ' Index 0 is the ID, so cell entries start at 1.
-                        For cole = 1 To numberlist.Length - 1
+                        For entryIndex = 1 To entries.Length - 1
 
                             'CHANGING FROM FILE FORM TO GRID FORM
                             'get cell index
-                            cellindex = numberlist(cole)
+                            cellindex = entries(entryIndex)
 
                             cellinfo = cellindex.Split(",")
                             Dim rowValue As Integer
@@ -284,18 +280,15 @@ Public Class Staffttable
                             ' is ignored, so records point at grid positions, not named slots.
                             If cellinfo.Length > 1 AndAlso Integer.TryParse(cellinfo(0), rowValue) AndAlso Integer.TryParse(cellinfo(1), colValue) Then
 
-                                keyrowv = rowValue
-                                keycolv = colValue
-
                                 ' Positions outside 1..rown and 1..coln match nothing and are
                                 ' dropped without a message.
                                 For rowenum = 1 To rown
 
-                                    If rowenum = keyrowv Then
+                                    If rowenum = rowValue Then
                                         For colenum = 1 To coln
-                                            If colenum = keycolv Then
+                                            If colenum = colValue Then
                                                 'add new value to target cell
-                                                DataGridView1.CurrentCell = DataGridView1.Item(keycolv, keyrowv)
+                                                DataGridView1.CurrentCell = DataGridView1.Item(colValue, rowValue)
                                                 DataGridView1.CurrentCell.Value = replacement
 
                                             End If
@@ -304,7 +297,7 @@ Public Class Staffttable
                                 Next
                             Else
                                 ' Handle the case when the cellinfo contains "1C0" or any other invalid data
-                                MessageBox.Show("Invalid cell index data at line " & cole & ": " & cellindex, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                MessageBox.Show("Invalid cell index data at line " & entryIndex & ": " & cellindex, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             End If
 
                         Next
@@ -319,10 +312,8 @@ Public Class Staffttable
     Protected Friend Sub IfListbox()
         'puts lesson slots down column 1
         Dim dayz As Integer
-        Dim g As Integer
         Dim p As Integer
         Dim h As Integer
-        Dim k As String = ""
         'X is cycle days)  
         DataGridView1.ColumnCount = FileAction.daysincycle + 1
         DataGridView1.RowCount = FileAction.numbertimeslots + 1
@@ -352,10 +343,8 @@ Public Class Staffttable
         ' Fills down each column, then moves right. With 5 slot rows the 6th value goes to (2,1).
         ' If Maintt has more columns than this grid has cells, cellcol runs past the last column.
         For h = 1 To Maintt.DataGridView1.ColumnCount - 1
-            'GETTING VALUE
-            k = FileAction.roomselected
             'FILLING IN VALUE
-            DataGridView1(cellcol, cellrow).Value = Trim(k)
+            DataGridView1(cellcol, cellrow).Value = Trim(FileAction.roomselected)
             If cellrow < DataGridView1.RowCount - 1 Then
                 cellrow += 1
             Else : cellrow = 1 : cellcol += 1

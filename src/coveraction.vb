@@ -10,10 +10,10 @@ Module coveraction
 
     Dim changelist As New List(Of String)
     Friend abscover As New List(Of String)
-    Friend hsitorylist As New List(Of String)
+    Friend historyList As New List(Of String)
     Friend changeteacher As String = ""
     Friend Sub Mycover(num As Integer)
-'1 sets up a new file 10 remove blank lines 30 load all the lines into hsitorylist
+'1 sets up a new file 10 remove blank lines 30 load all the lines into historyList
 '40 add one to status 50 subtract 1 from status
 '60 diplay data in listbox3
         Select Case num
@@ -29,11 +29,11 @@ Module coveraction
                 ' An existing history is never overwritten here.
                 If File.Exists(historypath) Then Exit Sub
                 Using sw As StreamWriter = File.AppendText(historypath)
-                    For Each ttt As String In File.ReadAllLines(origfile)
-                        Dim iidd As String() = ttt.Split(","c)
+                    For Each staffLine As String In File.ReadAllLines(origfile)
+                        Dim fields As String() = staffLine.Split(","c)
                         ' Each Staff.txt line needs at least three comma fields. The third field
                         ' becomes the id, followed by the _idcov template.
-                        sw.WriteLine(iidd(2) + "_" + My.Settings._idcov)
+                        sw.WriteLine(fields(2) + "_" + My.Settings._idcov)
                     Next
 
                 End Using
@@ -43,10 +43,10 @@ Module coveraction
                 Dim blanklines As Integer
                 Dim alllines() As String = File.ReadAllLines(historyfile)
                 filecont.Clear()
-                For bb As Integer = 0 To alllines.Count - 1
-                    If Len(Trim(alllines(bb))) > 0 Then
-                        filecont.Add(alllines(bb))
-                    ElseIf Len(Trim(alllines(bb))) = 0 Then
+                For i As Integer = 0 To alllines.Count - 1
+                    If Len(Trim(alllines(i))) > 0 Then
+                        filecont.Add(alllines(i))
+                    ElseIf Len(Trim(alllines(i))) = 0 Then
                         blanklines += 1
                     End If
                 Next
@@ -57,64 +57,63 @@ Module coveraction
                     filecont.Clear()
                 End If
             Case 30
-                Dim firstday As Integer = dayOfYear
                 ' Shows at most the last 14 days up to the current day. For day 19, pastbars is 5,
                 ' so Substring(5, 14) covers days 6 to 19. Before day 15 it starts at day 1.
-                Dim pastbars As Integer = Math.Max(0, firstday - 14) 'seleced day 19. selected day - 14 is the pastbars count. 0 is the first character so 0 might be better than 1
+                Dim pastbars As Integer = Math.Max(0, dayOfYear - 14) 'seleced day 19. selected day - 14 is the pastbars count. 0 is the first character so 0 might be better than 1
                 Dim Filename As String = mypath + "\" + constfoldername + "\Globals\CoverHistory.txt"
                 ' Blank lines are removed first, because a line without an underscore makes
-                ' idexx(1) throw.
+                ' parts(1) throw.
                 Mycover(10) 'delete blank lines
-                Dim alltext1() As String = File.ReadAllLines(Filename)
-                Dim idex As String
-                hsitorylist.Clear()
-                For mm As Integer = 0 To alltext1.Count - 1
-                    Dim idexx As String() = alltext1(mm).Split("_")
-                    ' idex keeps the trailing underscore, so each list entry reads id_days.
-                    idex = Trim(idexx(0) & "_") 'saves days part of history as idex
+                Dim historyLines() As String = File.ReadAllLines(Filename)
+                Dim idPrefix As String
+                historyList.Clear()
+                For i As Integer = 0 To historyLines.Count - 1
+                    Dim parts As String() = historyLines(i).Split("_")
+                    ' idPrefix keeps the trailing underscore, so each list entry reads id_days.
+                    idPrefix = Trim(parts(0) & "_") 'saves days part of history as idPrefix
 
-                    Dim dayssetdigit As String = idexx(1)
+                    Dim dayFlags As String = parts(1)
                     ' Allow for zero as well, so you can start your string from the beginning if day start is less than 14
                     ' Also, if the day exceeds the length of your string, you'll try to read past the length of the string
                     ' Should only read from beginning of the string to the left of remaining length
                     ' Older entries will be truncated since a max of 14 days will always display on the 15th character onward
-                    Dim remainingLen As Integer = Math.Max(0, dayssetdigit.Length - pastbars)
+                    Dim remainingLen As Integer = Math.Max(0, dayFlags.Length - pastbars)
 
                     ' Make sure you handle the case where remainingLen could be zero
                     If remainingLen > 0 Then
-                        Dim passedString As String = dayssetdigit.Substring(pastbars, Math.Min(14, remainingLen))
+                        Dim passedString As String = dayFlags.Substring(pastbars, Math.Min(14, remainingLen))
 
-                        ' Store the results as idex_passedString (1_Y NNNNNNNNNNNNNN)
-                        hsitorylist.Add(idex + passedString)
+                        ' Store the results as idPrefix_passedString (1_Y NNNNNNNNNNNNNN)
+                        historyList.Add(idPrefix + passedString)
                     Else
                         ' Handle the case when remainingLen is 0
 
-                        hsitorylist.Add(idex + "")
+                        historyList.Add(idPrefix + "")
                     End If
                 Next
 
             Case 40 'cover +1
-                Dim abssick As String = changeteacher ' teacher will be defined by where button 1000 or 1002 is clicked
+                ' The teacher in changeteacher will be defined by where button 1000 or 1002 is clicked
                 Dim counter As Integer
-                For counter = 0 To hsitorylist.Count - 1
-                    Dim substringline As String = hsitorylist(counter)
+                For counter = 0 To historyList.Count - 1
+                    Dim historyLine As String = historyList(counter)
                     ' Only the first two characters are compared, so changeteacher must be two
                     ' initials. A longer id never matches, and a line shorter than two characters
                     ' throws.
-                    Dim idex4Chars As String = Trim(substringline.Substring(0, 2)) 'get the first 2 letters of the string. These are the initials.
-                    If Trim(abssick) = Trim(idex4Chars) Then
+                    Dim initials As String = Trim(historyLine.Substring(0, 2)) 'get the first 2 letters of the string. These are the initials.
+                    If Trim(changeteacher) = initials Then
                         ' The count is only the single last character of the line. Changes here
-                        ' stay in hsitorylist and are not written to CoverHistory.txt.
-                        Dim linewithoutnum As String = substringline.Substring(0, substringline.Length - 1)
+                        ' stay in historyList and are not written to CoverHistory.txt.
+                        Dim linewithoutnum As String = historyLine.Substring(0, historyLine.Length - 1)
                         ' Get the last digit (num)
-                        Dim lastdigit As String = CStr(substringline(substringline.Length - 1))
+                        Dim lastdigit As String = CStr(historyLine(historyLine.Length - 1))
                         Dim number As Integer
                         If Integer.TryParse(lastdigit, number) Then
                             number += 1
                             ' Append the updated number back to the string
                             linewithoutnum &= number.ToString()
-                            ' Update the line in hsitorylist
-                            hsitorylist(counter) = linewithoutnum
+                            ' Update the line in historyList
+                            historyList(counter) = linewithoutnum
                         Else
                             ' Exit Sub skips Mycover(60), so the list box is not refreshed. Lines
                             ' already changed earlier in this loop keep their new count.
@@ -126,34 +125,34 @@ Module coveraction
                 Next
                 Mycover(60)
             Case 50 'cover -1
-                Dim absnot As String = changeteacher ' teacher cell value is decided at the start of loop
+                ' The teacher cell value in changeteacher is decided at the start of loop
                 Dim counter As Integer
-                For counter = 0 To hsitorylist.Count - 1
-                    Dim substringline As String = hsitorylist(counter)
-                    Dim idex4Chars As String = Trim(substringline.Substring(0, 2)) 'get the first 2 letters of the string. These are the initials.
-                    If Trim(absnot) = Trim(idex4Chars) Then
-                        Dim linewithoutnum As String = substringline.Substring(0, substringline.Length - 1)
+                For counter = 0 To historyList.Count - 1
+                    Dim historyLine As String = historyList(counter)
+                    Dim initials As String = Trim(historyLine.Substring(0, 2)) 'get the first 2 letters of the string. These are the initials.
+                    If Trim(changeteacher) = initials Then
+                        Dim linewithoutnum As String = historyLine.Substring(0, historyLine.Length - 1)
                         ' Get the last digit (num)
                         Dim lastdigit As Integer
                         ' A line with no day shown ends with the underscore: warned of, as in case 40.
-                        If Not Integer.TryParse(substringline.Substring(substringline.Length - 1), lastdigit) Then
-                            MessageBox.Show("Invalid cover history entry: " & substringline.Substring(substringline.Length - 1), "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        If Not Integer.TryParse(historyLine.Substring(historyLine.Length - 1), lastdigit) Then
+                            MessageBox.Show("Invalid cover history entry: " & historyLine.Substring(historyLine.Length - 1), "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             Exit Sub
                         End If
                         'If current Not >1 then take it away 1. If it is one leave it there
                         If lastdigit > 0 Then lastdigit -= 1 ' if it is zero then don't take anything off. keep it at 0
                         ' Append the updated number back to the substring
                         linewithoutnum &= lastdigit.ToString()
-                        ' Update the line in hsitorylist
-                        hsitorylist(counter) = linewithoutnum
+                        ' Update the line in historyList
+                        historyList(counter) = linewithoutnum
 
                     End If
                 Next
                 Mycover(60)
             Case 60
                 AllotOrg.ListBox3.Items.Clear()
-                For yyy As Integer = 0 To hsitorylist.Count - 1
-                    AllotOrg.ListBox3.Items.Add(hsitorylist(yyy))
+                For i As Integer = 0 To historyList.Count - 1
+                    AllotOrg.ListBox3.Items.Add(historyList(i))
                 Next
 
         End Select
@@ -174,18 +173,18 @@ Module coveraction
             ' Read the contents of the file into an array
             Dim line As String
             Dim lines() As String = File.ReadAllLines(Filename)
-            Dim numstring As String()
+            Dim parts As String()
             Dim newline As String
             For Each line In lines
 
-                numstring = line.Split("_"c)
+                parts = line.Split("_"c)
                 ' The id must equal the whole part before the first underscore.
-                If id = numstring(0) Then
-                    If day >= 1 AndAlso day <= numstring(1).Length Then
+                If id = parts(0) Then
+                    If day >= 1 AndAlso day <= parts(1).Length Then
                         ' Modify the string only if it's a valid position
-                        numstring(1) = numstring(1).Remove(day - 1, 1).Insert(day - 1, "1")
+                        parts(1) = parts(1).Remove(day - 1, 1).Insert(day - 1, "1")
                     End If
-                    newline = String.Join("_", numstring)
+                    newline = String.Join("_", parts)
 
                     ' The file is re-read on every match, so earlier replacements in this loop are
                     ' kept. Every identical copy of the line changes, not just this one, but no line
@@ -212,17 +211,17 @@ Module coveraction
             ' Read the contents of the file into an array
             Dim line As String
             Dim lines() As String = File.ReadAllLines(Filename)
-            Dim numstring As String()
+            Dim parts As String()
             Dim newline As String
             For Each line In lines
 
-                numstring = line.Split("_"c)
-                If id = numstring(0) Then
-                    If day >= 1 AndAlso day <= numstring(1).Length Then
+                parts = line.Split("_"c)
+                If id = parts(0) Then
+                    If day >= 1 AndAlso day <= parts(1).Length Then
                         ' Modify the string only if it's a valid position
-                        numstring(1) = numstring(1).Remove(day - 1, 1).Insert(day - 1, "0")
+                        parts(1) = parts(1).Remove(day - 1, 1).Insert(day - 1, "0")
                     End If
-                    newline = String.Join("_", numstring)
+                    newline = String.Join("_", parts)
 
                     File.WriteAllLines(Filename, File.ReadAllLines(Filename).Select(Function(l) If(l = line, newline, l)))
                 End If
@@ -316,7 +315,7 @@ Module coveraction
     End Sub
     Friend Sub Remfromhistory(idd As String)
 
-        Dim firstday As Integer
+        Dim index As Integer
         changelist.Clear()
 
         ' Only folders directly under IcWork are searched. Any folder whose path contains CURRENT
@@ -329,10 +328,10 @@ Module coveraction
             End If
         Next
 
-        For firstday = changelist.Count - 1 To 0 Step -1
+        For index = changelist.Count - 1 To 0 Step -1
 
             ' Read the file and replace the relevant lines
-            Dim filePath As String = changelist(firstday)
+            Dim filePath As String = changelist(index)
             Dim lines() As String = File.ReadAllLines(filePath)
             For i As Integer = 0 To lines.Length - 1
                 ' Only the line of that id goes, not one whose id merely contains it (AB in ABE).
@@ -351,7 +350,7 @@ Module coveraction
                     nonBlankLines.Add(line)
                 End If
             Next
-            ' Step 2: Write all non-blank lines back to the file
+            ' Write all non-blank lines back to the file
             File.WriteAllLines(filePath, nonBlankLines.ToArray())
 
         Next
@@ -473,17 +472,17 @@ Module coveraction
                     ' Iterate through unavailable slots
                     For i As Integer = 1 To parts.Length - 1
                         ' Each slot after the teacher needs at least four comma fields. The third
-                        ' is the day name and the fourth is the issue.
+                        ' is the day name and the fourth is the period.
                         Dim slot As String() = parts(i).Trim().Split(","c)
                         If slot.Length >= 4 Then
-                            Dim unavaildate As String = slot(2).Trim()
-                            Dim issue As String = slot(3).Trim()
+                            Dim day As String = slot(2).Trim()
+                            Dim period As String = slot(3).Trim()
 
                             'only add it if it concerns today
-                            If Not String.Equals(unavaildate, currentDayName, StringComparison.OrdinalIgnoreCase) Then Continue For
+                            If Not String.Equals(day, currentDayName, StringComparison.OrdinalIgnoreCase) Then Continue For
 
                             ' Process the unavailability and add to merge list
-                            Dim entry As String = $"{unavaildate},{issue},{teacher},Unavailable"
+                            Dim entry As String = $"{day},{period},{teacher},Unavailable"
                             directions.Add(entry)
                         End If
                     Next
