@@ -5,7 +5,7 @@ Imports System.Drawing.Printing
 ''' reset when a job ends.
 ''' </summary>
 Public Class PrintingForm
-    Dim printListIndex As Integer = 0
+    Dim listcounter As Integer = 0
     Dim staffOrRoomIndex As Integer = 0
     ''' <summary>
     ''' Starts at 1 because the forms list (printNum 20) reads allprintforms at formNoteNumber - 1.
@@ -838,7 +838,7 @@ Public Class PrintingForm
         If printNum = 90 Then
             Static staffLine As Integer = 0
             Dim position As Int32 = 0
-            Dim text As String = ""
+            Dim text2 As String = ""
             Dim CurrentFont As Font = New System.Drawing.Font("Courier New", 12, GraphicsUnit.Point)
             lPP = e.MarginBounds.Height / CurrentFont.GetHeight(100)
             e.Graphics.DrawString(stHeaderprint, CurrentFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
@@ -848,20 +848,20 @@ Public Class PrintingForm
             While staffLine <= lPP - 10
                 ' staffOrRoomIndex is shared with the room list and the wrapped list. Finishing the
                 ' list resets it to 0 so the next job starts at the first entry.
-                text = printListstaff.Item(staffOrRoomIndex).ToString
+                text2 = printListstaff.Item(staffOrRoomIndex).ToString
                 position = marginTop + 20 + (staffLine * CurrentFont.GetHeight(100))
-                e.Graphics.DrawString(text, CurrentFont, Brushes.Black, marginLeft, position, New StringFormat)
+                e.Graphics.DrawString(text2, CurrentFont, Brushes.Black, marginLeft, position, New StringFormat)
                 staffLine += 1
                 staffOrRoomIndex += 1
                 If staffOrRoomIndex > printListstaff.Count - 1 Then
                     ' A Nothing here marks the end of the list, and it is the only way
                     ' HasMorePages ends up false.
-                    text = Nothing : Exit While
+                    text2 = Nothing : Exit While
                 End If
             End While
             staffLine = 0
             PageNumber += 1
-            If text IsNot Nothing Then
+            If text2 IsNot Nothing Then
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
@@ -886,12 +886,12 @@ Public Class PrintingForm
                 End If
                 yPos = marginTop + 40 + (lineNum * CurrentFont.GetHeight(100))
                 While (nextWord < words.Length)
-                    Dim oneword As String
+                    Dim oneword2 As String
                     Dim wordsize As SizeF
-                    oneword = (words(nextWord))
-                    wordsize = e.Graphics.MeasureString(oneword, CurrentFont)
+                    oneword2 = (words(nextWord))
+                    wordsize = e.Graphics.MeasureString(oneword2, CurrentFont)
                     If wordsize.Width + nextChar <= marginRight Then
-                        e.Graphics.DrawString(oneword, CurrentFont, Brushes.Black, New Point(nextChar, yPos))
+                        e.Graphics.DrawString(oneword2, CurrentFont, Brushes.Black, New Point(nextChar, yPos))
                         nextChar += wordsize.Width
                         nextWord += 1
                     Else
@@ -960,14 +960,14 @@ Public Class PrintingForm
             Dim text As String = ""
             If (printList.Count = 0) Then Exit Sub
             While subjectLine < lPP - 10
-                ' printListIndex is shared by the subjects, blocks and classes lists. Each resets it
+                ' listcounter is shared by the subjects, blocks and classes lists. Each resets it
                 ' to 0 when it finishes.
-                text = printList(printListIndex).ToString
+                text = printList(listcounter).ToString
                 x = marginTop + 20 + (subjectLine * printFont.GetHeight(100))
                 e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 30, x, New StringFormat)
                 subjectLine += 1
-                printListIndex += 1
-                If printListIndex > printList.Count - 1 Then
+                listcounter += 1
+                If listcounter > printList.Count - 1 Then
                     text = Nothing : Exit While
                 End If
             End While
@@ -977,7 +977,7 @@ Public Class PrintingForm
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
-                printListIndex = 0 : PageNumber = 1
+                listcounter = 0 : PageNumber = 1
             End If
         End If
         If (printNum = 12) Then
@@ -987,26 +987,26 @@ Public Class PrintingForm
             e.Graphics.DrawString(stHeaderprint, printFont, Brushes.Black, marginLeft, marginTop - 50, New StringFormat)
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, 700, marginBottom)
-            Dim text As String = ""
+            Dim text2 As String = ""
             ' An empty list draws only the headers, and the job ends with that single page.
             If (printList.Count = 0) Then Exit Sub
             While blockLine < lPP - 10
-                text = printList(printListIndex).ToString
+                text2 = printList(listcounter).ToString
                 Lineposition = marginTop + 20 + (blockLine * printFont.GetHeight(100))
-                e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 20, Lineposition, New StringFormat)
+                e.Graphics.DrawString(text2, printFont, Brushes.Black, marginLeft + 20, Lineposition, New StringFormat)
                 blockLine += 1
-                printListIndex += 1
-                If printListIndex > printList.Count - 1 Then
-                    text = Nothing : Exit While
+                listcounter += 1
+                If listcounter > printList.Count - 1 Then
+                    text2 = Nothing : Exit While
                 End If
             End While
             blockLine = 0
             PageNumber += 1
-            If text IsNot Nothing Then
+            If text2 IsNot Nothing Then
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
-                printListIndex = 0 : PageNumber = 1
+                listcounter = 0 : PageNumber = 1
             End If
         End If
         '============================================================================================
@@ -1021,12 +1021,12 @@ Public Class PrintingForm
             ' An empty list prints only the header page.
             If (printList.Count = 0) Then Exit Sub
             While defaultBlockLine < lPP - 10
-                text = printList(printListIndex).ToString
+                text = printList(listcounter).ToString
                 Lineposition = marginTop + 20 + (defaultBlockLine * printFont.GetHeight(100))
                 e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 20, Lineposition, New StringFormat)
                 defaultBlockLine += 1
-                printListIndex += 1
-                If printListIndex > printList.Count - 1 Then
+                listcounter += 1
+                If listcounter > printList.Count - 1 Then
                     text = Nothing : Exit While
                 End If
             End While
@@ -1036,7 +1036,7 @@ Public Class PrintingForm
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
-                printListIndex = 0 : PageNumber = 1
+                listcounter = 0 : PageNumber = 1
             End If
         End If
         'Print all the changes which match Todays date =========================
@@ -1098,12 +1098,12 @@ Public Class PrintingForm
             Dim text As String = ""
             If (printList.Count = 0) Then Exit Sub
             While classLine < lPP - 10
-                text = printList(printListIndex).ToString
+                text = printList(listcounter).ToString
                 y = marginTop + 20 + (classLine * printFont.GetHeight(100))
                 e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 20, y, New StringFormat)
                 classLine += 1
-                printListIndex += 1
-                If printListIndex > printList.Count - 1 Then
+                listcounter += 1
+                If listcounter > printList.Count - 1 Then
                     text = Nothing : Exit While
                 End If
             End While
@@ -1113,7 +1113,7 @@ Public Class PrintingForm
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
-                printListIndex = 0 : PageNumber = 1
+                listcounter = 0 : PageNumber = 1
             End If
         End If
         'Printing the Allotments for teacher number=============================================
@@ -1158,7 +1158,7 @@ Public Class PrintingForm
             e.Graphics.DrawString(mytxt & ":  Page: " & PageNumber, printFont, Brushes.Black, marginLeft, marginTop - 20, New StringFormat)
             e.Graphics.DrawString("Keep Notes for Forms:", printFont, Brushes.Black, marginLeft, marginTop + 10, New StringFormat)
             e.Graphics.DrawString("PAGE " & PageNumber, printFont, Brushes.Black, 700, marginBottom)
-            Dim Lineposition As Integer = 0
+            Dim lineheight2 As Integer = 0
             Static formLine As Integer = 0
             lPP = e.MarginBounds.Height / printFont.GetHeight(100)
             Dim text As String = ""
@@ -1169,8 +1169,8 @@ Public Class PrintingForm
             While formLine < lPP - 10
                 ' formNoteNumber is 1-based, and the job stops once it passes allprintforms.Count.
                 text = allprintforms.Item(formNoteNumber - 1).ToString
-                Lineposition = marginTop + 20 + (formLine * printFont.GetHeight(100)) + 40
-                e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 30, Lineposition, New StringFormat)
+                lineheight2 = marginTop + 20 + (formLine * printFont.GetHeight(100)) + 40
+                e.Graphics.DrawString(text, printFont, Brushes.Black, marginLeft + 30, lineheight2, New StringFormat)
                 formLine += 2
                 formNoteNumber += 1
                 If formNoteNumber > allprintforms.Count Then
